@@ -1,0 +1,168 @@
+Namespace Classes
+Public Class CRegistryManager
+    'This class implements singelton design pattern
+    'This class is used to read/write registry values.
+    'It is used by CGeneralOptions class in order to implement option registry functions
+    'Private constructor provides that this class only will instanciated in this class
+    'Dictionary is used to hold registry value names and the corresponding value codes
+    'Registry value names security by hidding them and using only integer encoding  
+
+    Private Shared Property UniqueInstance As CRegistryManager = Nothing  'singleton instance
+    Private ReadOnly _mCGeneralOptions As CGeneralOptions
+    Private Shared ReadOnly MDictRegistryValues As New Generic.Dictionary(Of Integer, String)
+    Private Shared ReadOnly Property RegistryValuesDictionary() As Generic.Dictionary(Of Integer, String)
+        Get
+            Return MDictRegistryValues
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The instance is created on the first call and reused afterwards.
+    ''' </summary>
+    Public Shared Function GetInstance() As CRegistryManager
+        If UniqueInstance Is Nothing Then
+            UniqueInstance = New CRegistryManager
+        End If
+        Return UniqueInstance
+    End Function
+
+    Public ReadOnly Property GeneralOptions As CGeneralOptions
+        Get
+            Return _mCGeneralOptions
+        End Get
+    End Property
+
+    Private Sub New()
+        'This private constructor prevents instanciation outside of this class
+        'The constructor populates the dictionary with the values:
+        '   Registry value name
+        '   Registry value code
+        _mCGeneralOptions = New CGeneralOptions(Me)
+
+
+        PopulateRegistryValueDictionary()
+    End Sub
+
+    ''' <summary>
+    ''' Although public, this can run only once per process, because Add throws ArgumentException on
+    ''' a code already in the shared dictionary. The private constructor and single instance keep it
+    ''' to one call.
+    ''' </summary>
+    Public Function PopulateRegistryValueDictionary() As Integer
+        'Registry value names constant definitions 
+        Const ALERT_MESSAGE_BOX As String = "AlertMessageBox"
+        Const ASK_SIGNATURE = "AskSignature"
+        Const AUTO_BUILD_USER_DATA = "AutoBuildUserData"
+        Const AUTO_PRINT_RECEIPT = "AutoPrintReceipt"
+        Const BLOCK_IDLE_SWIPE = "BlockIdleSwipe"
+        Const FORCE_PORT = "ForcePort"
+        Const HID_ENABLED = "HIDEnabled"
+        Const IDLE_SWIPE_LISTENER = "IdleSwipeListener"
+        Const INTERFACE_TYPE = "InterfaceType"
+        Const KEEP_SERIAL_OPEN = "KeepSerialOpen"
+        Const PACKAGE_TYPE = "PackageType"
+        Const EVTETEC_PAYMENT_SERVICE_NAME = "EvtetecPaymentServiceName"
+        Const IP_ADDRESS = "IPAddress"
+        Const TCP_PORT_NUMBER = "TCPPortNumber"
+        Const PRINTER_NAME = "PrinterName"
+        Const SELF_SERVICE = "SelfService"
+        Const SEND_FULL_PAN = "SendFullPAN"
+        Const SERIAL_PORT_NUMBER = "SerialPortNumber"
+        Const SERIAL_PORT_SPEED = "SerialPortSpeed"
+        Const SHVA_TIME = "ShvaTime"
+        Const SIGNATURE_FILE_TYPE = "SignatureFileType"
+        Const SIGNATURE_FORMAT = "SignatureFormat"
+        Const SIGNATURE_SERVER_TYPE = "SignatureServerType"
+        Const SIGNATURE_TIMEOUT = "SignatureTimeout"
+        Const SMART_SIGNATURE = "SmartSignature"
+        Const SOFTWARE_UPDATE_FILES_FOLDER = "SoftwareUpdateFilesFolder"
+        Const TOKEN_TYPE = "TokenType"
+        Const TRAN_FILE_NAME = "TranFileName"
+        Const USER_DATA_COUNTER = "UserDataCounter"
+        Const USE_SIGNATURE_SERVER = "UseSignatureServer"
+
+        ' Each code must be unique. Renaming a constant above changes the registry value name, so
+        ' settings stored under the old name are no longer read.
+        RegistryValuesDictionary.Add(31, ALERT_MESSAGE_BOX)
+        RegistryValuesDictionary.Add(13, ASK_SIGNATURE)
+        RegistryValuesDictionary.Add(21, AUTO_BUILD_USER_DATA)
+        RegistryValuesDictionary.Add(30, AUTO_PRINT_RECEIPT)
+        RegistryValuesDictionary.Add(25, BLOCK_IDLE_SWIPE)
+        RegistryValuesDictionary.Add(6, FORCE_PORT)
+        RegistryValuesDictionary.Add(24, HID_ENABLED)
+        RegistryValuesDictionary.Add(33, IDLE_SWIPE_LISTENER)
+        RegistryValuesDictionary.Add(3, INTERFACE_TYPE)
+        RegistryValuesDictionary.Add(8, KEEP_SERIAL_OPEN)
+        RegistryValuesDictionary.Add(28, PACKAGE_TYPE)
+        RegistryValuesDictionary.Add(32, EVTETEC_PAYMENT_SERVICE_NAME)
+        RegistryValuesDictionary.Add(4, IP_ADDRESS)
+        RegistryValuesDictionary.Add(5, TCP_PORT_NUMBER)
+        RegistryValuesDictionary.Add(29, PRINTER_NAME)
+        RegistryValuesDictionary.Add(20, SELF_SERVICE)
+        RegistryValuesDictionary.Add(17, SEND_FULL_PAN)
+        RegistryValuesDictionary.Add(7, SERIAL_PORT_NUMBER)
+        RegistryValuesDictionary.Add(26, SERIAL_PORT_SPEED)
+        RegistryValuesDictionary.Add(11, SHVA_TIME)
+        RegistryValuesDictionary.Add(19, SIGNATURE_FILE_TYPE)
+        RegistryValuesDictionary.Add(18, SIGNATURE_FORMAT)
+        RegistryValuesDictionary.Add(15, SIGNATURE_SERVER_TYPE)
+        RegistryValuesDictionary.Add(16, SIGNATURE_TIMEOUT)
+        RegistryValuesDictionary.Add(23, SMART_SIGNATURE)
+        RegistryValuesDictionary.Add(27, SOFTWARE_UPDATE_FILES_FOLDER)
+        RegistryValuesDictionary.Add(12, TOKEN_TYPE)
+        RegistryValuesDictionary.Add(9, TRAN_FILE_NAME)
+        RegistryValuesDictionary.Add(22, USER_DATA_COUNTER)
+        RegistryValuesDictionary.Add(14, USE_SIGNATURE_SERVER)
+
+        Return 0
+    End Function
+
+    Public Function WriteInRegistry(ByVal iValueNameCode As Integer, ByVal sValue As String) As Integer
+        Try
+
+            'Get the proper value name
+            Dim sValueName As String = RegistryValuesDictionary(iValueNameCode)
+
+            ' Create the key ("EvtetecEMVtester") as a subkey of CurrentUser
+            My.Computer.Registry.CurrentUser.CreateSubKey("EvtetecEMVtester")
+
+            ' Set the value of the key
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\EvtetecEMVtester", sValueName, sValue)
+
+        Catch ex As Exception
+            'We do not need to handle any exception
+        End Try
+        Return 0
+    End Function
+
+    Public Function ReadFromRegistry(ByVal iValueNameCode As Integer, ByVal sDefaultValue As String) As String
+
+        Dim sValue As String = ""
+        Try
+            'Get the proper value name
+            Dim sValueName As String = RegistryValuesDictionary(iValueNameCode)
+
+            'Read from registry
+            sValue = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\EvtetecEMVtester", sValueName, sDefaultValue))
+            ReadFromRegistry = sValue
+
+        Catch ex As Exception
+            ' An unknown code or a registry error returns an empty string, not the caller's
+            ' default.
+            Return ""
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Same as the two-argument form with an empty default.
+    ''' </summary>
+    Public Function ReadFromRegistry(ByVal iValueNameCode As Integer) As String
+        Try
+
+            Return ReadFromRegistry(iValueNameCode, "")
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
+End Class
+End Namespace

@@ -1,0 +1,398 @@
+Imports SmartRetailTester.Interfaces
+Imports SmartRetailTester.Classes.XML
+Imports EvtetecPayment
+Imports UtilsLib
+
+Namespace Classes.Commands
+    ''' <summary>
+    ''' Requests the signature file block by block: BlockNumber and BlockSize come from the caller's
+    ''' input on every Execute.
+    ''' </summary>
+    Public Class GetSignatureFile
+        Inherits CXmlCommand
+        Implements ICommand
+
+        Private _pFunctionInput As CFunctionInput
+        Private ReadOnly _deal As New RequestTreatment
+        Private _input As New Request
+        Private ReadOnly _output As New GlobalObject
+
+        Public Sub New()
+            CommandInit(_deal, _input)
+        End Sub
+
+        ''' <summary>
+        ''' Always returns the fixed code 20006 and builds nothing; the request text for this
+        ''' command comes from GetXml through Request.
+        ''' </summary>
+        Public Overrides Function BuildRequestXml() As Integer
+            Return 20006
+        End Function
+
+        Public Function IsSupported() As Boolean Implements ICommand.IsSupported
+            Return True
+        End Function
+
+        Public Function Execute(ByRef deal As EvtetecPayment.RequestTreatment) As Integer Implements ICommand.Execute
+            Dim i As Integer = 0
+            ' Execute re-runs CommandInit with the deal passed in by the caller. ExecuteXml
+            ' instead sends through the _deal created with this command.
+            CommandInit(deal, _input)
+            _pFunctionInput = FunctionInput
+
+            _input.BlockNumber = _pFunctionInput.BlockNumber
+            _input.BlockSize = _pFunctionInput.BlockSize
+
+            _input.TermNo = ""
+            _input.RequestId = _pFunctionInput.RequestId
+
+            ' Output fields are cleared before the new request is logged, so a previous response
+            ' is not shown next to this request.
+            Opener.ClearOutputFields()
+            ' GetXml also writes the request into Opener.txtRequestXML, so the request is logged
+            ' and shown even in build-only mode.
+            Opener.AddToLog(GetXml, True)
+
+            Try
+                ' In build-only mode this returns 0 after the request is shown. Nothing is sent,
+                ' and ResponseXML and the parse steps are skipped.
+                If _pFunctionInput.IsBuildXmlOnly Then Return 0
+
+                i = deal.PerformingTransactionObj(_input, _output)
+            Catch ex As Exception
+                Opener.AddToLog(ex.Message, True)
+                i = 20023
+            End Try
+
+            ResponseXML = _output.Xml
+
+            '*************** Parse Response *************
+            i = ParseResponseXml()
+            ' XmlParse runs only when ParseResponseXml returned 0, so the first nonzero code from
+            ' either step is what comes back.
+            If i = 0 Then i = XmlParse()
+            '*************** Parse Response *************
+
+            Return (i)
+        End Function
+
+        Public Function ExecuteXml(ByVal xml As String) As Integer Implements ICommand.ExecuteXml
+            Dim i As Integer
+            Dim strRes As String = ""
+
+            Try
+                ' The xml argument is sent exactly as given. _input is only created here, never
+                ' filled from that text.
+                If _input Is Nothing Then _input = New Request()
+                i = _deal.PerformingTransactionXml(xml, strRes)
+            Catch ex As Exception
+                Opener.AddToLog(ex.Message, True)
+                i = 20023
+            End Try
+
+            ResponseXML = strRes
+
+            '*************** Parse Response *************
+            i = ParseResponseXml()
+            If i = 0 Then i = XmlParse()
+            '*************** Parse Response *************
+
+            Return i
+        End Function
+
+        Public Function GetXml() As String Implements ICommand.GetXml
+            Dim strXml As String = _input.GetXml()
+            Opener.txtRequestXML.Text = strXml
+            Return strXml
+        End Function
+
+
+    End Class
+    ''' <summary>
+    ''' Requests the whole signature file in one piece. The caller's block settings are ignored, and
+    ''' the JPEG and SIG file names are passed instead.
+    ''' </summary>
+    Public Class GetSignatureFileToOneBlock
+        Inherits CXmlCommand
+        Implements ICommand
+
+        Private _pFunctionInput As CFunctionInput
+        Private ReadOnly _deal As New RequestTreatment
+        Private _input As New Request
+        Private ReadOnly _output As New GlobalObject
+
+        Public Sub New()
+            CommandInit(_deal, _input)
+        End Sub
+
+        Public Overrides Function BuildRequestXml() As Integer
+            Return 20006
+        End Function
+
+        Public Function IsSupported() As Boolean Implements ICommand.IsSupported
+            Return True
+        End Function
+
+        Public Function Execute(ByRef deal As EvtetecPayment.RequestTreatment) As Integer Implements ICommand.Execute
+            Dim i As Integer = 0
+            ' i keeps the transaction result and iCancel the parse result. A nonzero code from
+            ' PerformingTransactionObj is returned ahead of the parse result. If the call throws,
+            ' i stays 0 and only the parse result counts.
+            Dim iCancel As Integer = 0
+            CommandInit(deal, _input)
+            _pFunctionInput = FunctionInput
+
+            ' Block number and size are always sent as 0 for this command, whatever the input
+            ' holds.
+            _input.BlockNumber = 0
+            _input.BlockSize = 0
+
+            _input.TermNo = ""
+            _input.RequestId = _pFunctionInput.RequestId
+            _input.FullJpegFileName = _pFunctionInput.FullJpegFileName
+            _input.FullSigFileName = _pFunctionInput.FullSigFileName
+
+            Opener.ClearOutputFields()
+            Opener.AddToLog(GetXml, True)
+
+            Try
+                If _pFunctionInput.IsBuildXmlOnly Then Return 0
+
+                i = deal.PerformingTransactionObj(_input, _output)
+            Catch ex As Exception
+                Opener.AddToLog(ex.Message, True)
+                iCancel = 20023
+            End Try
+
+            ResponseXML = _output.Xml
+
+            '*************** Parse Response *************
+            iCancel = ParseResponseXml()
+            If iCancel = 0 Then iCancel = XmlParse()
+            '*************** Parse Response *************
+            If Not i = 0 Then Return i
+            Return (iCancel)
+        End Function
+
+        Public Function ExecuteXml(ByVal xml As String) As Integer Implements ICommand.ExecuteXml
+            Dim i As Integer
+            Dim strRes As String = ""
+
+            Try
+                If _input Is Nothing Then _input = New Request()
+                i = _deal.PerformingTransactionXml(xml, strRes)
+            Catch ex As Exception
+                Opener.AddToLog(ex.Message, True)
+                i = 20023
+            End Try
+
+            ResponseXML = strRes
+
+            '*************** Parse Response *************
+            i = ParseResponseXml()
+            If i = 0 Then i = XmlParse()
+            '*************** Parse Response *************
+
+            Return i
+        End Function
+
+        Public Function GetXml() As String Implements ICommand.GetXml
+            Dim strXml As String = _input.GetXml()
+            Opener.txtRequestXML.Text = strXml
+            Return strXml
+        End Function
+
+
+    End Class
+    ''' <summary>
+    ''' Starts a signature capture on the pad using the caller's timeouts, two display lines and the
+    ''' Clear, Cancel and Approve button settings.
+    ''' </summary>
+    Public Class PerformingSignature
+        Inherits CXmlCommand
+        Implements ICommand
+
+        Private _pFunctionInput As CFunctionInput
+        Private ReadOnly _deal As New RequestTreatment
+        Private _input As New Request
+        Private ReadOnly _output As New GlobalObject
+
+        Public Sub New()
+            CommandInit(_deal, _input)
+        End Sub
+
+        Public Overrides Function BuildRequestXml() As Integer
+            Return 20006
+        End Function
+
+        Public Function IsSupported() As Boolean Implements ICommand.IsSupported
+            Return True
+        End Function
+
+        Public Function Execute(ByRef deal As EvtetecPayment.RequestTreatment) As Integer Implements ICommand.Execute
+            CommandInit(deal, _input)
+            _pFunctionInput = FunctionInput
+
+            ' Request takes the timeouts as text, so each numeric input is converted with CStr.
+            _input.TotalTimeout = CStr(_pFunctionInput.TotalTimeout)
+            _input.FirstTouchTimeout = CStr(_pFunctionInput.FirstTouchTimeout)
+            _input.RaiseTimeout = CStr(_pFunctionInput.RaiseTimeout)
+            _input.DisplayLine01 = _pFunctionInput.DisplayLine01
+            _input.DisplayLine02 = _pFunctionInput.DisplayLine02
+            _input.ClearButton = _pFunctionInput.ClearButton
+            _input.CancelButton = _pFunctionInput.CancelButton
+            _input.ApproveButton = _pFunctionInput.ApproveButton
+            _input.RequestId = _pFunctionInput.RequestId
+            _input.TermNo = ""
+
+            Opener.ClearOutputFields()
+            Opener.AddToLog(GetXml, True)
+
+            ' i is only read after the transaction. The build-only path returns before it is ever
+            ' assigned.
+            Dim i As Integer
+            Try
+                If _pFunctionInput.IsBuildXmlOnly Then Return 0
+
+                i = deal.PerformingTransactionObj(_input, _output)
+            Catch ex As Exception
+                Opener.AddToLog(ex.Message, True)
+                i = 20023
+            End Try
+
+            ResponseXML = _output.Xml
+
+            '*************** Parse Response *************
+            i = ParseResponseXml()
+            If i = 0 Then i = XmlParse()
+            '*************** Parse Response *************
+
+            Return (i)
+        End Function
+
+        Public Function ExecuteXml(ByVal xml As String) As Integer Implements ICommand.ExecuteXml
+            Dim i As Integer
+            Dim strRes As String = ""
+
+            Try
+                If _input Is Nothing Then _input = New Request()
+                i = _deal.PerformingTransactionXml(xml, strRes)
+            Catch ex As Exception
+                Opener.AddToLog(ex.Message, True)
+                i = 20023
+            End Try
+
+            ResponseXML = strRes
+
+            '*************** Parse Response *************
+            i = ParseResponseXml()
+            If i = 0 Then i = XmlParse()
+            '*************** Parse Response *************
+
+            Return i
+        End Function
+
+        Public Function GetXml() As String Implements ICommand.GetXml
+            Dim strXml As String = _input.GetXml()
+            Opener.txtRequestXML.Text = strXml
+            Return strXml
+        End Function
+
+
+    End Class
+    ''' <summary>
+    ''' Same request as PerformingSignature, plus the JPEG and SIG file names. One call carries both
+    ''' the capture settings and the target files.
+    ''' </summary>
+    Public Class PerformingAndMakeSignature
+        Inherits CXmlCommand
+        Implements ICommand
+
+        Private _pFunctionInput As CFunctionInput
+        Private ReadOnly _deal As New RequestTreatment
+        Private _input As New Request
+        Private ReadOnly _output As New GlobalObject
+
+        Public Sub New()
+            CommandInit(_deal, _input)
+        End Sub
+
+        Public Overrides Function BuildRequestXml() As Integer
+            Return 20006
+        End Function
+
+        Public Function IsSupported() As Boolean Implements ICommand.IsSupported
+            Return True
+        End Function
+
+        Public Function Execute(ByRef deal As EvtetecPayment.RequestTreatment) As Integer Implements ICommand.Execute
+            CommandInit(deal, _input)
+            _pFunctionInput = FunctionInput
+
+            _input.TotalTimeout = CStr(_pFunctionInput.TotalTimeout)
+            _input.FirstTouchTimeout = CStr(_pFunctionInput.FirstTouchTimeout)
+            _input.RaiseTimeout = CStr(_pFunctionInput.RaiseTimeout)
+            _input.DisplayLine01 = _pFunctionInput.DisplayLine01
+            _input.DisplayLine02 = _pFunctionInput.DisplayLine02
+            _input.ClearButton = _pFunctionInput.ClearButton
+            _input.CancelButton = _pFunctionInput.CancelButton
+            _input.ApproveButton = _pFunctionInput.ApproveButton
+            _input.FullJpegFileName = _pFunctionInput.FullJpegFileName
+            _input.FullSigFileName = _pFunctionInput.FullSigFileName
+            _input.RequestId = _pFunctionInput.RequestId
+            _input.TermNo = ""
+
+            Opener.ClearOutputFields()
+            Opener.AddToLog(GetXml, True)
+
+            Dim i As Integer
+            Try
+                If _pFunctionInput.IsBuildXmlOnly Then Return 0
+
+                i = deal.PerformingTransactionObj(_input, _output)
+            Catch ex As Exception
+                Opener.AddToLog(ex.Message, True)
+                i = 20023
+            End Try
+
+            ResponseXML = _output.Xml
+
+            '*************** Parse Response *************
+            i = ParseResponseXml()
+            If i = 0 Then i = XmlParse()
+            '*************** Parse Response *************
+
+            Return (i)
+        End Function
+
+        Public Function ExecuteXml(ByVal xml As String) As Integer Implements ICommand.ExecuteXml
+            Dim i As Integer
+            Dim strRes As String = ""
+
+            Try
+                If _input Is Nothing Then _input = New Request()
+                i = _deal.PerformingTransactionXml(xml, strRes)
+            Catch ex As Exception
+                Opener.AddToLog(ex.Message, True)
+                i = 20023
+            End Try
+
+            ResponseXML = strRes
+
+            '*************** Parse Response *************
+            i = ParseResponseXml()
+            If i = 0 Then i = XmlParse()
+            '*************** Parse Response *************
+
+            Return i
+        End Function
+
+        Public Function GetXml() As String Implements ICommand.GetXml
+            Dim strXml As String = _input.GetXml()
+            Opener.txtRequestXML.Text = strXml
+            Return strXml
+        End Function
+
+
+    End Class
+End Namespace
