@@ -1,5 +1,5 @@
 Namespace Classes
-Public Class CEnums
+Partial Public Class CEnums
 
 #If ShvaInside Then
 
@@ -72,47 +72,6 @@ Public Class CEnums
 
     End Enum
 
-    ''' <summary>
-    ''' Values are implicit, from ILS = 0 up to UAH = 30, so inserting or reordering members changes
-    ''' every stored number after that point.
-    ''' </summary>
-    Public Enum EnuCurrencyCode
-        ILS
-        USD
-        EUR
-        JPY
-        GBP
-        AUD
-        CAD
-        CHF
-        RON
-        ZAR
-        BGN
-        CYP
-        CZK
-        DKK
-        EEF
-        EEK
-        HKD
-        HUF
-        LTL
-        LVL
-        MTL
-        NAD
-        NOK
-        NZD
-        PLN
-        SEK
-        SGD
-        SKK
-        ''' <summary>
-        ''' Bracketed because TRY is a Visual Basic keyword; the member name is still TRY.
-        ''' </summary>
-        [TRY]
-        RUB
-        UAH
-    End Enum
-
     Public Enum Enu_SignatureServerType
         ''' <summary>
         ''' 0 means AjaxPhp, not disabled, so an integer left at its default selects AjaxPhp.
@@ -133,34 +92,6 @@ Public Class CEnums
         MigmanCards = 7
     End Enum
 
-    ''' <summary>
-    ''' Several members share a value (1, 2, 5 and 90), and a value maps back to only one of those
-    ''' names.
-    ''' </summary>
-    Public Enum Enu_PanEntryMode_EntryMode
-
-
-        MagneticStripeReadwithoutTracksaredirect = 90
-        UnKnown = 0
-        ManualNoMagneticStripeorChipReadUsedfForMoto = 1
-
-        Swipe = 2
-
-        CreditEntryModeNotSpecified = 999
-
-        CustomerPresentNoMagneticStripeorChip = 01
-
-        CustomerPresentAuthorizationorAsMasterCardPayPass = 02
-
-        CustomerPresentAuthorizationorAsMasterCardPayPassandUsingEMVChip = 05
-
-        CardIsNotPresentManualKeyEntryUsedforMOTO = 07
-        MagstripCardIsNotPresentCardDataReadFromMagneticStripe = 90
-
-        ChipCardUsingEMVstandard = 05
-        Monet = 15
-
-    End Enum
 End Class
 
 End Namespace

@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 Namespace Classes
-Public Class CEnums
+Partial Public Class CEnums
 
     Public Enum EnuInterface
         InterfaceUSB

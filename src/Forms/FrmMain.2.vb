@@ -17,8 +17,6 @@ Namespace Forms
 
 #End Region
 
-        Private Property ApiFunctions As APIFunctions.CApiFunction
-
 #Region "===================================   FrmMain   ========================================================"
 
 #Region "============================   Declarations   ========================================================"
@@ -63,21 +61,11 @@ Namespace Forms
             End Get
         End Property
 
-        Private Property ConnectedDevices As Collection
-        Public Property HiddenPages As Dictionary(Of Integer, TabPage)
 
 #End Region
 
 #End Region
 
-#Region "Properties"
-        Public Property ResultCode As String
-        Public Property ResultDescription As String
-
-        Protected Overridable Property Amount As String
-
-        Protected Overridable Property UseCaspitPerformCommand As Boolean
-#End Region
 
 
 

@@ -535,10 +535,6 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Delegate Sub Action(itemName As [String])
-
-    Private Delegate Sub UpdateListDelegate(itemName As [String])
-
     Private Sub chkMustTranSteps_CheckedChanged(sender As Object, e As EventArgs) Handles chkMustTranSteps.CheckedChanged
 
     End Sub
