@@ -112,7 +112,7 @@ Partial Public Class FrmMain
             pFunctionInput.CardNumber = txtCardNumber.Text
 
             ' Evtetec PerformCommand function
-            pFunctionInput.UseEvtetecPerformCommandFunction = Classes.Globals.Opener.UseEvtetecPerformCommand
+            pFunctionInput.UseCaspitPerformCommandFunction = Classes.Globals.Opener.UseCaspitPerformCommand
             pFunctionInput.AutoBuildUserDataField = Classes.Globals.RegistryManager.GeneralOptions.AutoBuildUserDataField
 
             pFunctionInput.TransactionId = txtTransactionId.Text.Trim()
@@ -431,7 +431,7 @@ Partial Public Class FrmMain
                 ' Only the HTTP interface enables the XML viewer button. Serial disables it, and
                 ' TCP, socket and web service leave it as it was.
                 btnXmlViewer.Enabled = True
-            Case Classes.CEnums.EnuInterface.InterfaceSerialPort
+            Case Classes.CEnums.EnuInterface.InterfaceUSB
                 grpConnection.Text = "USB Settings"
                 lblSerialPortComment.Visible = True
                 txtIPAddress.Enabled = False
@@ -465,7 +465,7 @@ Partial Public Class FrmMain
                 txtIPAddress.Text = Classes.Globals.RegistryManager.GeneralOptions.POSIPAddress
                 txtTCPPortNumber.Text = CStr(Classes.Globals.RegistryManager.GeneralOptions.TCPPortNumber)
 
-            Case Classes.CEnums.EnuInterface.InterfaceWebservice
+            Case Classes.CEnums.EnuInterface.InterfaceWS
                 grpConnection.Text = "WS Settings"
                 cboPorts.Enabled = False
                 btnRefreshSerialPorts.Enabled = False
@@ -744,7 +744,7 @@ Partial Public Class FrmMain
         Else
             ' Otherwise the payment layer is told the ECR is closing before the form is disposed,
             ' and disposing it ends the process.
-            Dim oAc As New EvtetecPayment.RequestTreatment()
+            Dim oAc As New CaspitPayment.RequestTreatment()
             oAc.OnEcrClosing()
             MyBase.Dispose(True)
         End If

@@ -22,7 +22,7 @@ Module ModDecide
             ' whatever options were already set.
             Globals.RegistryManager.GeneralOptions.LoadAllOptionsFromRegistry()
 
-            Dim sEvtetecServiceName As String = Globals.RegistryManager.GeneralOptions.EvtetecPaymentServiceName
+            Dim sEvtetecServiceName As String = Globals.RegistryManager.GeneralOptions.CaspitPaymentServiceName
         Catch ex As Exception
 
         End Try

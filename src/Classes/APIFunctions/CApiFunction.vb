@@ -1,4 +1,4 @@
-Imports EvtetecPayment
+Imports CaspitPayment
 
 Namespace Classes.APIFunctions
 Public Class CApiFunction

@@ -1,6 +1,6 @@
 Imports SmartRetailTester.Interfaces
 Imports SmartRetailTester.Classes.XML
-Imports EvtetecPayment
+Imports CaspitPayment
 Imports UtilsLib
 
 Namespace Classes.Commands
@@ -33,7 +33,7 @@ Namespace Classes.Commands
             Return True
         End Function
 
-        Public Function Execute(ByRef deal As EvtetecPayment.RequestTreatment) As Integer Implements ICommand.Execute
+        Public Function Execute(ByRef deal As CaspitPayment.RequestTreatment) As Integer Implements ICommand.Execute
             Dim i As Integer = 0
             ' Execute re-runs CommandInit with the deal passed in by the caller. ExecuteXml
             ' instead sends through the _deal created with this command.
@@ -133,7 +133,7 @@ Namespace Classes.Commands
             Return True
         End Function
 
-        Public Function Execute(ByRef deal As EvtetecPayment.RequestTreatment) As Integer Implements ICommand.Execute
+        Public Function Execute(ByRef deal As CaspitPayment.RequestTreatment) As Integer Implements ICommand.Execute
             Dim i As Integer = 0
             ' i keeps the transaction result and iCancel the parse result. A nonzero code from
             ' PerformingTransactionObj is returned ahead of the parse result. If the call throws,
@@ -229,7 +229,7 @@ Namespace Classes.Commands
             Return True
         End Function
 
-        Public Function Execute(ByRef deal As EvtetecPayment.RequestTreatment) As Integer Implements ICommand.Execute
+        Public Function Execute(ByRef deal As CaspitPayment.RequestTreatment) As Integer Implements ICommand.Execute
             CommandInit(deal, _input)
             _pFunctionInput = FunctionInput
 
@@ -325,7 +325,7 @@ Namespace Classes.Commands
             Return True
         End Function
 
-        Public Function Execute(ByRef deal As EvtetecPayment.RequestTreatment) As Integer Implements ICommand.Execute
+        Public Function Execute(ByRef deal As CaspitPayment.RequestTreatment) As Integer Implements ICommand.Execute
             CommandInit(deal, _input)
             _pFunctionInput = FunctionInput
 
