@@ -209,5 +209,22 @@ Partial Public Class CEnums
         <Description("SMART_RET.LG0")> SMART_RET_LG0 = 8
     End Enum
 
+    ''' <summary>
+    ''' Return codes of the tool's own, as Modules.ErrorCodes numbers them.
+    ''' </summary>
+    Public Enum enuSmartRetailReturnValues As Short
+        RETVAL_FILE_DOESNT_EXIST = Modules.ErrorCodes.ErrImageFileDoesNotExist
+        RETVAL_DLL_NOT_FOUND = Modules.ErrorCodes.ErrAshraitPciDllDoesntExist
+        RETVAL_EXCEPTION_WHILE_CALLING_DLL = Modules.ErrorCodes.ErrException
+    End Enum
+
+    Public Enum EnuSerialPortNumber As Short
+        ComPort3 = 3
+    End Enum
+
+    Public Enum EnuSerialSpeedCode As Short
+        Nbr300 = 300
+    End Enum
+
 End Class
 End Namespace

@@ -13,11 +13,11 @@ Public Class CLedStatus
     ''' </summary>
     Public Overrides Function ToString() As String
         Select Case LedStatus
-            Case CEnums.EnuLedColor.Green
+            Case CEnums.EnuLedColor.LedColorGreen
                 Return "Green"
-            Case CEnums.EnuLedColor.Off
+            Case CEnums.EnuLedColor.LedColorOff
                 Return "Off"
-            Case CEnums.EnuLedColor.Red
+            Case CEnums.EnuLedColor.LedColorRed
                 Return "Red"
             Case Else
                 Return "Invalid"

@@ -1,5 +1,41 @@
 Namespace Classes
 Public Class CRegistryManager
+
+    ''' <summary>
+    ''' The codes of the registry values, as Modules.ModDefines numbers them.
+    ''' </summary>
+    Public Enum EnuRegistryKey
+        InterfaceType = Modules.REG_VALUE_INTERFACE_TYPE
+        POSIPAddress = Modules.REG_VALUE_POS_IP_ADDRESS
+        TCPPortNumber = Modules.REG_VALUE_POS_TCP_PORT_NUMBER
+        ForceSerialPort = Modules.REG_VALUE_FORCE_SERIAL_PORT_NUMBER
+        SerialPortNumber = Modules.REG_VALUE_SERIAL_PORT_NUMBER
+        KeepSerialPortOpen = Modules.REG_VALUE_KEEP_SERIAL_PORT_OPEN
+        TranFileName = Modules.REG_VALUE_TRAN_FILE_NAME
+        ShvaTimeString = Modules.REG_VALUE_SHVA_TIME
+        TokenType = Modules.REG_VALUE_TOKEN_TYPE
+        AskSignature = Modules.REG_VALUE_ASK_SIGNATURE
+        UseSignatureServer = Modules.REG_VALUE_USE_SIGNATURE_SERVER
+        SignatureServerType = Modules.REG_VALUE_SIGNATURE_SERVER_TYPE
+        SignatureTimeout = Modules.REG_VALUE_SIGNATURE_TIMEOUT
+        SignatureSendFullPan = Modules.REG_VALUE_SEND_FULL_PAN
+        SignatureFormat = Modules.REG_VALUE_SIGNATURE_FORMAT
+        SignatureFileType = Modules.REG_VALUE_SIGNATURE_FILE_TYPE
+        EnableSelfService = Modules.REG_VALUE_SELF_SERVICE_FLAG
+        AutoBuildUserDataField = Modules.REG_VALUE_AUTO_BUILD_USER_DATA_FIELD
+        SmartSignature = Modules.REG_VALUE_SMART_SIGNATURE
+        EnableHID = Modules.REG_VALUE_HID_ENABLED
+        BlockIdleSwipe = Modules.REG_VALUE_BLOCK_IDLE_SWIPE
+        SerialPortSpeed = Modules.REG_VALUE_SERIAL_PORT_SPEED
+        SoftwareUpdateFolder = Modules.REG_VALUE_SOFTWARE_UPDATE_FILES_FOLDER
+        Package_type = Modules.REG_VALUE_PACKAGE_TYPE
+        PrinterName = Modules.REG_VALUE_PRINTER_NAME
+        AutoPrintReceipt = Modules.REG_VALUE_AUTO_PRINT_RECEIPT
+        AlertMessageBox = Modules.REG_VALUE_ALERT_MESSAGE_BOX
+        CaspitPaymentServiceName = Modules.REG_VALUE_PAYMENT_SERVICE_NAME
+        ListenerTCPAddress = Modules.REG_VALUE_IDLE_SWIPE_LISTENER
+        TcpEnabled = Modules.REG_VALUE_IS_TCPSERVER_ENABLED
+    End Enum
     'This class implements singelton design pattern
     'This class is used to read/write registry values.
     'It is used by CGeneralOptions class in order to implement option registry functions

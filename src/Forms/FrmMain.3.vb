@@ -452,6 +452,43 @@ Partial Public Class FrmMain
 
     End Function
 
+    ''' <summary>
+    ''' Sets the command class that runs pFunctionInput.ApiFunctionCode.
+    ''' </summary>
+    Private Sub InitCommand(pFunctionInput As CFunctionInput)
+        Select Case pFunctionInput.ApiFunctionCode
+            Case CEnums.Functions.Performing_Signature
+                pFunctionInput.Command = New Commands.PerformingSignature()
+            Case CEnums.Functions.Get_Signature_Blocks
+                pFunctionInput.Command = New Commands.GetSignatureFile()
+            Case CEnums.Functions.Delete_Signature_Blocks
+                pFunctionInput.Command = New Commands.DeleteSignatureFile()
+            Case CEnums.Functions.Signature_To_One_Block
+                pFunctionInput.Command = New Commands.GetSignatureFileToOneBlock()
+            Case CEnums.Functions.Performing_Signature_With_Files
+                pFunctionInput.Command = New Commands.PerformingAndMakeSignature()
+        End Select
+    End Sub
+
+    Public Sub ShowErrorHandler(errorMessage As String)
+        lblErrorHandler.Text = errorMessage
+    End Sub
+
+    ''' <summary>
+    ''' Logs the INT_OT record of a reply, when it holds one.
+    ''' </summary>
+    Public Sub Show_INT_OT(responseXml As String)
+        Dim intOt As String = UtilsL.GetStringBetweenTwoStrings(responseXml, "<INT_OT>", "</INT_OT>")
+        If intOt <> "" Then AddToLog("INT_OT: " & intOt, True)
+    End Sub
+
+    ''' <summary>
+    ''' Adds a transaction step to the steps window.
+    ''' </summary>
+    Private Sub x(stepText As String)
+        Globals.steps.AddStep(stepText)
+    End Sub
+
     Private Function PrepareWebBrowserFile(filename As String, xml As String) As Uri
 
         Try

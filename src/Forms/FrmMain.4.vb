@@ -404,6 +404,22 @@ Partial Public Class FrmMain
 
     End Function
 
+    Private Sub PopulateMti()
+        comboBox_Mti_Language.DataSource = System.Enum.GetValues(GetType(Classes.CEnums.Mti))
+    End Sub
+
+    Private Sub PopulateIndexPayment()
+        cmbIndexPayment.DataSource = System.Enum.GetValues(GetType(Classes.CEnums.IndexPayment))
+    End Sub
+
+    Private Sub PopulateShvaTimerType()
+        cboShvaTimerType.DataSource = System.Enum.GetValues(GetType(Classes.CEnums.ShvaTimerType))
+    End Sub
+
+    Private Sub PopulateSubCommand()
+        cboSubCommand.DataSource = System.Enum.GetValues(GetType(Classes.CEnums.SubCommand))
+    End Sub
+
     Private Sub btnSelectFileImage_Click(sender As Object, e As EventArgs) _
             Handles btnSelectFileImage.Click
 
