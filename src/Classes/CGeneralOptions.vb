@@ -376,9 +376,9 @@ Public Class CGeneralOptions
 
     str = RegistryManager.ReadFromRegistry(CRegistryManager.EnuRegistryKey.TcpEnabled)
     If str = "1" Then
-      IsTCPServerEnabled = True
+      IsTcpEnabled = True
     Else
-      IsTCPServerEnabled = False
+      IsTcpEnabled = False
     End If
 
     ShvaTime = RegistryManager.ReadFromRegistry(CRegistryManager.EnuRegistryKey.ShvaTimeString)

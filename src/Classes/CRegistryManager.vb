@@ -116,6 +116,7 @@ Public Class CRegistryManager
         Const TRAN_FILE_NAME = "TranFileName"
         Const USER_DATA_COUNTER = "UserDataCounter"
         Const USE_SIGNATURE_SERVER = "UseSignatureServer"
+        Const TCP_SERVER_ENABLED = "TcpServerEnabled"
 
         ' Each code must be unique. Renaming a constant above changes the registry value name, so
         ' settings stored under the old name are no longer read.
@@ -149,6 +150,7 @@ Public Class CRegistryManager
         RegistryValuesDictionary.Add(9, TRAN_FILE_NAME)
         RegistryValuesDictionary.Add(22, USER_DATA_COUNTER)
         RegistryValuesDictionary.Add(14, USE_SIGNATURE_SERVER)
+        RegistryValuesDictionary.Add(36, TCP_SERVER_ENABLED)
 
         Return 0
     End Function

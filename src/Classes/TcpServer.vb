@@ -116,8 +116,7 @@ Public Class TcpServer
                 SyncLock (_mSocketListenersList)
                     _mSocketListenersList.Add(objSocketListener)
                 End SyncLock
-                objSocketListener.StartSocketListener()
-                objSocketListener.SendDataBack = ShowHostSentData
+                objSocketListener.StartSocketListener(ShowHostSentData)
             Catch ex As SocketException
                 ' Any socket error, including the one Stop causes, ends the accept loop for good;
                 ' a restart needs StartServer again.

@@ -213,6 +213,11 @@ Partial Public Class FrmMain
         CloseEverything()
     End Sub
 
+    Private Sub SwipeListenerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SwipeListenerToolStripMenuItem.Click
+        Dim listener = Globals.RegistryManager.GeneralOptions.IdleSwipeListener.Split("/"c)
+        Call New SwipeListener(IPAddress.Parse(listener(0)), CInt(listener(1))).Show(Me)
+    End Sub
+
     Private Sub OptionsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OptionsToolStripMenuItem.Click
         Dim responseFromClickOn As MsgBoxResult
 

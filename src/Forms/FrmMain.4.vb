@@ -735,7 +735,9 @@ Partial Public Class FrmMain
     End Sub
     Private Sub btnSaveMoreFieldsInRegistry_Click(sender As Object, e As EventArgs) _
             Handles btnSaveMoreFieldsInRegistry.Click
-
+        Classes.Globals.RegistryManager.GeneralOptions.ShvaTime = txtShvaTime.Text
+        Classes.Globals.RegistryManager.GeneralOptions.BlockIdleSwipe = chkIdleSwipe.Checked
+        Classes.Globals.RegistryManager.GeneralOptions.SaveAllOptionsInRegistry()
     End Sub
 
 #End Region
