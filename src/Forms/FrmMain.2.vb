@@ -96,7 +96,7 @@ Namespace Forms
 
 #End Region
 
-        Private Sub frmMain_Load(sender As System.Object, e As System.EventArgs)
+        Private Sub frmMain_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
             ' Any exception below skips every remaining step of the load without a message, but
             ' the form still opens. Only the registry read has its own handler.
             Try

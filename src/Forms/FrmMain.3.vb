@@ -41,7 +41,7 @@ Partial Public Class FrmMain
         i = 0
         DuringPopulation = True
         Try
-            ComboBoxEnableSerialPorts.Items.Clear()
+            cboPorts.Items.Clear()
 
             ConnectedDevices = New Microsoft.VisualBasic.Collection
             Using searcher = New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_PnPEntity WHERE DeviceID like '%(COM%'")
@@ -120,7 +120,7 @@ Partial Public Class FrmMain
             Next
             SerialPortsDictionary.Remove(removeKey)
             For Each port As cSerialPort In SerialPortsDictionary.Values
-                lastAddedIndex = ComboBoxEnableSerialPorts.Items.Add(port)
+                lastAddedIndex = cboPorts.Items.Add(port)
             Next
 
 
@@ -131,10 +131,10 @@ Partial Public Class FrmMain
             End If
             If selectThisIndex <> -1 Then
                 'If portName come back again select it.
-                ComboBoxEnableSerialPorts.SelectedIndex = selectThisIndex
+                cboPorts.SelectedIndex = selectThisIndex
             Else
-                If ComboBoxEnableSerialPorts.Items.Count > 0 Then
-                    ComboBoxEnableSerialPorts.SelectedIndex = 0
+                If cboPorts.Items.Count > 0 Then
+                    cboPorts.SelectedIndex = 0
                 End If
             End If
         Catch ex As Exception
@@ -208,7 +208,7 @@ Partial Public Class FrmMain
         Return 0
     End Function
 
-    Private Sub ExitToolStripMenuItem1_Click_1(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem1.Click
+    Private Sub ExitToolStripMenuItem1_Click_1(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem1.Click, ExitToolStripMenuItem.Click
         FinalExit = True
         CloseEverything()
     End Sub

@@ -298,6 +298,9 @@ Partial Public Class FrmMain
         Me.comboBox_PanEntryMode_EntryMode.DisplayMember = "Value"
         Me.comboBox_PanEntryMode_EntryMode.ValueMember = "Key"
         Dim list As New Dictionary(Of Classes.CEnums.Enu_PanEntryMode_EntryMode, String)
+        For Each member As Classes.CEnums.Enu_PanEntryMode_EntryMode In System.Enum.GetValues(GetType(Classes.CEnums.Enu_PanEntryMode_EntryMode))
+            list(member) = Modules.EnumDescription.GetDescription(member)
+        Next
         Me.comboBox_PanEntryMode_EntryMode.DataSource = New BindingSource(list, vbNullString)
         Me.comboBox_PanEntryMode_EntryMode.SelectedIndex = 0
 
@@ -318,6 +321,9 @@ Partial Public Class FrmMain
         Me.comboBox_RetrieveFileName_ServiceId.DisplayMember = "Value"
         Me.comboBox_RetrieveFileName_ServiceId.ValueMember = "Key"
         Dim list As New Dictionary(Of Classes.CEnums.Enum_RetrieveFile_ServiceId, String)
+        For Each member As Classes.CEnums.Enum_RetrieveFile_ServiceId In System.Enum.GetValues(GetType(Classes.CEnums.Enum_RetrieveFile_ServiceId))
+            list(member) = Modules.EnumDescription.GetDescription(member)
+        Next
         Me.comboBox_RetrieveFileName_ServiceId.DataSource = New BindingSource(list, vbNullString)
         Me.comboBox_RetrieveFileName_ServiceId.SelectedIndex = 0
 
@@ -735,7 +741,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub frmMain_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmMain_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' A progress value of 44 or 45 cancels the close and bumps the value, so from 44 two close
         ' attempts are swallowed (44 to 45, 45 to 46) and the third one goes through.
         If (StatusBarProgressBar.Value = 44 Or StatusBarProgressBar.Value = 45) Then
