@@ -753,6 +753,7 @@ Partial Public Class FrmMain
             End If
         Finally
             MyBase.Dispose(disposing)
+            GC.SuppressFinalize(Me)
             End
         End Try
     End Sub

@@ -839,9 +839,9 @@ Partial Class FrmMain
         '
         'txtTermNo
         '
-        Me.txtTermNo.Location = New System.Drawing.Point(305, 50)
+        Me.txtTermNo.Location = New System.Drawing.Point(318, 50)
         Me.txtTermNo.Name = "txtTermNo"
-        Me.txtTermNo.Size = New System.Drawing.Size(85, 20)
+        Me.txtTermNo.Size = New System.Drawing.Size(72, 20)
         Me.txtTermNo.TabIndex = 5
         '
         'labelCurrency
@@ -858,7 +858,7 @@ Partial Class FrmMain
         Me.lstCurrencyCodes.FormattingEnabled = True
         Me.lstCurrencyCodes.Location = New System.Drawing.Point(115, 77)
         Me.lstCurrencyCodes.Name = "lstCurrencyCodes"
-        Me.lstCurrencyCodes.Size = New System.Drawing.Size(100, 43)
+        Me.lstCurrencyCodes.Size = New System.Drawing.Size(100, 56)
         Me.lstCurrencyCodes.TabIndex = 7
         '
         'LabelContinueJ2
@@ -875,15 +875,15 @@ Partial Class FrmMain
         Me.ComboBoxContinueJ2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBoxContinueJ2.FormattingEnabled = True
         Me.ComboBoxContinueJ2.Items.AddRange(New Object() {"No", "Yes"})
-        Me.ComboBoxContinueJ2.Location = New System.Drawing.Point(305, 77)
+        Me.ComboBoxContinueJ2.Location = New System.Drawing.Point(318, 77)
         Me.ComboBoxContinueJ2.Name = "ComboBoxContinueJ2"
-        Me.ComboBoxContinueJ2.Size = New System.Drawing.Size(85, 21)
+        Me.ComboBoxContinueJ2.Size = New System.Drawing.Size(72, 21)
         Me.ComboBoxContinueJ2.TabIndex = 9
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(10, 130)
+        Me.Label1.Location = New System.Drawing.Point(10, 143)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(76, 13)
         Me.Label1.TabIndex = 10
@@ -891,7 +891,7 @@ Partial Class FrmMain
         '
         'txtCardNumber
         '
-        Me.txtCardNumber.Location = New System.Drawing.Point(115, 127)
+        Me.txtCardNumber.Location = New System.Drawing.Point(115, 140)
         Me.txtCardNumber.Name = "txtCardNumber"
         Me.txtCardNumber.Size = New System.Drawing.Size(275, 20)
         Me.txtCardNumber.TabIndex = 11
@@ -899,7 +899,7 @@ Partial Class FrmMain
         'Label20
         '
         Me.Label20.AutoSize = True
-        Me.Label20.Location = New System.Drawing.Point(10, 157)
+        Me.Label20.Location = New System.Drawing.Point(10, 170)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(94, 13)
         Me.Label20.TabIndex = 12
@@ -907,7 +907,7 @@ Partial Class FrmMain
         '
         'txtTransactionId
         '
-        Me.txtTransactionId.Location = New System.Drawing.Point(115, 154)
+        Me.txtTransactionId.Location = New System.Drawing.Point(115, 167)
         Me.txtTransactionId.Name = "txtTransactionId"
         Me.txtTransactionId.Size = New System.Drawing.Size(275, 20)
         Me.txtTransactionId.TabIndex = 13
@@ -915,7 +915,7 @@ Partial Class FrmMain
         'Label40
         '
         Me.Label40.AutoSize = True
-        Me.Label40.Location = New System.Drawing.Point(10, 184)
+        Me.Label40.Location = New System.Drawing.Point(10, 197)
         Me.Label40.Name = "Label40"
         Me.Label40.Size = New System.Drawing.Size(52, 13)
         Me.Label40.TabIndex = 14
@@ -923,7 +923,7 @@ Partial Class FrmMain
         '
         'txtTrack2
         '
-        Me.txtTrack2.Location = New System.Drawing.Point(115, 181)
+        Me.txtTrack2.Location = New System.Drawing.Point(115, 194)
         Me.txtTrack2.Name = "txtTrack2"
         Me.txtTrack2.Size = New System.Drawing.Size(275, 20)
         Me.txtTrack2.TabIndex = 15
@@ -931,7 +931,7 @@ Partial Class FrmMain
         'Label39
         '
         Me.Label39.AutoSize = True
-        Me.Label39.Location = New System.Drawing.Point(10, 211)
+        Me.Label39.Location = New System.Drawing.Point(10, 224)
         Me.Label39.Name = "Label39"
         Me.Label39.Size = New System.Drawing.Size(22, 13)
         Me.Label39.TabIndex = 16
@@ -939,7 +939,7 @@ Partial Class FrmMain
         '
         'txtID
         '
-        Me.txtID.Location = New System.Drawing.Point(115, 208)
+        Me.txtID.Location = New System.Drawing.Point(115, 221)
         Me.txtID.Name = "txtID"
         Me.txtID.Size = New System.Drawing.Size(100, 20)
         Me.txtID.TabIndex = 17
@@ -947,7 +947,7 @@ Partial Class FrmMain
         'Label41
         '
         Me.Label41.AutoSize = True
-        Me.Label41.Location = New System.Drawing.Point(225, 211)
+        Me.Label41.Location = New System.Drawing.Point(225, 224)
         Me.Label41.Name = "Label41"
         Me.Label41.Size = New System.Drawing.Size(88, 13)
         Me.Label41.TabIndex = 18
@@ -956,15 +956,15 @@ Partial Class FrmMain
         'cmbIndexPayment
         '
         Me.cmbIndexPayment.FormattingEnabled = True
-        Me.cmbIndexPayment.Location = New System.Drawing.Point(305, 208)
+        Me.cmbIndexPayment.Location = New System.Drawing.Point(318, 221)
         Me.cmbIndexPayment.Name = "cmbIndexPayment"
-        Me.cmbIndexPayment.Size = New System.Drawing.Size(85, 21)
+        Me.cmbIndexPayment.Size = New System.Drawing.Size(72, 21)
         Me.cmbIndexPayment.TabIndex = 19
         '
         'LabelFileNo
         '
         Me.LabelFileNo.AutoSize = True
-        Me.LabelFileNo.Location = New System.Drawing.Point(10, 238)
+        Me.LabelFileNo.Location = New System.Drawing.Point(10, 251)
         Me.LabelFileNo.Name = "LabelFileNo"
         Me.LabelFileNo.Size = New System.Drawing.Size(58, 13)
         Me.LabelFileNo.TabIndex = 20
@@ -972,7 +972,7 @@ Partial Class FrmMain
         '
         'txtFileNumber
         '
-        Me.txtFileNumber.Location = New System.Drawing.Point(115, 235)
+        Me.txtFileNumber.Location = New System.Drawing.Point(115, 248)
         Me.txtFileNumber.Name = "txtFileNumber"
         Me.txtFileNumber.Size = New System.Drawing.Size(100, 20)
         Me.txtFileNumber.TabIndex = 21
@@ -980,7 +980,7 @@ Partial Class FrmMain
         'LabelCurrentRecord
         '
         Me.LabelCurrentRecord.AutoSize = True
-        Me.LabelCurrentRecord.Location = New System.Drawing.Point(225, 238)
+        Me.LabelCurrentRecord.Location = New System.Drawing.Point(225, 251)
         Me.LabelCurrentRecord.Name = "LabelCurrentRecord"
         Me.LabelCurrentRecord.Size = New System.Drawing.Size(82, 13)
         Me.LabelCurrentRecord.TabIndex = 22
@@ -988,15 +988,15 @@ Partial Class FrmMain
         '
         'txtCurrentRecord
         '
-        Me.txtCurrentRecord.Location = New System.Drawing.Point(305, 235)
+        Me.txtCurrentRecord.Location = New System.Drawing.Point(318, 248)
         Me.txtCurrentRecord.Name = "txtCurrentRecord"
-        Me.txtCurrentRecord.Size = New System.Drawing.Size(85, 20)
+        Me.txtCurrentRecord.Size = New System.Drawing.Size(72, 20)
         Me.txtCurrentRecord.TabIndex = 23
         '
         'Label52
         '
         Me.Label52.AutoSize = True
-        Me.Label52.Location = New System.Drawing.Point(10, 265)
+        Me.Label52.Location = New System.Drawing.Point(10, 278)
         Me.Label52.Name = "Label52"
         Me.Label52.Size = New System.Drawing.Size(100, 13)
         Me.Label52.TabIndex = 24
@@ -1004,7 +1004,7 @@ Partial Class FrmMain
         '
         'txtRecordsPerRequest
         '
-        Me.txtRecordsPerRequest.Location = New System.Drawing.Point(115, 262)
+        Me.txtRecordsPerRequest.Location = New System.Drawing.Point(115, 275)
         Me.txtRecordsPerRequest.Name = "txtRecordsPerRequest"
         Me.txtRecordsPerRequest.Size = New System.Drawing.Size(100, 20)
         Me.txtRecordsPerRequest.TabIndex = 25
@@ -1013,7 +1013,7 @@ Partial Class FrmMain
         'CheckBoxGetToken
         '
         Me.CheckBoxGetToken.AutoSize = True
-        Me.CheckBoxGetToken.Location = New System.Drawing.Point(10, 290)
+        Me.CheckBoxGetToken.Location = New System.Drawing.Point(10, 303)
         Me.CheckBoxGetToken.Name = "CheckBoxGetToken"
         Me.CheckBoxGetToken.Size = New System.Drawing.Size(78, 17)
         Me.CheckBoxGetToken.TabIndex = 26
@@ -1023,7 +1023,7 @@ Partial Class FrmMain
         'CheckBoxSwitchSend
         '
         Me.CheckBoxSwitchSend.AutoSize = True
-        Me.CheckBoxSwitchSend.Location = New System.Drawing.Point(115, 290)
+        Me.CheckBoxSwitchSend.Location = New System.Drawing.Point(115, 303)
         Me.CheckBoxSwitchSend.Name = "CheckBoxSwitchSend"
         Me.CheckBoxSwitchSend.Size = New System.Drawing.Size(90, 17)
         Me.CheckBoxSwitchSend.TabIndex = 27
@@ -1033,7 +1033,7 @@ Partial Class FrmMain
         'CheckBoxMonitor
         '
         Me.CheckBoxMonitor.AutoSize = True
-        Me.CheckBoxMonitor.Location = New System.Drawing.Point(225, 290)
+        Me.CheckBoxMonitor.Location = New System.Drawing.Point(225, 303)
         Me.CheckBoxMonitor.Name = "CheckBoxMonitor"
         Me.CheckBoxMonitor.Size = New System.Drawing.Size(96, 17)
         Me.CheckBoxMonitor.TabIndex = 28
@@ -1043,7 +1043,7 @@ Partial Class FrmMain
         'chkAllowCardInsideBefore
         '
         Me.chkAllowCardInsideBefore.AutoSize = True
-        Me.chkAllowCardInsideBefore.Location = New System.Drawing.Point(10, 313)
+        Me.chkAllowCardInsideBefore.Location = New System.Drawing.Point(10, 326)
         Me.chkAllowCardInsideBefore.Name = "chkAllowCardInsideBefore"
         Me.chkAllowCardInsideBefore.Size = New System.Drawing.Size(132, 17)
         Me.chkAllowCardInsideBefore.TabIndex = 29
@@ -1053,7 +1053,7 @@ Partial Class FrmMain
         'chkAllowCardInsideAfter
         '
         Me.chkAllowCardInsideAfter.AutoSize = True
-        Me.chkAllowCardInsideAfter.Location = New System.Drawing.Point(170, 313)
+        Me.chkAllowCardInsideAfter.Location = New System.Drawing.Point(170, 326)
         Me.chkAllowCardInsideAfter.Name = "chkAllowCardInsideAfter"
         Me.chkAllowCardInsideAfter.Size = New System.Drawing.Size(126, 17)
         Me.chkAllowCardInsideAfter.TabIndex = 30
@@ -1068,7 +1068,7 @@ Partial Class FrmMain
         Me.grpInstallments.Controls.Add(Me.txtFirstPayment)
         Me.grpInstallments.Controls.Add(Me.Label13)
         Me.grpInstallments.Controls.Add(Me.txtNotFirstPayment)
-        Me.grpInstallments.Location = New System.Drawing.Point(10, 340)
+        Me.grpInstallments.Location = New System.Drawing.Point(10, 353)
         Me.grpInstallments.Name = "grpInstallments"
         Me.grpInstallments.Size = New System.Drawing.Size(380, 75)
         Me.grpInstallments.TabIndex = 31
@@ -1151,9 +1151,9 @@ Partial Class FrmMain
         Me.PanelTester1.Controls.Add(Me.textBoxOrdinalRecord)
         Me.PanelTester1.Controls.Add(Me.labelPanCardNumber)
         Me.PanelTester1.Controls.Add(Me.textBoxPanCardNumber)
-        Me.PanelTester1.Location = New System.Drawing.Point(6, 425)
+        Me.PanelTester1.Location = New System.Drawing.Point(6, 438)
         Me.PanelTester1.Name = "PanelTester1"
-        Me.PanelTester1.Size = New System.Drawing.Size(388, 296)
+        Me.PanelTester1.Size = New System.Drawing.Size(388, 283)
         Me.PanelTester1.TabIndex = 32
         '
         'labelCreditTerms
@@ -1381,9 +1381,9 @@ Partial Class FrmMain
         Me.PanelTester2.Controls.Add(Me.grpExtraData)
         Me.PanelTester2.Controls.Add(Me.grpFetchTranData)
         Me.PanelTester2.Controls.Add(Me.grpFile)
-        Me.PanelTester2.Location = New System.Drawing.Point(6, 425)
+        Me.PanelTester2.Location = New System.Drawing.Point(6, 438)
         Me.PanelTester2.Name = "PanelTester2"
-        Me.PanelTester2.Size = New System.Drawing.Size(388, 296)
+        Me.PanelTester2.Size = New System.Drawing.Size(388, 283)
         Me.PanelTester2.TabIndex = 33
         '
         'grpExtraData
@@ -3288,8 +3288,7 @@ Partial Class FrmMain
         '
         'FrmMain
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1284, 811)
         Me.Controls.Add(Me.MyTabControl)
         Me.Controls.Add(Me.MyStatusStrip)
@@ -3377,7 +3376,6 @@ Partial Class FrmMain
         Me.PanelWebBrowserResponseTests.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
-
     End Sub
 
 
