@@ -3,21 +3,39 @@
 ''' </summary>
 Public Class OptionsTests
     <Fact>
-    Public Sub OptionsAreSavedAndReadBack()
+    Public Sub OptionsAndMoreFieldsAreSavedAndReadBack()
+        Dim form = MainWindow.Form
         Dim options = Classes.Globals.RegistryManager.GeneralOptions
-        options.LoadAllOptionsFromRegistry()
-        Dim port = options.TCPPortNumber
         options.IsTcpEnabled = True
-        options.TCPPortNumber = 32124
-        options.SaveAllOptionsInRegistry()
+        form.txtShvaTime.Text = "1230"
+        GetType(FrmMain).GetMethod("btnSaveMoreFieldsInRegistry_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
         options.IsTcpEnabled = False
-        options.TCPPortNumber = 0
+        options.ShvaTime = ""
         options.LoadAllOptionsFromRegistry()
-        Dim readBack = options.IsTcpEnabled & "/" & options.TCPPortNumber
+        Dim readBack = options.IsTcpEnabled & "/" & options.ShvaTime
         options.IsTcpEnabled = False
-        options.TCPPortNumber = port
+        options.ShvaTime = ""
         options.SaveAllOptionsInRegistry()
-        Assert.Equal("True/32124", readBack)
+        Assert.Equal("True/1230", readBack)
+    End Sub
+
+    <Fact>
+    Public Sub SwipeListenerFromItsMenuItemShowsTextSentToItsPort()
+        Dim form = MainWindow.Form
+        Classes.Globals.RegistryManager.GeneralOptions.IdleSwipeListener = "127.0.0.1/32126"
+        form.SwipeListenerToolStripMenuItem.PerformClick()
+        Dim listener = Application.OpenForms.OfType(Of SwipeListener)().Last()
+        listener.btnStart.PerformClick()
+        Try
+            Send(32126, "first ")
+            WaitFor(Function() listener.txtReceivedData.Text.Length = 6)
+            Send(32126, "second")
+            WaitFor(Function() listener.txtReceivedData.Text.Length = 12)
+        Finally
+            listener.Close()
+        End Try
+        Assert.Equal("first second", listener.txtReceivedData.Text)
+        Assert.Throws(Of Net.Sockets.SocketException)(Sub() Send(32126, "closed"))
     End Sub
 
     <Fact>
