@@ -123,12 +123,47 @@ Namespace CaspitPayment
             StopServer()
         End Sub
 
+        ''' <summary>
+        ''' Hands the signature and the transaction details to the Cardo signature server: its new
+        ''' transaction id, or a status of 0 or less.
+        ''' </summary>
         Public Function GetSigServerTransactionId(transactionDetails As String, signatureVector As String) As Int32
-            Throw New NotImplementedException()
+            Return SignatureServer.CollectSignature(transactionDetails, signatureVector)
         End Function
 
+        ''' <summary>
+        ''' Draws the vector text into a JPEG at jpegPath: 0, or -1 when the text cannot be read or
+        ''' the file cannot be written. A point with pressure 1 ends its stroke.
+        ''' </summary>
         Public Function MakeJpegFileFromSignatureVectorBlockData(jpegPath As String, vectorText As String) As Integer
-            Throw New NotImplementedException()
+            Dim vector = ReadVector(vectorText)
+            If vector Is Nothing Then Return -1
+            Try
+                Using bmp As New System.Drawing.Bitmap(vector(0)(0), vector(0)(1)), g = System.Drawing.Graphics.FromImage(bmp), pen As New System.Drawing.Pen(System.Drawing.Color.Black, 3)
+                    g.Clear(System.Drawing.Color.White)
+                    For i = 1 To vector.Length - 2
+                        If vector(i)(2) <> 1 Then g.DrawLine(pen, vector(i)(0), vector(i)(1), vector(i + 1)(0), vector(i + 1)(1))
+                    Next
+                    bmp.Save(jpegPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
+                Return 0
+            Catch ex As Exception
+                Return -1
+            End Try
+        End Function
+
+        ''' <summary>
+        ''' The records of vector text "maxX,maxY,count;x,y,pressure,time;...", each as numbers, or
+        ''' Nothing when the size is not positive, a point lacks a field or a field is not a number.
+        ''' </summary>
+        Friend Shared Function ReadVector(vectorText As String) As Integer()()
+            Try
+                Dim records = vectorText.Trim().TrimEnd(";"c).Split(";"c).Select(Function(r) r.Split(","c).Select(Function(f) CInt(f)).ToArray()).ToArray()
+                If records(0).Length < 3 OrElse records(0)(0) <= 0 OrElse records(0)(1) <= 0 OrElse records.Skip(1).Any(Function(p) p.Length < 4) Then Return Nothing
+                Return records
+            Catch ex As Exception
+                Return Nothing
+            End Try
         End Function
     End Class
 End Namespace
