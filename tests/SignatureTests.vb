@@ -27,4 +27,44 @@ Public Class SignatureTests
         Assert.Null(f.picSignature2.Image)
         Assert.Equal("Total Points No: " & (total + 4), f.LabelFinalNumberOfPoints.Text)
     End Sub
+
+    ''' <summary>
+    ''' The Cardo window opened on its default signature file (a copy of Hand.Sig) with these details.
+    ''' </summary>
+    Private Shared Function CardoWindow(details As String) As FrmSigServerConnection
+        IO.File.Copy(Sig, UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.nn1Signature, "Signature.Sig"), True)
+        Dim frm As New FrmSigServerConnection
+        frm.Show()
+        frm.textBoxFromClipboard.Text = details
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub CardoApplyGetsTransactionIdsAndDisplayWritesTheJpeg()
+        Using frm = CardoWindow(String.Join(";", Enumerable.Range(1, 16)))
+            frm.buttonApply.PerformClick()
+            Dim first = frm.textBoxTransactionId.Text
+            frm.buttonApply.PerformClick()
+            Assert.True(CInt(first) > 0 And CInt(frm.textBoxTransactionId.Text) > 0 And first <> frm.textBoxTransactionId.Text)
+            Dim jpeg = IO.Path.ChangeExtension(frm.textBoxSignatureFile.Text, ".jpg")
+            IO.File.Delete(jpeg)
+            frm.btnDisplaySignatureFile2.PerformClick()
+            Assert.True(IO.File.Exists(jpeg))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CardoRefusesFifteenFieldsAndAnUnreadableVector()
+        Using frm = CardoWindow(String.Join(";", Enumerable.Range(1, 15)))
+            frm.buttonApply.PerformClick()
+            Assert.Equal("Status = -3. Invalid Cardo parameter.", frm.labelError.Text)
+            frm.textBoxFromClipboard.Text &= ";16"
+            frm.textBoxSignatureFile.Text = Sig & ".bad"
+            IO.File.WriteAllText(frm.textBoxSignatureFile.Text, "200,100,4;20,20")
+            frm.buttonApply.PerformClick()
+            Assert.Equal("Status = -1. Generic error.", frm.labelError.Text)
+            frm.btnDisplaySignatureFile2.PerformClick()
+            Assert.Equal("Error Code: -1", frm.labelError.Text)
+        End Using
+    End Sub
 End Class
