@@ -53,7 +53,7 @@ Namespace UtilsLib
 
         Private Shared ReadOnly Folders As ConfigIniType() = {ConfigIniType.CONFIG_INI_TYPE_DIR_CONFIG, ConfigIniType.CONFIG_INI_TYPE_DIR_DATA,
             ConfigIniType.TesterData, ConfigIniType.QaPath, ConfigIniType.nn1Signature, ConfigIniType.CaspitSignatureOutputFolder,
-            ConfigIniType.Pos, ConfigIniType.Receipt_txt, ConfigIniType.Logo_gif}
+            ConfigIniType.Pos, ConfigIniType.Receipt_txt, ConfigIniType.Logo_gif, ConfigIniType.RenameXMLFile}
 
         Private Shared Function KeyName(type As ConfigIniType) As String
             Select Case type

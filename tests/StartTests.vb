@@ -1,9 +1,14 @@
 ''' <summary>
-''' The start job: the path of Sub Main with the shipped ini, up to the open main window.
+''' The start job: the path of Sub Main with the shipped ini, up to the open main window whose
+''' Load ran to its end.
 ''' </summary>
 Public Class StartTests
     <Fact>
     Public Sub StartOpensTheMainWindow()
-        Assert.True(MainWindow.Form.Visible)
+        Dim form As FrmMain = MainWindow.Form
+        Assert.True(form.Visible)
+        Assert.StartsWith("SmartRetailTester 1.", form.Text)
+        Assert.Equal(Classes.CEnums.Functions.Performing_Signature, form.cboFunctions.SelectedItem)
+        Assert.NotEqual(0, form.lstCurrencyCodes.Items.Count)
     End Sub
 End Class
