@@ -47,7 +47,12 @@ Namespace UtilsLib
             nn1Signature
         End Enum
 
-        Public Shared ReadOnly IniFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SmartRetailTester.ini")
+        ''' <summary>
+        ''' The program's folder: the ini file and the relative folders of its settings are there.
+        ''' </summary>
+        Private Shared ReadOnly ProgramFolder As String = Path.GetDirectoryName(GetType(UtilsL).Assembly.Location)
+
+        Public Shared ReadOnly IniFile As String = Path.Combine(ProgramFolder, "SmartRetailTester.ini")
 
         Private Const Section As String = "Settings"
 
@@ -76,7 +81,7 @@ Namespace UtilsLib
         Public Shared Function ConfigIniValue(type As ConfigIniType, value As String) As String
             Dim key As String = KeyName(type)
             If Array.IndexOf(Folders, type) >= 0 Then
-                Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ReadIni(key))
+                Dim folder As String = Path.Combine(ProgramFolder, ReadIni(key))
                 Directory.CreateDirectory(folder)
                 Return Path.Combine(folder, If(value, ""))
             End If
