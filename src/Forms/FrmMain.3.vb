@@ -233,6 +233,30 @@ Partial Public Class FrmMain
 
     End Sub
 
+    ''' <summary>
+    ''' The payment service is a Windows service. Where it cannot be reached, the attempt fails
+    ''' and the error label says why.
+    ''' </summary>
+    Private Sub StartToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StartToolStripMenuItem.Click
+        Dim serviceName = Globals.RegistryManager.GeneralOptions.CaspitPaymentServiceName
+        Try
+            Call New ServiceProcess.ServiceController(serviceName).Start()
+            ShowErrorHandler("Service " & serviceName & " started")
+        Catch ex As Exception
+            ShowErrorHandler("Cannot start service " & serviceName & ": " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub StopToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StopToolStripMenuItem.Click
+        Dim serviceName = Globals.RegistryManager.GeneralOptions.CaspitPaymentServiceName
+        Try
+            Call New ServiceProcess.ServiceController(serviceName).Stop()
+            ShowErrorHandler("Service " & serviceName & " stopped")
+        Catch ex As Exception
+            ShowErrorHandler("Cannot stop service " & serviceName & ": " & ex.Message)
+        End Try
+    End Sub
+
     Private Sub SetButtonGo1(isEnabled As Boolean)
 
         If isEnabled Then
@@ -342,6 +366,11 @@ Partial Public Class FrmMain
 
         End While
 
+    End Sub
+
+    Private Sub btnAbort_Click(sender As Object, e As EventArgs) Handles btnAbort.Click
+        ' No pass is left, so the cycle in btnGo_Click ends once the current pass is done.
+        LoopCounter = 0
     End Sub
 
     Protected Sub ShowProgress(ByVal totalMessages As Integer, ByVal messagesSoFar As Integer, ByVal done As Boolean)

@@ -424,6 +424,11 @@ Partial Public Class FrmMain
 
     Private Sub PopulateSubCommand()
         cboSubCommand.DataSource = System.Enum.GetValues(GetType(Classes.CEnums.SubCommand))
+        cboSubCommand_2.DataSource = System.Enum.GetValues(GetType(Classes.CEnums.SubCommand))
+    End Sub
+
+    Private Sub cboSubCommand_2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboSubCommand_2.SelectedIndexChanged
+        cboSubCommand.SelectedIndex = cboSubCommand_2.SelectedIndex
     End Sub
 
     Private Sub btnSelectFileImage_Click(sender As Object, e As EventArgs) _
@@ -587,6 +592,12 @@ Partial Public Class FrmMain
 
     End Sub
 
+    Private Sub LastTransactionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LastTransactionToolStripMenuItem.Click
+        ' The last transaction kept is shown in the XML viewer.
+        btnXmlViewer_Click(sender, e)
+        DisplayXmlOnXmlViewer(Classes.Globals.LastTransString)
+    End Sub
+
 
     Private Sub btnDeleteTranFile_Click(sender As Object, e As EventArgs) _
             Handles btnDeleteFetchedFile.Click
@@ -717,6 +728,13 @@ Partial Public Class FrmMain
         ButtonClearLog.Enabled = False
         ButtonSaveLogToFile.Enabled = False
 
+    End Sub
+
+    Private Sub lstLog_KeyDown(sender As Object, e As KeyEventArgs) Handles lstLog.KeyDown
+        ' Ctrl+C copies the selected lines, one a line.
+        If e.Control AndAlso e.KeyCode = Keys.C AndAlso lstLog.SelectedItems.Count > 0 Then
+            Clipboard.SetText(String.Join(vbCrLf, lstLog.SelectedItems.Cast(Of String)))
+        End If
     End Sub
 
     Public Sub UpdateProgressBar(iPercent As Integer)

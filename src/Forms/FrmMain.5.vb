@@ -21,6 +21,12 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    Private Sub txtSimpleAmount_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtSimpleAmount.TextChanged
+        If Me.txtAmount.Text <> Me.txtSimpleAmount.Text Then
+            Me.txtAmount.Text = Me.txtSimpleAmount.Text
+        End If
+    End Sub
+
     Private Sub lstSimpleTranType_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lstSimpleTranType.SelectedIndexChanged
         ' Simple index 1 maps to full-list index 6; every other index maps one to one, so 0 gives
         ' 0 and 2 gives 2.
@@ -71,6 +77,43 @@ Partial Public Class FrmMain
         End If
         ' Unlike the Simple copy above, this copy has no guard.
         Me.txtQAResponse.Text = Me.txtResponse.Text
+    End Sub
+
+    Private Sub ButtonRunXml_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonRunXml.Click
+        ' The request is sent as it stands in the box, the way a QA test is, and the reply shown.
+        _functionInput.ApiFunctionCode = CType(CInt(Me.cboFunctions.SelectedItem), CEnums.Functions)
+        Globals.FunctionInput = _functionInput
+        InitCommand(_functionInput)
+        PrepareApiFunctionsExecuteApiFunction(Me.txtRequestXML.Text)
+        SetButtonGo1(True)
+    End Sub
+
+    Private Sub btnBuildXmlOnly_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuildXmlOnly.Click
+        _functionInput.ApiFunctionCode = CType(CInt(Me.cboFunctions.SelectedItem), CEnums.Functions)
+        Dim errorCode = CollectFunctionInput(_functionInput)
+        If errorCode <> 0 Then
+            Globals.ErrorHandler.HandleError(errorCode)
+            Exit Sub
+        End If
+        ' The command shows the request it builds and returns before sending it.
+        _functionInput.IsBuildXmlOnly = True
+        Globals.FunctionInput = _functionInput
+        InitCommand(_functionInput)
+        PrepareApiFunctionsExecuteApiFunction(String.Empty)
+        SetButtonGo1(True)
+    End Sub
+
+    Private Sub buttonClearResponseXml_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buttonClearResponseXml.Click
+        Me.txtResponse.Text = String.Empty
+    End Sub
+
+    ''' <summary>
+    ''' Prints Receipt.txt on the printer named in the options. With no printer installed, or no
+    ''' receipt file, the print fails with 20006.
+    ''' </summary>
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
+        Dim result = New Commands.PerformingSignature().PrintReceipt()
+        If result <> 0 Then Globals.ErrorHandler.HandleError(result)
     End Sub
 
     Private Sub TabSimple_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles TabSimple.DragEnter
@@ -575,9 +618,41 @@ Partial Public Class FrmMain
 
     End Sub
 
+    ''' <summary>
+    ''' A number above what its box takes is cut down to it: the terminal number to 1, the file
+    ''' number to 14, the current record to 6, payments to 4096 and their number to 100, as
+    ''' CFunctionInput notes, and any other box to the largest Integer, which ConvertToInt32 would
+    ''' otherwise read as 1.
+    ''' </summary>
+    Private Sub txtNumber_Leave(sender As Object, e As EventArgs) Handles txtAmount.Leave, txtStarsAmount.Leave, txtSimpleAmount.Leave, txtTermNo.Leave, txtFileNumber.Leave, txtCurrentRecord.Leave, txtFirstPayment.Leave, txtNotFirstPayment.Leave, txtNoPayments.Leave, txtFirstTouchTimeout.Leave, TextBoxTotalTimeout.Leave, TextBoxRaiseTimeout.Leave
+        Dim box As TextBox = sender
+        Dim max As Double = Integer.MaxValue
+        If box Is Me.txtTermNo Then max = 1
+        If box Is Me.txtFileNumber Then max = 14
+        If box Is Me.txtCurrentRecord Then max = 6
+        If box Is Me.txtFirstPayment OrElse box Is Me.txtNotFirstPayment Then max = 4096
+        If box Is Me.txtNoPayments Then max = 100
+        If Val(box.Text) > max Then box.Text = max
+    End Sub
+
     Private Sub txtEditDigit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCardNumber.KeyPress, txtAsmachta.KeyPress, txtBatchNumber.KeyPress, txtTermNo.KeyPress, txtNotFirstPayment.KeyPress, txtFirstPayment.KeyPress, txtNoPayments.KeyPress, txtStarsAmount.KeyPress, txtAmount.KeyPress, txtTCPPortNumber.KeyPress, textBoxOrdinalRecord.KeyPress, cmbIndexPayment.KeyPress, txtCurrentRecord.KeyPress, txtFileNumber.KeyPress, textBox_CashbackAmount_Surcharge.KeyPress, txtRecordsPerRequest.KeyPress, txtSimpleAmount.KeyPress, txtAuthorizationNumber.KeyPress, TextBoxMaximumLoopCounter.KeyPress, txtFirstTouchTimeout.KeyPress, TextBoxRaiseTimeout.KeyPress, TextBoxTotalTimeout.KeyPress, TextBoxBlockSize.KeyPress, TextBoxIpayNumber.KeyPress, TextBoxIpayAmount.KeyPress
         ' Backspace is always allowed; otherwise only digits and control characters get through.
         If CStr(e.KeyChar) <> ControlChars.Back Then e.Handled = Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar))
+    End Sub
+
+    ''' <summary>
+    ''' Addresses take digits, at most three dots, "/" and control keys.
+    ''' </summary>
+    Private Sub txtAddressForPing_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAddressForPing.KeyPress, txtAddressForPing_2.KeyPress, txtTranStepsAddress.KeyPress, txtTranStepsAddress_2.KeyPress
+        Dim strValue As TextBox = TryCast(sender, TextBox)
+
+        If e.KeyChar = CChar(".") AndAlso (strValue.Text.Split(".".ToCharArray()).Length - 1) > 2 Then
+            e.Handled = True
+        End If
+
+        If Not (Char.IsControl(e.KeyChar) OrElse Char.IsDigit(e.KeyChar) OrElse (e.KeyChar = CChar(".")) OrElse (e.KeyChar = "/")) Then
+            e.Handled = True
+        End If
     End Sub
 
 

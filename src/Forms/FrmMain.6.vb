@@ -518,6 +518,15 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    Private Sub CheckBoxSetPinPadConfiguration1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxSetPinPadConfiguration1.CheckedChanged
+        chkEnableTranSteps.Enabled = CheckBoxSetPinPadConfiguration1.Checked
+        chkMustTranSteps.Enabled = CheckBoxSetPinPadConfiguration1.Checked
+        txtTranStepsAddress.Enabled = CheckBoxSetPinPadConfiguration1.Checked
+        If Not CheckBoxSetPinPadConfiguration1.Checked Then
+            chkEnableTranSteps.Checked = False
+        End If
+    End Sub
+
     Private Sub CheckBoxGetPinPadConfigurationWithoutTerminalId_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxGetPinPadConfigurationWithoutTerminalId2.CheckedChanged
         ' Getting without a terminal id and setting the configuration exclude each other.
         ' Unchecking Set here also runs its own handler, which disables the related
@@ -564,6 +573,25 @@ Partial Public Class FrmMain
         If txtTranStepsAddress.Text = "" Then
             chkEnableTranSteps.Checked = False
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The address can be typed only while tran steps are on; txtTranStepsAddress_Leave turns them
+    ''' off again when the address is left empty.
+    ''' </summary>
+    Private Sub chkEnableTranSteps_CheckedChanged(sender As Object, e As EventArgs) Handles chkEnableTranSteps.CheckedChanged
+        txtTranStepsAddress.Enabled = chkEnableTranSteps.Checked
+    End Sub
+
+    Private Sub chkEnableTranSteps_2_CheckedChanged(sender As Object, e As EventArgs) Handles chkEnableTranSteps_2.CheckedChanged
+        txtTranStepsAddress_2.Enabled = chkEnableTranSteps_2.Checked
+    End Sub
+
+    ''' <summary>
+    ''' CollectFunctionInput reads the idle-swipe address only while idle swipe is on.
+    ''' </summary>
+    Private Sub chkIdleSwipe_CheckedChanged(sender As Object, e As EventArgs) Handles chkIdleSwipe.CheckedChanged
+        txtIdleSwipeAddress.Enabled = chkIdleSwipe.Checked
     End Sub
 
     Private Sub ButtonCardo_Click(sender As Object, e As EventArgs) Handles ButtonCardo.Click

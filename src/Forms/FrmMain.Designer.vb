@@ -204,6 +204,7 @@ Partial Class FrmMain
         Me.ComboBoxAlign4 = New System.Windows.Forms.ComboBox()
         Me.ButtonGo1 = New System.Windows.Forms.Button()
         Me.btnAbort = New System.Windows.Forms.Button()
+        Me.btnPrint = New System.Windows.Forms.Button()
         Me.btnBuildXmlOnly = New System.Windows.Forms.Button()
         Me.ButtonCardo = New System.Windows.Forms.Button()
         Me.CheckBoxEndlessCycle = New System.Windows.Forms.CheckBox()
@@ -299,6 +300,11 @@ Partial Class FrmMain
         Me.cboSubCommand = New System.Windows.Forms.ComboBox()
         Me.labelAddressForPing = New System.Windows.Forms.Label()
         Me.txtAddressForPing = New System.Windows.Forms.TextBox()
+        Me.gpbGenericCommand_2 = New System.Windows.Forms.GroupBox()
+        Me.labelSubCommand_2 = New System.Windows.Forms.Label()
+        Me.cboSubCommand_2 = New System.Windows.Forms.ComboBox()
+        Me.labelAddressForPing_2 = New System.Windows.Forms.Label()
+        Me.txtAddressForPing_2 = New System.Windows.Forms.TextBox()
         Me.ButtonClearLog = New System.Windows.Forms.Button()
         Me.ButtonSaveLogToFile = New System.Windows.Forms.Button()
         Me.lstLog = New System.Windows.Forms.ListBox()
@@ -581,6 +587,7 @@ Partial Class FrmMain
         Me.TabTester.Controls.Add(Me.panelSignatureCapture)
         Me.TabTester.Controls.Add(Me.ButtonGo1)
         Me.TabTester.Controls.Add(Me.btnAbort)
+        Me.TabTester.Controls.Add(Me.btnPrint)
         Me.TabTester.Controls.Add(Me.btnBuildXmlOnly)
         Me.TabTester.Controls.Add(Me.ButtonCardo)
         Me.TabTester.Controls.Add(Me.CheckBoxEndlessCycle)
@@ -649,6 +656,7 @@ Partial Class FrmMain
         Me.TabMoreFields.Controls.Add(Me.gpbPPConfiguration)
         Me.TabMoreFields.Controls.Add(Me.GroupBoxPinPadConfiguration)
         Me.TabMoreFields.Controls.Add(Me.gpbGenericCommand)
+        Me.TabMoreFields.Controls.Add(Me.gpbGenericCommand_2)
         Me.TabMoreFields.Location = New System.Drawing.Point(4, 22)
         Me.TabMoreFields.Name = "TabMoreFields"
         Me.TabMoreFields.Padding = New System.Windows.Forms.Padding(3)
@@ -1986,6 +1994,15 @@ Partial Class FrmMain
         Me.btnAbort.UseVisualStyleBackColor = True
         Me.btnAbort.Visible = False
         '
+        'btnPrint
+        '
+        Me.btnPrint.Location = New System.Drawing.Point(1180, 57)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(90, 23)
+        Me.btnPrint.TabIndex = 3
+        Me.btnPrint.Text = "Print"
+        Me.btnPrint.UseVisualStyleBackColor = True
+        '
         'btnBuildXmlOnly
         '
         Me.btnBuildXmlOnly.Location = New System.Drawing.Point(1040, 8)
@@ -2656,6 +2673,7 @@ Partial Class FrmMain
         '
         'txtIdleSwipeAddress
         '
+        Me.txtIdleSwipeAddress.Enabled = False
         Me.txtIdleSwipeAddress.Location = New System.Drawing.Point(150, 73)
         Me.txtIdleSwipeAddress.Name = "txtIdleSwipeAddress"
         Me.txtIdleSwipeAddress.Size = New System.Drawing.Size(250, 20)
@@ -2743,6 +2761,7 @@ Partial Class FrmMain
         '
         'txtTranStepsAddress
         '
+        Me.txtTranStepsAddress.Enabled = False
         Me.txtTranStepsAddress.Location = New System.Drawing.Point(150, 278)
         Me.txtTranStepsAddress.Name = "txtTranStepsAddress"
         Me.txtTranStepsAddress.Size = New System.Drawing.Size(250, 20)
@@ -2903,6 +2922,53 @@ Partial Class FrmMain
         Me.txtAddressForPing.Size = New System.Drawing.Size(270, 20)
         Me.txtAddressForPing.TabIndex = 3
         '
+        'gpbGenericCommand_2
+        '
+        Me.gpbGenericCommand_2.Controls.Add(Me.labelSubCommand_2)
+        Me.gpbGenericCommand_2.Controls.Add(Me.cboSubCommand_2)
+        Me.gpbGenericCommand_2.Controls.Add(Me.labelAddressForPing_2)
+        Me.gpbGenericCommand_2.Controls.Add(Me.txtAddressForPing_2)
+        Me.gpbGenericCommand_2.Location = New System.Drawing.Point(870, 255)
+        Me.gpbGenericCommand_2.Name = "gpbGenericCommand_2"
+        Me.gpbGenericCommand_2.Size = New System.Drawing.Size(400, 85)
+        Me.gpbGenericCommand_2.TabIndex = 5
+        Me.gpbGenericCommand_2.TabStop = False
+        Me.gpbGenericCommand_2.Text = "Generic Command 2"
+        '
+        'labelSubCommand_2
+        '
+        Me.labelSubCommand_2.AutoSize = True
+        Me.labelSubCommand_2.Location = New System.Drawing.Point(10, 25)
+        Me.labelSubCommand_2.Name = "labelSubCommand_2"
+        Me.labelSubCommand_2.Size = New System.Drawing.Size(76, 13)
+        Me.labelSubCommand_2.TabIndex = 0
+        Me.labelSubCommand_2.Text = "Sub Command:"
+        '
+        'cboSubCommand_2
+        '
+        Me.cboSubCommand_2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSubCommand_2.FormattingEnabled = True
+        Me.cboSubCommand_2.Location = New System.Drawing.Point(120, 22)
+        Me.cboSubCommand_2.Name = "cboSubCommand_2"
+        Me.cboSubCommand_2.Size = New System.Drawing.Size(270, 21)
+        Me.cboSubCommand_2.TabIndex = 1
+        '
+        'labelAddressForPing_2
+        '
+        Me.labelAddressForPing_2.AutoSize = True
+        Me.labelAddressForPing_2.Location = New System.Drawing.Point(10, 55)
+        Me.labelAddressForPing_2.Name = "labelAddressForPing_2"
+        Me.labelAddressForPing_2.Size = New System.Drawing.Size(106, 13)
+        Me.labelAddressForPing_2.TabIndex = 2
+        Me.labelAddressForPing_2.Text = "Address for ping:"
+        '
+        'txtAddressForPing_2
+        '
+        Me.txtAddressForPing_2.Location = New System.Drawing.Point(120, 52)
+        Me.txtAddressForPing_2.Name = "txtAddressForPing_2"
+        Me.txtAddressForPing_2.Size = New System.Drawing.Size(270, 20)
+        Me.txtAddressForPing_2.TabIndex = 3
+        '
         'ButtonClearLog
         '
         Me.ButtonClearLog.Enabled = False
@@ -2930,6 +2996,7 @@ Partial Class FrmMain
         Me.lstLog.HorizontalScrollbar = True
         Me.lstLog.Location = New System.Drawing.Point(10, 40)
         Me.lstLog.Name = "lstLog"
+        Me.lstLog.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
         Me.lstLog.Size = New System.Drawing.Size(1256, 690)
         Me.lstLog.TabIndex = 2
         '
