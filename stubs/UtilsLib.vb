@@ -47,13 +47,18 @@ Namespace UtilsLib
             nn1Signature
         End Enum
 
-        Public Shared ReadOnly IniFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SmartRetailTester.ini")
+        ''' <summary>
+        ''' The program's folder: the ini file and the relative folders of its settings are there.
+        ''' </summary>
+        Private Shared ReadOnly ProgramFolder As String = Path.GetDirectoryName(GetType(UtilsL).Assembly.Location)
+
+        Public Shared ReadOnly IniFile As String = Path.Combine(ProgramFolder, "SmartRetailTester.ini")
 
         Private Const Section As String = "Settings"
 
         Private Shared ReadOnly Folders As ConfigIniType() = {ConfigIniType.CONFIG_INI_TYPE_DIR_CONFIG, ConfigIniType.CONFIG_INI_TYPE_DIR_DATA,
             ConfigIniType.TesterData, ConfigIniType.QaPath, ConfigIniType.nn1Signature, ConfigIniType.CaspitSignatureOutputFolder,
-            ConfigIniType.Pos, ConfigIniType.Receipt_txt, ConfigIniType.Logo_gif}
+            ConfigIniType.Pos, ConfigIniType.Receipt_txt, ConfigIniType.Logo_gif, ConfigIniType.RenameXMLFile}
 
         Private Shared Function KeyName(type As ConfigIniType) As String
             Select Case type
@@ -76,7 +81,7 @@ Namespace UtilsLib
         Public Shared Function ConfigIniValue(type As ConfigIniType, value As String) As String
             Dim key As String = KeyName(type)
             If Array.IndexOf(Folders, type) >= 0 Then
-                Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ReadIni(key))
+                Dim folder As String = Path.Combine(ProgramFolder, ReadIni(key))
                 Directory.CreateDirectory(folder)
                 Return Path.Combine(folder, If(value, ""))
             End If
