@@ -7,6 +7,8 @@ Public Class CommandTests
         MainWindow.Form.MyTabControl.SelectedIndex = 0
         MainWindow.Form.cboFunctions.SelectedItem = f
         MainWindow.Form.ButtonGo1.PerformClick()
+        ' The window is shared: the function chosen at start is put back.
+        MainWindow.Form.cboFunctions.SelectedItem = CEnums.Functions.Performing_Signature
         Return MainWindow.Form.txtRequestXML.Text & MainWindow.Form.txtResponse.Text
     End Function
 
@@ -15,7 +17,7 @@ Public Class CommandTests
         PinPadStandIn.EnsureRunning()
         MainWindow.Form.TextBoxBlockSize.Text = "100"
         Assert.Matches("(?s)<Command>201</Command>.*<Response>.*<ResultCode>0<", Go(CEnums.Functions.Performing_Signature))
-        Dim block = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Signature.Sig")).Substring(0, 100)
+        Dim block = IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(CommandTests).Assembly.Location), "Signature.Sig")).Substring(0, 100)
         Assert.Matches("(?s)<BlockSize>100</BlockSize>.*<ResultCode>0<.*<BlockData>" & block & "</BlockData>\s*<MoreBlocks>1<", Go(CEnums.Functions.Get_Signature_Blocks))
         Assert.Matches("(?s)<Command>204</Command>.*<ResultCode>0<.*<BlockData>", Go(CEnums.Functions.Signature_To_One_Block))
         Assert.Matches("(?s)<Command>205</Command>.*<DisplayLine01>.*<ResultCode>0<", Go(CEnums.Functions.Performing_Signature_With_Files))

@@ -7,7 +7,7 @@ Public Module PinPadStandIn
 
     Public Sub EnsureRunning()
         If _process IsNot Nothing AndAlso Not _process.HasExited Then Return
-        Dim folder = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "PinPad", "bin", "Debug", "net48")
+        Dim folder = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PinPadStandIn).Assembly.Location), "..", "..", "..", "..", "stubs", "PinPad", "bin", "Debug", "net48")
         Dim port = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_PORT, "")
         Dim info As New ProcessStartInfo("mono", $"""{IO.Path.Combine(folder, "PinPad.exe")}"" {port} ""{IO.Path.Combine(folder, "Signature.Sig")}""")
         info.UseShellExecute = False
