@@ -583,6 +583,8 @@ Partial Class FrmMain
         '
         'TabTester
         '
+        Me.TabTester.Controls.Add(Me.PaneltWebBrowser1)
+        Me.TabTester.Controls.Add(Me.PaneltWebBrowser2)
         Me.TabTester.Controls.Add(Me.grpRequestBuilder)
         Me.TabTester.Controls.Add(Me.panelSignatureCapture)
         Me.TabTester.Controls.Add(Me.ButtonGo1)
@@ -595,11 +597,9 @@ Partial Class FrmMain
         Me.TabTester.Controls.Add(Me.Label18)
         Me.TabTester.Controls.Add(Me.CheckBoxRequestAsciiMode)
         Me.TabTester.Controls.Add(Me.ButtonRunXml)
-        Me.TabTester.Controls.Add(Me.PaneltWebBrowser1)
         Me.TabTester.Controls.Add(Me.txtRequestXML)
         Me.TabTester.Controls.Add(Me.Label28)
         Me.TabTester.Controls.Add(Me.buttonClearResponseXml)
-        Me.TabTester.Controls.Add(Me.PaneltWebBrowser2)
         Me.TabTester.Controls.Add(Me.txtResponse)
         Me.TabTester.Controls.Add(Me.lblErrorHandler)
         Me.TabTester.Controls.Add(Me.labelSaveRequestToTests)
@@ -2073,9 +2073,9 @@ Partial Class FrmMain
         'PaneltWebBrowser1
         '
         Me.PaneltWebBrowser1.Controls.Add(Me.WebBrowser1)
-        Me.PaneltWebBrowser1.Location = New System.Drawing.Point(818, 112)
+        Me.PaneltWebBrowser1.Location = New System.Drawing.Point(416, 575)
         Me.PaneltWebBrowser1.Name = "PaneltWebBrowser1"
-        Me.PaneltWebBrowser1.Size = New System.Drawing.Size(452, 230)
+        Me.PaneltWebBrowser1.Size = New System.Drawing.Size(196, 150)
         Me.PaneltWebBrowser1.TabIndex = 11
         Me.PaneltWebBrowser1.Visible = False
         '
@@ -2085,7 +2085,7 @@ Partial Class FrmMain
         Me.WebBrowser1.Location = New System.Drawing.Point(0, 0)
         Me.WebBrowser1.MinimumSize = New System.Drawing.Size(20, 20)
         Me.WebBrowser1.Name = "WebBrowser1"
-        Me.WebBrowser1.Size = New System.Drawing.Size(452, 230)
+        Me.WebBrowser1.Size = New System.Drawing.Size(196, 150)
         Me.WebBrowser1.TabIndex = 0
         '
         'txtRequestXML
@@ -2120,9 +2120,9 @@ Partial Class FrmMain
         'PaneltWebBrowser2
         '
         Me.PaneltWebBrowser2.Controls.Add(Me.WebBrowser2)
-        Me.PaneltWebBrowser2.Location = New System.Drawing.Point(818, 370)
+        Me.PaneltWebBrowser2.Location = New System.Drawing.Point(614, 575)
         Me.PaneltWebBrowser2.Name = "PaneltWebBrowser2"
-        Me.PaneltWebBrowser2.Size = New System.Drawing.Size(452, 230)
+        Me.PaneltWebBrowser2.Size = New System.Drawing.Size(196, 150)
         Me.PaneltWebBrowser2.TabIndex = 15
         Me.PaneltWebBrowser2.Visible = False
         '
@@ -2132,7 +2132,7 @@ Partial Class FrmMain
         Me.WebBrowser2.Location = New System.Drawing.Point(0, 0)
         Me.WebBrowser2.MinimumSize = New System.Drawing.Size(20, 20)
         Me.WebBrowser2.Name = "WebBrowser2"
-        Me.WebBrowser2.Size = New System.Drawing.Size(452, 230)
+        Me.WebBrowser2.Size = New System.Drawing.Size(196, 150)
         Me.WebBrowser2.TabIndex = 0
         '
         'txtResponse
