@@ -81,8 +81,7 @@ Public Class cQaFile
     End Function
 
     ''' <summary>
-    ''' Returns 0 also when no ID matches. The change is written to the path from ConfigIniValue
-    ''' for QaPath, which is read separately from FullFilePath.
+    ''' Returns 0 also when no ID matches. The change is written back to FullFilePath.
     ''' </summary>
     Public Function DeleteRequestXml(ByVal id As String) As Integer
 
@@ -95,7 +94,7 @@ Public Class cQaFile
                     ' is deleted and the loop does not go on over the changed tree.
                     xeltTAT.Remove()
 
-                    xmlData.Save(ConfigIniValue(ConfigIniType.QaPath, "Qa.XML"))
+                    xmlData.Save(FullFilePath)
                     Exit For
                 End If
             Next
@@ -126,7 +125,7 @@ Public Class cQaFile
             For Each xeltTAT As XElement In xmlData.Descendants("Test")
                 If (id = xeltTAT.Element("ID").Value) Then
                     xeltTAT.Element("Description").SetValue(description)
-                    xmlData.Save(ConfigIniValue(ConfigIniType.QaPath, "Qa.XML"))
+                    xmlData.Save(FullFilePath)
                     Exit For
                 End If
             Next

@@ -63,7 +63,11 @@ Public Class cQaRecord
         'Then adds the record fields as sub items to the record item
 
         'Index, Description
-        lvQa.Rows.Add(Index, Description)
+        ' The row gets its values before it joins the grid: Mono selects a row as it is added,
+        ' and the selection handler reads the row's ID.
+        Dim row As New DataGridViewRow()
+        row.CreateCells(lvQa, Index, Description)
+        lvQa.Rows.Add(row)
 
         ' Row 0 is reselected after every add, so the first row is the one selected once loading
         ' ends.

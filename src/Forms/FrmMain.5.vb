@@ -258,6 +258,9 @@ Partial Public Class FrmMain
         qaFile.ParseQaFile()
 
         If Me.lsvTest.Rows.Count > 0 Then
+            ' Mono does not hold MultiSelect off when a row is selected in code, so row 0, selected
+            ' as the rows were added, is cleared first.
+            Me.lsvTest.ClearSelection()
             Me.lsvTest.Rows(Me.lsvTest.Rows.Count - 1).Selected = True
         End If
 
@@ -291,7 +294,11 @@ Partial Public Class FrmMain
 
 
     Private Sub GoQa()
-
+        _functionInput.ApiFunctionCode = UtilsLib.UtilsL.NumberString(UtilsLib.UtilsL.GetStringBetweenTwoStrings(Me.txtQARequest.Text, "<Command>", "</"))
+        Globals.FunctionInput = _functionInput
+        InitCommand(_functionInput)
+        PrepareApiFunctionsExecuteApiFunction(Me.txtQARequest.Text)
+        SetButtonGo1(True)
     End Sub
 
     Private Sub ContextMenuStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles ContextMenuStrip1.ItemClicked
