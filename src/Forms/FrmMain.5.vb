@@ -461,7 +461,7 @@ Partial Public Class FrmMain
                     _clicks = 0
                     Me.lsvTest.EndEdit(DataGridViewDataErrorContexts.Commit)
                     Dim curCell As DataGridViewCell
-                    curCell = Me.lsvTest.Rows(Me.lsvTest.CurrentRow.Index).Cells(Me.lsvTest.CurrentCell.ColumnIndex)
+                    curCell = Me.lsvTest.Rows(Me.lsvTest.CurrentRow.Index).Cells(1)
                     Me.lsvTest.CurrentCell = curCell
                     ' Judging by the check below, a status of 0 means the rename succeeded.
                     Globals.Opener.StatusRename = _pQaFile.RenameRequestXMLDecsription(Me.lsvTest.Rows(Me.lsvTest.CurrentRow.Index).Cells(0).Value.ToString, curCell.Value.ToString)
