@@ -21,6 +21,22 @@ Public Class Util
         End If
     End Sub
 
+    ''' <summary>
+    ''' Address boxes take digits, at most three dots, "/" and control keys.
+    ''' </summary>
+    Public Shared Sub AddressKeyPress(sender As Object, e As KeyPressEventArgs)
+        Dim strValue As TextBox = TryCast(sender, TextBox)
+
+        If e.KeyChar = CChar(".") AndAlso (strValue.Text.Split(".".ToCharArray()).Length - 1) > 2 Then
+
+            e.Handled = True
+        End If
+
+        If Not (Char.IsControl(e.KeyChar) OrElse Char.IsDigit(e.KeyChar) OrElse (e.KeyChar = CChar(".")) OrElse (e.KeyChar = "/")) Then
+            e.Handled = True
+        End If
+    End Sub
+
     Public Shared Sub ButtonMouseLeave(sender As Object)
         ' Reverses exactly one enter step of k = 1.
         Util.ButtonMouseEnter(sender, -1)

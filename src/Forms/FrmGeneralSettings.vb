@@ -211,17 +211,7 @@ Public Class FrmGeneralSettings
 
 
     Private Sub txtAddressForPing_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWindowsServiceIP.KeyPress, txtIdleSwipeListener.KeyPress
-        Dim strValue As TextBox = TryCast(sender, TextBox)
-
-        If e.KeyChar = CChar(".") AndAlso (strValue.Text.Split(".".ToCharArray()).Length - 1) > 2 Then
-
-            e.Handled = True
-        End If
-
-        If Not (Char.IsControl(e.KeyChar) OrElse Char.IsDigit(e.KeyChar) OrElse (e.KeyChar = CChar(".")) OrElse (e.KeyChar = "/")) Then
-            e.Handled = True
-        End If
-
+        Util.AddressKeyPress(sender, e)
     End Sub
 
 End Class

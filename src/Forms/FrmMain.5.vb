@@ -647,19 +647,8 @@ Partial Public Class FrmMain
         If CStr(e.KeyChar) <> ControlChars.Back Then e.Handled = Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar))
     End Sub
 
-    ''' <summary>
-    ''' Addresses take digits, at most three dots, "/" and control keys.
-    ''' </summary>
     Private Sub txtAddressForPing_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAddressForPing.KeyPress, txtAddressForPing_2.KeyPress, txtTranStepsAddress.KeyPress, txtTranStepsAddress_2.KeyPress
-        Dim strValue As TextBox = TryCast(sender, TextBox)
-
-        If e.KeyChar = CChar(".") AndAlso (strValue.Text.Split(".".ToCharArray()).Length - 1) > 2 Then
-            e.Handled = True
-        End If
-
-        If Not (Char.IsControl(e.KeyChar) OrElse Char.IsDigit(e.KeyChar) OrElse (e.KeyChar = CChar(".")) OrElse (e.KeyChar = "/")) Then
-            e.Handled = True
-        End If
+        Util.AddressKeyPress(sender, e)
     End Sub
 
 
