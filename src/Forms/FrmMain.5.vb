@@ -89,18 +89,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub btnBuildXmlOnly_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBuildXmlOnly.Click
-        _functionInput.ApiFunctionCode = CType(CInt(Me.cboFunctions.SelectedItem), CEnums.Functions)
-        Dim errorCode = CollectFunctionInput(_functionInput)
-        If errorCode <> 0 Then
-            Globals.ErrorHandler.HandleError(errorCode)
-            Exit Sub
-        End If
-        ' The command shows the request it builds and returns before sending it.
-        _functionInput.IsBuildXmlOnly = True
-        Globals.FunctionInput = _functionInput
-        InitCommand(_functionInput)
-        PrepareApiFunctionsExecuteApiFunction(String.Empty)
-        SetButtonGo1(True)
+        If BuildRequestXmlOnly() Then SetButtonGo1(True)
     End Sub
 
     Private Sub buttonClearResponseXml_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buttonClearResponseXml.Click
@@ -158,19 +147,28 @@ Partial Public Class FrmMain
 
 #End Region
 
-    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles buttonSaveRequestToTests.Click
+    ''' <summary>
+    ''' Builds and shows the request of the chosen function without sending it. False when the
+    ''' input is refused.
+    ''' </summary>
+    Private Function BuildRequestXmlOnly() As Boolean
         ' The selected item must convert to an integer function code.
         _functionInput.ApiFunctionCode = CType(CInt(Me.cboFunctions.SelectedItem), CEnums.Functions)
 
         Dim errorCode = CollectFunctionInput(_functionInput)
         If errorCode <> 0 Then
             Globals.ErrorHandler.HandleError(errorCode)
-            Exit Sub
+            Return False
         End If
         _functionInput.IsBuildXmlOnly = True
         Globals.FunctionInput = _functionInput
         InitCommand(_functionInput)
         PrepareApiFunctionsExecuteApiFunction(String.Empty)
+        Return True
+    End Function
+
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles buttonSaveRequestToTests.Click
+        If Not BuildRequestXmlOnly() Then Exit Sub
         ' This re-enables the Go buttons if the form was left disabled.
         If Not Me.Enabled Then
             SetButtonGo1(True)
