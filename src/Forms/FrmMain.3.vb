@@ -242,23 +242,15 @@ Partial Public Class FrmMain
     ''' The payment service is a Windows service. Where it cannot be reached, the attempt fails
     ''' and the error label says why.
     ''' </summary>
-    Private Sub StartToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StartToolStripMenuItem.Click
+    Private Sub StartStopToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StartToolStripMenuItem.Click, StopToolStripMenuItem.Click
         Dim serviceName = Globals.RegistryManager.GeneralOptions.CaspitPaymentServiceName
+        Dim start As Boolean = sender Is StartToolStripMenuItem
         Try
-            Call New ServiceProcess.ServiceController(serviceName).Start()
-            ShowErrorHandler("Service " & serviceName & " started")
+            Dim service As New ServiceProcess.ServiceController(serviceName)
+            If start Then service.Start() Else service.Stop()
+            ShowErrorHandler("Service " & serviceName & If(start, " started", " stopped"))
         Catch ex As Exception
-            ShowErrorHandler("Cannot start service " & serviceName & ": " & ex.Message)
-        End Try
-    End Sub
-
-    Private Sub StopToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StopToolStripMenuItem.Click
-        Dim serviceName = Globals.RegistryManager.GeneralOptions.CaspitPaymentServiceName
-        Try
-            Call New ServiceProcess.ServiceController(serviceName).Stop()
-            ShowErrorHandler("Service " & serviceName & " stopped")
-        Catch ex As Exception
-            ShowErrorHandler("Cannot stop service " & serviceName & ": " & ex.Message)
+            ShowErrorHandler("Cannot " & If(start, "start", "stop") & " service " & serviceName & ": " & ex.Message)
         End Try
     End Sub
 
