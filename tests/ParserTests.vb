@@ -26,6 +26,7 @@ Public Class ParserTests
                                                               End Function)
         Assert.Equal({1, 3, 4, 5, 6, 7, 8, 9, 10}, tinted)
         grid.CurrentCell = grid(2, 7)
+        Assert.Equal(0, grid.HorizontalScrollingOffset)
         Dim shown = CType(f.Controls.Find("listBoxInterpretation", True)(0), ListBox).Items.Cast(Of String)
         Assert.Equal({"10100000000000000000", "", "", "Reason 1", "Reason 3", ""}, shown)
         Click("buttonCopyToClipboard")

@@ -3176,7 +3176,7 @@ Partial Class FrmMain
         '
         Me.ButtonAddTranFromClipboard.Location = New System.Drawing.Point(10, 8)
         Me.ButtonAddTranFromClipboard.Name = "ButtonAddTranFromClipboard"
-        Me.ButtonAddTranFromClipboard.Size = New System.Drawing.Size(200, 25)
+        Me.ButtonAddTranFromClipboard.Size = New System.Drawing.Size(170, 25)
         Me.ButtonAddTranFromClipboard.TabIndex = 0
         Me.ButtonAddTranFromClipboard.Text = "Add from Clipboard"
         Me.ButtonAddTranFromClipboard.UseVisualStyleBackColor = True
@@ -3187,7 +3187,7 @@ Partial Class FrmMain
         Me.listBoxBase64.HorizontalScrollbar = True
         Me.listBoxBase64.Location = New System.Drawing.Point(10, 40)
         Me.listBoxBase64.Name = "listBoxBase64"
-        Me.listBoxBase64.Size = New System.Drawing.Size(300, 690)
+        Me.listBoxBase64.Size = New System.Drawing.Size(170, 690)
         Me.listBoxBase64.TabIndex = 1
         '
         'DataGridView1
@@ -3195,16 +3195,16 @@ Partial Class FrmMain
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView1.Location = New System.Drawing.Point(320, 10)
+        Me.DataGridView1.Location = New System.Drawing.Point(190, 10)
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.ReadOnly = True
-        Me.DataGridView1.Size = New System.Drawing.Size(640, 720)
+        Me.DataGridView1.Size = New System.Drawing.Size(780, 720)
         Me.DataGridView1.TabIndex = 2
         '
         'labelInterpretation
         '
         Me.labelInterpretation.AutoSize = True
-        Me.labelInterpretation.Location = New System.Drawing.Point(970, 10)
+        Me.labelInterpretation.Location = New System.Drawing.Point(980, 10)
         Me.labelInterpretation.Name = "labelInterpretation"
         Me.labelInterpretation.Size = New System.Drawing.Size(94, 13)
         Me.labelInterpretation.TabIndex = 3
@@ -3214,18 +3214,18 @@ Partial Class FrmMain
         '
         Me.listBoxInterpretation.FormattingEnabled = True
         Me.listBoxInterpretation.HorizontalScrollbar = True
-        Me.listBoxInterpretation.Location = New System.Drawing.Point(970, 30)
+        Me.listBoxInterpretation.Location = New System.Drawing.Point(980, 30)
         Me.listBoxInterpretation.Name = "listBoxInterpretation"
-        Me.listBoxInterpretation.Size = New System.Drawing.Size(296, 650)
+        Me.listBoxInterpretation.Size = New System.Drawing.Size(286, 650)
         Me.listBoxInterpretation.TabIndex = 4
         '
         'panelAdditionalInformationBottom
         '
         Me.panelAdditionalInformationBottom.Controls.Add(Me.buttonCopyToClipboard)
         Me.panelAdditionalInformationBottom.Enabled = False
-        Me.panelAdditionalInformationBottom.Location = New System.Drawing.Point(970, 685)
+        Me.panelAdditionalInformationBottom.Location = New System.Drawing.Point(980, 685)
         Me.panelAdditionalInformationBottom.Name = "panelAdditionalInformationBottom"
-        Me.panelAdditionalInformationBottom.Size = New System.Drawing.Size(296, 45)
+        Me.panelAdditionalInformationBottom.Size = New System.Drawing.Size(286, 45)
         Me.panelAdditionalInformationBottom.TabIndex = 5
         '
         'buttonCopyToClipboard
