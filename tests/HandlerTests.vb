@@ -88,6 +88,29 @@ Public Class HandlerTests
     End Sub
 
     <Fact>
+    Public Sub LastReplyIsKeptAtCloseForTheNextStart()
+        Dim reply = Environment.GetEnvironmentVariable("REPLY_AT_CLOSE")
+        If reply IsNot Nothing Then
+            ' The child run: closing the main window ends this process.
+            Classes.Globals.LastTransString = reply
+            MainWindow.Form.Close()
+            Return
+        End If
+        IO.File.Delete(UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CONFIG_INI_TYPE_DIR_DATA, "TransXmlFile.txt"))
+        Dim child As New ProcessStartInfo("mono", $"""{Environment.GetCommandLineArgs()(0)}"" ""{GetType(HandlerTests).Assembly.Location}"" -noshadow -noappdomain -method SmartRetailTester.Tests.HandlerTests.LastReplyIsKeptAtCloseForTheNextStart") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        child.EnvironmentVariables("REPLY_AT_CLOSE") = "<Response><Command>202</Command></Response>"
+        Dim run = Process.Start(child)
+        run.StandardOutput.ReadToEnd()
+        run.WaitForExit()
+        ' The next start: Globals loads the kept reply, and Last Transaction shows it.
+        GetType(Classes.Globals).GetMethod("LoadTransFromXmlFile", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, Nothing)
+        Dim f = Tester()
+        f.LastTransactionToolStripMenuItem.PerformClick()
+        Assert.Equal(child.EnvironmentVariables("REPLY_AT_CLOSE"), f.XmlViewer.txtXML.Text)
+        f.XmlViewer.Close()
+    End Sub
+
+    <Fact>
     Public Sub InputBoxesKeepTheirRules()
         Dim f = MainWindow.Form
         For Each c In {({f.txtTermNo, "5", "1"}), ({f.txtFileNumber, "20", "14"}), ({f.txtCurrentRecord, "9", "6"}), ({f.txtNotFirstPayment, "5000", "4096"}),

@@ -785,10 +785,11 @@ Partial Public Class FrmMain
             StatusBarProgressBar.Value += 1
             e.Cancel = True
         Else
-            ' Otherwise the payment layer is told the ECR is closing before the form is disposed,
-            ' and disposing it ends the process.
+            ' Otherwise the payment layer is told the ECR is closing and the transactions are
+            ' saved before the form is disposed, and disposing it ends the process.
             Dim oAc As New CaspitPayment.RequestTreatment()
             oAc.OnEcrClosing()
+            Classes.Globals.SaveTransactions()
             MyBase.Dispose(True)
         End If
     End Sub
