@@ -12,7 +12,7 @@ Public Class GlobalFunction
             Item = [Enum].GetName(enumType, Val_Renamed)
             LvwItm = New ListViewItem(Item, Val_Renamed.ToString)
 
-            theListBox.Items.Add(New Boolean() {Item = Item, Val_Renamed = Val_Renamed.ToString})
+            theListBox.Items.Add(Item)
         Next
     End Sub
     ' Microsoft new xml reader have a bug and do not detect the end and the parse failing. 
@@ -25,7 +25,7 @@ Public Class GlobalFunction
 
         ' Expands self-closing tags into an open and close pair, so <tag a="1"/> becomes <tag
         ' a="1"></tag>. Attribute text containing <, > or | does not match and stays as written.
-        Dim pattern As String = "<(\S+)(\s[^<|>]*)?/>"
+        Dim pattern As String = "<([^\s<>/]+)(\s[^<|>]*)?/>"
         Dim replacement As String = "<$1$2></$1>"
         Dim rgx As New Regex(pattern)
         Return rgx.Replace(rawXML, replacement)

@@ -28,6 +28,11 @@ Public Class CommandTests
     End Sub
 
     <Fact>
+    Public Sub XmlReaderPatchOpensEachSelfClosingTagInPlace()
+        Assert.Equal("<a><b x=""1""></b><c></c></a>", GlobalFunction.XMLReaderPatch("<a><b x=""1""/><c/></a>"))
+    End Sub
+
+    <Fact>
     Public Sub SimpleGoRunsPerformingSignature()
         PinPadStandIn.EnsureRunning()
         Dim f = MainWindow.Form

@@ -11,4 +11,11 @@ Public Class StartTests
         Assert.Equal(Classes.CEnums.Functions.Performing_Signature, form.cboFunctions.SelectedItem)
         Assert.NotEqual(0, form.lstCurrencyCodes.Items.Count)
     End Sub
+
+    <Fact>
+    Public Sub EnumToListBoxListsTheNames()
+        Dim list As New ListBox
+        GlobalFunction.EnumToListBox(GetType(CEnums.Functions), list)
+        Assert.Equal([Enum].GetNames(GetType(CEnums.Functions)), list.Items.Cast(Of Object).Select(Function(i) i.ToString()))
+    End Sub
 End Class
