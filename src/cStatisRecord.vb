@@ -49,12 +49,16 @@ Public Class cStatisFile
             Loop
         Catch ex1 As IO.FileNotFoundException
             'this exception is thrown if streamReader is called and there is no file
+            Return 20010
         Catch ex2 As IO.DirectoryNotFoundException
             'this exception is thrown if folder was not found
+            Return 20010
         Catch ex3 As IO.IOException
             'this exception is thrown if path was invalid
+            Return Modules.ErrorCodes.ErrException
         Catch ex4 As Exception
             'thrown for extremelly rare and unexpected exceptions
+            Return Modules.ErrorCodes.ErrException
 
         Finally
             'evntually close the reader or stream

@@ -4,8 +4,8 @@ Public Class cTranFile
   Private Property ListViewTRAN As ListView
 
   ''' <summary>
-  ''' Returns 20011 if the file is missing, the first record's error code, or 0. The list is cleared
-  ''' before reading.
+  ''' Returns 20011 if the file is missing, ErrException if reading it fails, the first record's
+  ''' error code, or 0. The list is cleared before reading.
   ''' </summary>
   Public Function ParseTRANFile() As Integer
     Dim fsTran As IO.FileStream = Nothing
@@ -48,9 +48,13 @@ Public Class cTranFile
 
       Loop
     Catch ex As IO.FileNotFoundException
+      Return 20011
     Catch ex As IO.DirectoryNotFoundException
+      Return 20011
     Catch ex As IO.IOException
+      Return Modules.ErrorCodes.ErrException
     Catch ex As Exception
+      Return Modules.ErrorCodes.ErrException
     Finally
       ' Closing the reader also closes its stream, so only one of them is closed.
       If srTran IsNot Nothing Then

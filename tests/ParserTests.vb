@@ -50,4 +50,15 @@ Public Class ParserTests
         Assert.Equal(vbLf & "{" & vbLf & """a"":" & vbTab & " ""1""," & vbLf & """expirationDate"":""2""," & vbLf & """n"":3" & vbLf & "}",
                      MainWindow.Form.ConvertHex2Ascii("7B2261223A2231222C2265787069726174696F6E44617465223A2232222C226E223A337D", True))
     End Sub
+
+    <Fact>
+    Public Sub StatisAndTranFilesReportAFailedRead()
+        Dim path = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(path, "a row shorter than the layout")
+        Assert.Equal(CInt(Modules.ErrorCodes.ErrException), New cStatisFile(path, New ListView).ParseStatisFile())
+        Using IO.File.Open(path, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+            Assert.Equal(CInt(Modules.ErrorCodes.ErrException), New cTranFile(path, New ListView).ParseTRANFile())
+        End Using
+        IO.File.Delete(path)
+    End Sub
 End Class
