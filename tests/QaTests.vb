@@ -61,4 +61,11 @@ Public Class QaTests
         Assert.Equal("<QA><Test><ID>1</ID><Description>renamed</Description><Request /></Test></QA>", XDocument.Load(path).ToString(SaveOptions.DisableFormatting))
         IO.File.Delete(path)
     End Sub
+
+    <Fact>
+    Public Sub MissingQaFileAndMissingImageAreToldApart()
+        Dim errors = CErrorHandler.GetInstance()
+        Assert.Equal("QA.XML file doesn't exist", errors.GetResultDescription(New cQaFile("missing.xml").ParseQaFile()))
+        Assert.Equal("Image file doesn't exist", errors.GetResultDescription(CAshraitPciDll.GetInstance().PrintBmp("missing.bmp")))
+    End Sub
 End Class

@@ -16,7 +16,7 @@ Module ModErrorCodes
     ''' </summary>
     Public Enum ErrorCodes
         <Description("QA.XML file doesn't exist")> ErrQaNotExist = 20001
-        <Description("Image file doesn't exist")> ErrImageFileDoesNotExist = 20001
+        <Description("Image file doesn't exist")> ErrImageFileDoesNotExist = 20024
         <Description("No image file selected")> ErrNoImageFileSelected = 20002
         <Description("Please define a Terminal ID in General Options")> ErrNoTerminalIdDefined = 20003
         <Description("Please define a timeout value in General Options")> ErrNoTimeoutDefined = 20004
