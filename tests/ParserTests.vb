@@ -47,6 +47,7 @@ Public Class ParserTests
         Assert.Contains("EMV לא תקין", pos)
         Assert.Contains("CTLS EMV תקין", pos)
         Assert.Contains("A1 - originUID - 12345678901234567890123456789012", New OriginalData("A11012345678901234567890123456789012").Parsing)
+        Assert.Contains("A2 - origin tran date - 1234", New OriginalData("A1020A0BA2021234").Parsing)
         Assert.Equal(vbLf & "{" & vbLf & """a"":" & vbTab & " ""1""," & vbLf & """expirationDate"":""2""," & vbLf & """n"":3" & vbLf & "}",
                      MainWindow.Form.ConvertHex2Ascii("7B2261223A2231222C2265787069726174696F6E44617465223A2232222C226E223A337D", True))
     End Sub

@@ -2,8 +2,8 @@ Imports System.Text
 
 Namespace Classes
 ''' <summary>
-''' Segments split on 'A'. Each segment is a one-character tag, a two-character hex length, then a
-''' value of length*2 characters.
+''' Segments each start with 'A'. Each segment is a one-character tag, a two-character hex length,
+''' then a value of length*2 characters.
 ''' </summary>
 Class OriginalData
     Public Property DataPublic As String
@@ -19,9 +19,11 @@ Class OriginalData
         Dim res As New StringBuilder()
         res.AppendLine(DataPublic)
         res.AppendLine(Environment.NewLine)
-        ' Values must not contain 'A', because it is the separator.
-        Dim lines As String() = DataPublic.Split("A"c)
-        For Each line As String In lines
+        ' Each length gives where the next segment starts, so an 'A' inside a length or a value is
+        ' read as part of it.
+        Dim pos As Int32 = 0
+        Do While pos + 1 < DataPublic.Length
+            Dim line As String = DataPublic.Substring(pos + 1)
             If Not String.IsNullOrEmpty(line) Then
                 Dim idx As String = line.Substring(0, 1)
                 Dim lenStr As String = line.Substring(1, 2)
@@ -30,8 +32,9 @@ Class OriginalData
                 ' Lengths 0 and 1 both read two characters. For example, "103123456" is tag 1,
                 ' length 3, value "123456".
                 len = If(len > 1, len * 2, 2)
-                ' Characters past the value are ignored. A shorter segment throws.
+                ' A segment shorter than its length throws.
                 Dim data As String = line.Substring(3, len)
+                pos += 4 + len
                 Select Case idx
                     Case "1"
                         res.AppendLine("A1 - originUID - " & data)
@@ -66,7 +69,7 @@ Class OriginalData
                         Exit Select
                 End Select
             End If
-        Next
+        Loop
 
         Return res.ToString()
     End Function
