@@ -26,6 +26,14 @@ Public Class SignatureTests
         f.btnDisplaySignatureFile2.PerformClick()
         Assert.Null(f.picSignature2.Image)
         Assert.Equal("Total Points No: " & (total + 4), f.LabelFinalNumberOfPoints.Text)
+
+        ' A dot in the folder's name leaves the JPEG beside its file.
+        Dim dotted = IO.Path.Combine(IO.Directory.CreateDirectory(Sig & ".d").FullName, "Hand")
+        IO.File.Delete(dotted & ".jpg")
+        IO.File.Copy(Sig, dotted & ".Sig", True)
+        f.txtSignatureFilename2.Text = dotted & ".Sig"
+        f.btnDisplaySignatureFile2.PerformClick()
+        Assert.True(IO.File.Exists(dotted & ".jpg"))
     End Sub
 
     ''' <summary>

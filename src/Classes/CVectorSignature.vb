@@ -245,15 +245,18 @@ Public Class CVectorSignature
          bmpg.DrawLine(myPen, Point1.X, Point1.Y, point2.X, point2.Y)
 
       Next
+      myPen.Dispose()
+      bmpg.Dispose()
 
    End Sub
 
    Private Function SaveAsJpeg(ByVal bmp As Bitmap) As Integer
       Try
          bmp.Save(JpegFilename, System.Drawing.Imaging.ImageFormat.Jpeg)
-         bmp.Dispose()
       Catch ex As Exception
          Return ErrExceptionWhileSavingJpegFile
+      Finally
+         bmp.Dispose()
       End Try
       Return Ok
    End Function
@@ -270,10 +273,10 @@ Public Class CVectorSignature
       End If
 
 
-      ' The name is cut at the first '.', so "a.b.sig" gives "a.jpg".
-      Dim name = Split(VectorFilename, ".")
+      ' Only the file's own extension is replaced, so "c:\d.e\a.b.sig" gives "c:\d.e\a.b.jpg".
+      Dim name = IO.Path.ChangeExtension(VectorFilename, Nothing)
 
-      JpegFilename = name(0) & ".jpg"
+      JpegFilename = name & ".jpg"
 
       If My.Computer.FileSystem.FileExists(JpegFilename) Then
          My.Computer.FileSystem.DeleteFile(JpegFilename)
