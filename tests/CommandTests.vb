@@ -39,6 +39,11 @@ Public Class CommandTests
     End Sub
 
     <Fact>
+    Public Sub ReplyCommentsExplainTheAshStatus()
+        Assert.Contains("<AshStatus>1</AshStatus><!-- Blocked card -->", DictionaryHelp.AddCommentsToXml("<Response>" & vbCrLf & "<AshStatus>1</AshStatus>" & vbCrLf & "</Response>"))
+    End Sub
+
+    <Fact>
     Public Sub GoWithNoPinPadShowsTheError()
         Dim port = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_PORT, "")
         UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_PORT, "1")

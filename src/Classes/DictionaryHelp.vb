@@ -121,7 +121,7 @@ Namespace Classes
                 ' up as "ClearButton1".
                 .Add("ClearButton0", "Don't display the clear button on the screen")
                 .Add("ClearButton1", "Display the clear button on the screen")
-                .Add("CancelButton0", "Don't display the clear button on the screen")
+                .Add("CancelButton0", "Don't display the Cancel button on the screen")
                 .Add("CancelButton1", "Display the Cancel button on the screen")
                 ' The values "none" and "default" are matched as lowercase text.
                 .Add("FullJpegFileNamenone", "Not save Signature Image Jpeg File")
@@ -207,7 +207,7 @@ Namespace Classes
 
 
                 ' AshStatus 
-                str = "AshStatus"
+                str = "Ash"
                 .Add(str & "Status0", "Approved")
                 .Add(str & "Status1", "Blocked card")
                 .Add(str & "Status2", "Stolen card")
