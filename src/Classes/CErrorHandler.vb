@@ -143,11 +143,12 @@ Public Class CErrorHandler
             ' Each non-"#" line is "code - text". Only the text between the first and second "-"
             ' is kept, so "12 - Card declined - retry" maps 12 to "Card declined".
             _mDictResultCodes = File.ReadAllLines(UtilsL.ConfigIniValue(UtilsL.ConfigIniType.TesterData, "ResultCodesDescription.txt")).
-                Where(Function(f) Not f.StartsWith("#")).
+                Where(Function(f) Not f.StartsWith("#") AndAlso f.Contains("-")).
                 Select(Function(l) l.Split(New Char() {"-"c})).
                 ToDictionary(Of Integer, String)(Function(s) Convert.ToInt32(s(0).Trim()), Function(s) s(1).Trim())
-            ' A blank or non-numeric line, or a repeated code, throws before the assignment. The
-            ' dictionary then stays empty and every lookup returns the fallback text.
+            ' Lines without a "-", blank ones included, are skipped. A non-numeric code or a repeated
+            ' code throws before the assignment. The dictionary then stays empty and every lookup
+            ' returns the fallback text.
             Return 0
 
         Catch ex As Exception
@@ -159,7 +160,7 @@ Public Class CErrorHandler
     Public Function PopulateStatusCodesDictionary() As Integer
         Try
             _mDictStatusCodes = File.ReadAllLines(UtilsL.ConfigIniValue(UtilsL.ConfigIniType.TesterData, "StatusCodeDescription.txt")).
-                Where(Function(f) Not f.StartsWith("#")).
+                Where(Function(f) Not f.StartsWith("#") AndAlso f.Contains("-")).
                 Select(Function(l) l.Split(New Char() {"-"c})).
                 ToDictionary(Of Integer, String)(Function(s) Convert.ToInt32(s(0).Trim()), Function(s) s(1).Trim())
             Return 0
@@ -177,7 +178,7 @@ Public Class CErrorHandler
             ' This file uses "=" as its separator, so its text may contain "-". For example, "5 =
             ' Time-out" maps 5 to "Time-out".
             _mDictAshStatusCodes = File.ReadAllLines(UtilsL.ConfigIniValue(UtilsL.ConfigIniType.TesterData, "AshStatusCodeDescription.txt")).
-                Where(Function(f) Not f.StartsWith("#")).
+                Where(Function(f) Not f.StartsWith("#") AndAlso f.Contains("=")).
                 Select(Function(l) l.Split(New Char() {"="c})).
                 ToDictionary(Of Integer, String)(Function(s) Convert.ToInt32(s(0).Trim()), Function(s) s(1).Trim())
             Return 0

@@ -122,10 +122,11 @@ Public Class CIntOt
             ForeignCard = RawINT_OT.Substring(118, 1)
             UserData = RawINT_OT.Substring(119, 19)
 
-            ' These three are reset here, so a record without the "@@@" section leaves them empty.
+            ' These four are reset here, so a record without the "@@@" section leaves them empty.
             TokenInfo = String.Empty
             ContactlessInfo = String.Empty
             SignatureCaptureInfo = String.Empty
+            CustomerIDNumber = String.Empty
            
         Catch ex As Exception
             Return 20021
