@@ -41,16 +41,26 @@ Public Class CommandTests
     <Fact>
     Public Sub GoWithNoPinPadShowsTheError()
         Dim port = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_PORT, "")
-        UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_PORT, "1")
         Try
-            Go(CEnums.Functions.Performing_Signature)
-            Assert.Equal("Xml Output Not Valid Format (Error code 20022)", MainWindow.Form.lblErrorHandler.Text)
-            Assert.Equal(0, MainWindow.Form.StatusBarProgressBar.Value)
-            ' This command keeps the library's own code ahead of the parse result.
-            Go(CEnums.Functions.Signature_To_One_Block)
-            Assert.Equal("Communication error (Error code 10001)", MainWindow.Form.lblErrorHandler.Text)
+            ' Each command keeps the library's own code (or 20023 when the library throws, here on a
+            ' port out of range) ahead of the parse result, on Go and on Run XML.
+            For Each c In {("1", "Communication error (Error code 10001)"), ("70000", "CaspitPayment.Dll Calling (Error code 20023)")}
+                UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_PORT, c.Item1)
+                For Each f In {CEnums.Functions.Performing_Signature, CEnums.Functions.Signature_To_One_Block, CEnums.Functions.Get_Signature_Blocks,
+                               CEnums.Functions.Performing_Signature_With_Files, CEnums.Functions.Delete_Signature_Blocks}
+                    Go(f)
+                    Assert.Equal(f & " " & c.Item2, f & " " & MainWindow.Form.lblErrorHandler.Text)
+                    Assert.Equal(0, MainWindow.Form.StatusBarProgressBar.Value)
+                    MainWindow.Form.cboFunctions.SelectedItem = f
+                    MainWindow.Form.lblErrorHandler.Text = ""
+                    MainWindow.Form.ButtonRunXml.PerformClick()
+                    Assert.Equal(f & " " & c.Item2, f & " " & MainWindow.Form.lblErrorHandler.Text)
+                Next
+            Next
+            MainWindow.Form.cboFunctions.SelectedItem = CEnums.Functions.Performing_Signature
         Finally
             UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_PORT, port)
         End Try
     End Sub
+
 End Class

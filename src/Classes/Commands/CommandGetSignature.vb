@@ -67,10 +67,11 @@ Namespace Classes.Commands
             ResponseXML = _output.Xml
 
             '*************** Parse Response *************
-            i = ParseResponseXml()
-            ' XmlParse runs only when ParseResponseXml returned 0, so the first nonzero code from
-            ' either step is what comes back.
-            If i = 0 Then i = XmlParse()
+            Dim iParse As Integer = ParseResponseXml()
+            ' XmlParse runs only when ParseResponseXml returned 0, and a nonzero code from the
+            ' transaction comes back ahead of either step's code.
+            If iParse = 0 Then iParse = XmlParse()
+            If i = 0 Then i = iParse
             '*************** Parse Response *************
 
             Return (i)
@@ -93,8 +94,9 @@ Namespace Classes.Commands
             ResponseXML = strRes
 
             '*************** Parse Response *************
-            i = ParseResponseXml()
-            If i = 0 Then i = XmlParse()
+            Dim iParse As Integer = ParseResponseXml()
+            If iParse = 0 Then iParse = XmlParse()
+            If i = 0 Then i = iParse
             '*************** Parse Response *************
 
             Return i
@@ -136,8 +138,8 @@ Namespace Classes.Commands
         Public Function Execute(ByRef deal As CaspitPayment.RequestTreatment) As Integer Implements ICommand.Execute
             Dim i As Integer = 0
             ' i keeps the transaction result and iCancel the parse result. A nonzero code from
-            ' PerformingTransactionObj is returned ahead of the parse result. If the call throws,
-            ' i stays 0 and only the parse result counts.
+            ' PerformingTransactionObj, or 20023 if the call throws, is returned ahead of the parse
+            ' result.
             Dim iCancel As Integer = 0
             CommandInit(deal, _input)
             _pFunctionInput = FunctionInput
@@ -161,7 +163,7 @@ Namespace Classes.Commands
                 i = deal.PerformingTransactionObj(_input, _output)
             Catch ex As Exception
                 Opener.AddToLog(ex.Message, True)
-                iCancel = 20023
+                i = 20023
             End Try
 
             ResponseXML = _output.Xml
@@ -189,8 +191,9 @@ Namespace Classes.Commands
             ResponseXML = strRes
 
             '*************** Parse Response *************
-            i = ParseResponseXml()
-            If i = 0 Then i = XmlParse()
+            Dim iParse As Integer = ParseResponseXml()
+            If iParse = 0 Then iParse = XmlParse()
+            If i = 0 Then i = iParse
             '*************** Parse Response *************
 
             Return i
@@ -263,8 +266,9 @@ Namespace Classes.Commands
             ResponseXML = _output.Xml
 
             '*************** Parse Response *************
-            i = ParseResponseXml()
-            If i = 0 Then i = XmlParse()
+            Dim iParse As Integer = ParseResponseXml()
+            If iParse = 0 Then iParse = XmlParse()
+            If i = 0 Then i = iParse
             '*************** Parse Response *************
 
             Return (i)
@@ -285,8 +289,9 @@ Namespace Classes.Commands
             ResponseXML = strRes
 
             '*************** Parse Response *************
-            i = ParseResponseXml()
-            If i = 0 Then i = XmlParse()
+            Dim iParse As Integer = ParseResponseXml()
+            If iParse = 0 Then iParse = XmlParse()
+            If i = 0 Then i = iParse
             '*************** Parse Response *************
 
             Return i
@@ -358,8 +363,9 @@ Namespace Classes.Commands
             ResponseXML = _output.Xml
 
             '*************** Parse Response *************
-            i = ParseResponseXml()
-            If i = 0 Then i = XmlParse()
+            Dim iParse As Integer = ParseResponseXml()
+            If iParse = 0 Then iParse = XmlParse()
+            If i = 0 Then i = iParse
             '*************** Parse Response *************
 
             Return (i)
@@ -380,8 +386,9 @@ Namespace Classes.Commands
             ResponseXML = strRes
 
             '*************** Parse Response *************
-            i = ParseResponseXml()
-            If i = 0 Then i = XmlParse()
+            Dim iParse As Integer = ParseResponseXml()
+            If iParse = 0 Then iParse = XmlParse()
+            If i = 0 Then i = iParse
             '*************** Parse Response *************
 
             Return i

@@ -65,11 +65,16 @@ Public Class DeleteSignatureFile
 
         ResponseXML = _output.Xml
 
-        ' XmlParse runs only when ParseResponseXml returns 0.
-        res = ParseResponseXml()
+        ' XmlParse runs only when ParseResponseXml returns 0. A nonzero code from the transaction
+        ' comes back ahead of either step's code.
+        Dim parseRes As Integer = ParseResponseXml()
+
+        If parseRes = 0 Then
+            parseRes = XmlParse()
+        End If
 
         If res = 0 Then
-            res = XmlParse()
+            res = parseRes
         End If
 
         Return res
@@ -96,10 +101,14 @@ Public Class DeleteSignatureFile
 
         ResponseXML = Response
 
-        iRet = ParseResponseXml()
+        Dim parseRet As Integer = ParseResponseXml()
+
+        If parseRet = 0 Then
+            parseRet = XmlParse()
+        End If
 
         If iRet = 0 Then
-            iRet = XmlParse()
+            iRet = parseRet
         End If
 
         Return iRet
