@@ -63,4 +63,22 @@ Public Class CommandTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheTerminalCommandsParseEmptyElementsAndReceipts()
+        For Each c As Classes.XML.CXmlCommand In {New Classes.XML.CXmlHandleLeds, New Classes.XML.CXmlPosConfiguration, New Classes.XML.CXmlSoftwareUpdate,
+                                                  New Classes.XML.CXmlPrintBmp, New Classes.XML.CXmlPrintLastBmp, New Classes.XML.CXmlShvaFullCommunication, New Classes.XML.CXmlSignAgain}
+            c.ResponseXML = "<Response><Total/><ResultCode>0</ResultCode></Response>"
+            Assert.Equal(0, c.ParseResponseXml())
+            Assert.Matches("<Response>\s*<Total></Total>\s*<ResultCode>0</ResultCode>\s*</Response>", c.ResponseXML)
+        Next
+        ' The constructor needs an installed printer; parsing does not.
+        Dim app = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(Classes.XML.CXmlPosApplication)), Classes.XML.CXmlPosApplication)
+        app.ResponseXML = "<Response><AppString>{""I"":7}</AppString></Response>"
+        Assert.Equal(0, app.ParseResponseXml())
+        Assert.Equal(7, app.Receipt.I)
+        For Each reply In {"<Response><ResultCode>1</ResultCode></Response>", "<Response><AppString/></Response>", "<Response><AppString>7,</AppString></Response>"}
+            app.ResponseXML = reply
+            Assert.Equal(20006, app.ParseResponseXml())
+        Next
+    End Sub
 End Class

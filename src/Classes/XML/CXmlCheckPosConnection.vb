@@ -60,6 +60,7 @@ Public Class CXmlCheckPosConnection
                         Case XmlNodeType.Element
                             ' ... Write start element with name.
                             writer.WriteStartElement(reader.Name)
+                            If reader.IsEmptyElement Then writer.WriteFullEndElement()
 
                             ' Remembers only the last start tag. A text node after a nested end
                             ' tag is credited to that inner element.

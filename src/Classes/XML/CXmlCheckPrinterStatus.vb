@@ -59,6 +59,7 @@ Public Class CXmlCheckPrinterStatus
                         Case XmlNodeType.Element
                             ' ... Write start element with name.
                             writer.WriteStartElement(reader.Name)
+                            If reader.IsEmptyElement Then writer.WriteFullEndElement()
 
                             ' Text is matched to the most recently opened element. This is not
                             ' reset on end tags.

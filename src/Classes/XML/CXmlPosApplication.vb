@@ -77,6 +77,8 @@ Namespace Classes.XML
         Public Overrides Function ParseResponseXml() As Integer
             Dim XmlStringBuilder As StringBuilder = New StringBuilder()
             Dim LastElementName As String = ""
+            ' A reply with no AppString must not reuse the previous reply's receipt.
+            Tag = Nothing
 
             ' NUL is not a legal XML character and would make the reader throw, so each one
             ' becomes a space first.
@@ -95,6 +97,7 @@ Namespace Classes.XML
                             Select Case reader.NodeType
                                 Case XmlNodeType.Element
                                     writer.WriteStartElement(reader.Name)
+                                    If reader.IsEmptyElement Then writer.WriteFullEndElement()
                                     ' This is not cleared on an end tag, so text is always
                                     ' credited to the last opened element.
                                     LastElementName = reader.Name
@@ -137,9 +140,15 @@ Namespace Classes.XML
 
             End Using
 
-            ' Runs only after the whole reply parsed without error. Tag holds the last AppString
-            ' text that was seen.
-            Receipt = JsonConvert.DeserializeObject(Of cReceipt)(Tag)
+            ' Runs only after the whole reply parsed without error. Tag holds this reply's last
+            ' AppString text. A missing, empty or non-JSON AppString returns 20006, as an XML error
+            ' does.
+            Try
+                Receipt = JsonConvert.DeserializeObject(Of cReceipt)(Tag)
+            Catch
+                Return 20006
+            End Try
+            If Receipt Is Nothing Then Return 20006
 
             If Globals.RegistryManager.GeneralOptions.AutoPrintReceipt Then
                 ' Only R values "00" or "0" count as success. Any other value prints a single

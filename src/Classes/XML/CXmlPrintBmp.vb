@@ -55,6 +55,7 @@ Namespace Classes.XML
                             Select Case reader.NodeType
                                 Case XmlNodeType.Element
                                     writer.WriteStartElement(reader.Name)
+                                    If reader.IsEmptyElement Then writer.WriteFullEndElement()
                                     LastElementName = reader.Name
 
 
@@ -147,6 +148,7 @@ Namespace Classes.XML
                             Select Case reader.NodeType
                                 Case XmlNodeType.Element
                                     writer.WriteStartElement(reader.Name)
+                                    If reader.IsEmptyElement Then writer.WriteFullEndElement()
                                     LastElementName = reader.Name
 
 

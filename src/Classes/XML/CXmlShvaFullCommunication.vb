@@ -52,6 +52,7 @@ Namespace Classes.XML
                             Select Case reader.NodeType
                                 Case XmlNodeType.Element
                                     writer.WriteStartElement(reader.Name)
+                                    If reader.IsEmptyElement Then writer.WriteFullEndElement()
                                     LastElementName = reader.Name
 
 

@@ -85,6 +85,7 @@ Public Class CXmlSoftwareUpdate
                             Case XmlNodeType.Element
 
                                 writer.WriteStartElement(reader.Name)
+                                If reader.IsEmptyElement Then writer.WriteFullEndElement()
                                 LastElementName = reader.Name
 
                                 ' XmlReadNodeValue

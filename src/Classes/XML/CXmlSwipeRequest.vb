@@ -68,6 +68,7 @@ Public Class CXmlSwipeRequest
                             Case XmlNodeType.Element
 
                                 writer.WriteStartElement(reader.Name)
+                                If reader.IsEmptyElement Then writer.WriteFullEndElement()
                                 LastElementName = reader.Name
 
                                 ' XmlReadNodeValue

@@ -75,6 +75,7 @@ Public Class CXmlTransactionQuery
                             Case XmlNodeType.Element
 
                                 writer.WriteStartElement(reader.Name)
+                                If reader.IsEmptyElement Then writer.WriteFullEndElement()
                                 LastElementName = reader.Name
 
                                 ' XmlReadNodeValue

@@ -96,6 +96,7 @@ Namespace Classes.XML
                             ' Only the element name is copied; attributes are not carried into the
                             ' reformatted response.
                             oXmlTrimmer.WriteStartElement(oXmlReader.Name)
+                            If oXmlReader.IsEmptyElement Then oXmlTrimmer.WriteFullEndElement()
                             ' Text is matched to the most recently opened element name at any
                             ' depth, and the name is not cleared at an end tag. So a ResultCode
                             ' element anywhere in the response is picked up, and when a name
@@ -233,6 +234,7 @@ Namespace Classes.XML
 
                         If (oNodeType = XmlNodeType.Element) Then
                             oXmlTrimmer.WriteStartElement(oXmlReader.Name)
+                            If oXmlReader.IsEmptyElement Then oXmlTrimmer.WriteFullEndElement()
                             sCurrName = oXmlReader.Name
                         ElseIf (oNodeType = XmlNodeType.Text) Then
 
@@ -361,6 +363,7 @@ Namespace Classes.XML
 
                         If (oNodeType = XmlNodeType.Element) Then
                             oXmlTrimmer.WriteStartElement(oXmlReader.Name)
+                            If oXmlReader.IsEmptyElement Then oXmlTrimmer.WriteFullEndElement()
                             sCurrName = oXmlReader.Name
                         ElseIf (oNodeType = XmlNodeType.Text) Then
 
@@ -485,6 +488,7 @@ Namespace Classes.XML
 
                         If (oNodeType = XmlNodeType.Element) Then
                             oXmlTrimmer.WriteStartElement(oXmlReader.Name)
+                            If oXmlReader.IsEmptyElement Then oXmlTrimmer.WriteFullEndElement()
                             sCurrName = oXmlReader.Name
                         ElseIf (oNodeType = XmlNodeType.Text) Then
 
@@ -604,6 +608,7 @@ Namespace Classes.XML
 
                         If (oNodeType = XmlNodeType.Element) Then
                             oXmlTrimmer.WriteStartElement(oXmlReader.Name)
+                            If oXmlReader.IsEmptyElement Then oXmlTrimmer.WriteFullEndElement()
                             sCurrName = oXmlReader.Name
                         ElseIf (oNodeType = XmlNodeType.Text) Then
 
@@ -695,6 +700,7 @@ Namespace Classes.XML
 
                         If (oNodeType = XmlNodeType.Element) Then
                             oXmlTrimmer.WriteStartElement(oXmlReader.Name)
+                            If oXmlReader.IsEmptyElement Then oXmlTrimmer.WriteFullEndElement()
                             sCurrName = oXmlReader.Name
                         ElseIf (oNodeType = XmlNodeType.Text) Then
 
@@ -821,6 +827,7 @@ Namespace Classes.XML
 
                         If (oNodeType = XmlNodeType.Element) Then
                             oXmlTrimmer.WriteStartElement(oXmlReader.Name)
+                            If oXmlReader.IsEmptyElement Then oXmlTrimmer.WriteFullEndElement()
                             sCurrName = oXmlReader.Name
                         ElseIf (oNodeType = XmlNodeType.Text) Then
 
