@@ -198,6 +198,7 @@ Namespace Classes.XML
 
                 Finally
                     ' clean up
+                    _streamToPrint.Close()
                     _streamToPrint = Nothing
                 End Try
 
@@ -233,7 +234,9 @@ Namespace Classes.XML
             'payments is not all the page 
             linesPerPage = ev.MarginBounds.Height / _printFont.GetHeight(ev.Graphics)
             ' The logo is drawn at (40, 0) on every page, above the margin where the text begins.
-            ev.Graphics.DrawImage(Image.FromFile(ConfigIniValue(ConfigIniType.Logo_gif, "Logo.gif")), 40, yPosition)
+            Using logo As Image = Image.FromFile(ConfigIniValue(ConfigIniType.Logo_gif, "Logo.gif"))
+                ev.Graphics.DrawImage(logo, 40, yPosition)
+            End Using
             Do While lineCount < linesPerPage
 
                 nextLine = _streamToPrint.ReadLine()
