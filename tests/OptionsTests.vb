@@ -7,16 +7,31 @@ Public Class OptionsTests
         Dim form = MainWindow.Form
         Dim options = Classes.Globals.RegistryManager.GeneralOptions
         options.IsTcpEnabled = True
+        options.InterfaceType = CEnums.EnuInterface.InterfaceTCP
         form.txtShvaTime.Text = "1230"
         GetType(FrmMain).GetMethod("btnSaveMoreFieldsInRegistry_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
         options.IsTcpEnabled = False
+        options.InterfaceType = CEnums.EnuInterface.InterfaceUSB
         options.ShvaTime = ""
         options.LoadAllOptionsFromRegistry()
-        Dim readBack = options.IsTcpEnabled & "/" & options.ShvaTime
+        Dim readBack = options.IsTcpEnabled & "/" & options.ShvaTime & "/" & options.InterfaceType.ToString()
         options.IsTcpEnabled = False
+        options.InterfaceType = CEnums.EnuInterface.InterfacePCL
         options.ShvaTime = ""
         options.SaveAllOptionsInRegistry()
-        Assert.Equal("True/1230", readBack)
+        Assert.Equal("True/1230/InterfaceTCP", readBack)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsLoadedBeforeAnyWasSavedKeepTheDefaultPort()
+        Dim options = Classes.Globals.RegistryManager.GeneralOptions
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("EvtetecEMVtester", False)
+        Try
+            options.LoadAllOptionsFromRegistry()
+            Assert.Equal(32123, options.TCPPortNumber)
+        Finally
+            options.SaveAllOptionsInRegistry()
+        End Try
     End Sub
 
     <Fact>

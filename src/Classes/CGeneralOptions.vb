@@ -340,17 +340,17 @@ Public Class CGeneralOptions
     ' 32123.
     TCPPortNumber = IIf(String.IsNullOrEmpty(str), "32123", str)
     str = RegistryManager.ReadFromRegistry(CRegistryManager.EnuRegistryKey.InterfaceType)
-    InterfaceType = EnuInterface.InterfacePCL
+    InterfaceType = IIf(String.IsNullOrEmpty(str), EnuInterface.InterfacePCL, str)
     ' There is no default here, so whatever the registry returns is stored as it is.
     POSIPAddress = RegistryManager.ReadFromRegistry(CRegistryManager.EnuRegistryKey.POSIPAddress)
 
-    ' An empty value gives port 0, and any text that is not a whole number makes CInt throw. The
-    ' port loaded here is the one that stands after the load.
+    ' An empty value gives port 32123, and any text that is not a whole number makes CInt throw.
+    ' The port loaded here is the one that stands after the load.
     str = RegistryManager.ReadFromRegistry(CRegistryManager.EnuRegistryKey.TCPPortNumber)
     If str.Length > 0 Then
       TCPPortNumber = CInt(str)
     Else
-      TCPPortNumber = 0
+      TCPPortNumber = 32123
     End If
 
     str = RegistryManager.ReadFromRegistry(CRegistryManager.EnuRegistryKey.ForceSerialPort)

@@ -162,7 +162,7 @@ Public Class CRegistryManager
             Dim sValueName As String = RegistryValuesDictionary(iValueNameCode)
 
             ' Create the key ("EvtetecEMVtester") as a subkey of CurrentUser
-            My.Computer.Registry.CurrentUser.CreateSubKey("EvtetecEMVtester")
+            My.Computer.Registry.CurrentUser.CreateSubKey("EvtetecEMVtester").Close()
 
             ' Set the value of the key
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\EvtetecEMVtester", sValueName, sValue)
@@ -181,7 +181,7 @@ Public Class CRegistryManager
             Dim sValueName As String = RegistryValuesDictionary(iValueNameCode)
 
             'Read from registry
-            sValue = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\EvtetecEMVtester", sValueName, sDefaultValue))
+            sValue = CStr(If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\EvtetecEMVtester", sValueName, sDefaultValue), sDefaultValue))
             ReadFromRegistry = sValue
 
         Catch ex As Exception
