@@ -65,6 +65,11 @@ Public Class OptionsTests
         Assert.Contains("card read", steps.txtSteps.Text)
     End Sub
 
+    <Fact>
+    Public Sub ServerCanBeStoppedBeforeItWasStarted()
+        Assert.Null(Record.Exception(Sub() Call New TcpServer(Net.IPAddress.Loopback, 32125).StopServer()))
+    End Sub
+
     Private Shared Sub Send(port As Integer, data As String)
         Using client As New Net.Sockets.TcpClient("127.0.0.1", port)
             Dim bytes = Text.Encoding.Default.GetBytes(data)

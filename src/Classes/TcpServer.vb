@@ -9,7 +9,7 @@ Public Class TcpServer
     Private _mStopServer As Boolean = False
     Private _mServerThread As Thread = Nothing
     Private _mPurgingThread As Thread = Nothing
-    Private _mSocketListenersList As ArrayList = Nothing
+    Private _mSocketListenersList As ArrayList = New ArrayList
 
     Public ReadOnly Property Server() As TcpListener
         Get
@@ -62,6 +62,7 @@ Public Class TcpServer
     Public Sub StartServer()
         If (_mServer Is Nothing = False) Then
             _mSocketListenersList = New ArrayList
+            _mStopServer = False
             _mServer.Start()
             _mServerThread = New Thread(New ThreadStart(AddressOf ServerThreadStart))
             _mServerThread.Start()
