@@ -53,4 +53,27 @@ Public Class CommandTests
             UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_PORT, port)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub HttpRequestsGoToTheTerminalPortAndStopAtTheTimeout()
+        Dim terminal As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        terminal.Start()
+        Dim request As New CHttpRequest With {.TerminalIpAddress = "127.0.0.1", .TerminalTcpPortNumber = CType(terminal.LocalEndpoint, Net.IPEndPoint).Port, .TimeoutInSeconds = 1}
+        Try
+            ' The terminal answers the first request and leaves the second unanswered.
+            Threading.Tasks.Task.Run(Sub()
+                                         Using client = terminal.AcceptTcpClient()
+                                             client.GetStream().Read(New Byte(4095) {}, 0, 4096)
+                                             Dim reply = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: 0" & vbCrLf & vbCrLf)
+                                             client.GetStream().Write(reply, 0, reply.Length)
+                                         End Using
+                                     End Sub)
+            Assert.Equal(0S, request.CheckPosConnection())
+            Dim watch = Stopwatch.StartNew()
+            Assert.Equal(20006S, request.CheckPosConnection())
+            Assert.InRange(watch.Elapsed.TotalSeconds, 0, 10)
+        Finally
+            terminal.Stop()
+        End Try
+    End Sub
 End Class

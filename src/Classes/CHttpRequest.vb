@@ -20,13 +20,14 @@ Public Class CHttpRequest
         Dim sReq As String
         ' Query values are percent-escaped so that an '&' or '=' inside INT_IN cannot split the
         ' query string. The address itself is inserted as given.
-        sReq = "http://" & TerminalIpAddress & "/CASPITPAYMENTSYNC?TERMINALID=" & EncodeQueryValue(TerminalId) & "&INT_IN=" & EncodeQueryValue(sIntIn) & "&RANDOM=123456"
+        sReq = "http://" & TerminalIpAddress & ":" & TerminalTcpPortNumber & "/CASPITPAYMENTSYNC?TERMINALID=" & EncodeQueryValue(TerminalId) & "&INT_IN=" & EncodeQueryValue(sIntIn) & "&RANDOM=123456"
         Globals.Opener.DisplayHTTPRequestOnXmlViewer(sReq)
         ' Lets the viewer repaint before GetResponse blocks the UI thread.
         Application.DoEvents()
         Debug.Print(sReq)
         Try
             myReq = WebRequest.Create(sReq)
+            myReq.Timeout = TimeoutInSeconds * 1000
             ' Each request opens its own connection, and it is closed after the reply.
             DirectCast(myReq, HttpWebRequest).KeepAlive = False
             myResp = myReq.GetResponse
@@ -51,12 +52,13 @@ Public Class CHttpRequest
         Dim sr As StreamReader
         Dim sReq As String
         Dim sResp As String
-        sReq = "http://" & TerminalIpAddress & "/CASPITSHVAFULLCOMMUNICATION?TERMINALID=" & EncodeQueryValue(TerminalId) & "&RANDOM=123456"
+        sReq = "http://" & TerminalIpAddress & ":" & TerminalTcpPortNumber & "/CASPITSHVAFULLCOMMUNICATION?TERMINALID=" & EncodeQueryValue(TerminalId) & "&RANDOM=123456"
         Debug.Print(sReq)
 
 
         Try
             myReq = WebRequest.Create(sReq)
+            myReq.Timeout = TimeoutInSeconds * 1000
             DirectCast(myReq, HttpWebRequest).KeepAlive = False
             ' A redirect is not followed to another address.
             DirectCast(myReq, HttpWebRequest).AllowAutoRedirect = False
@@ -82,10 +84,11 @@ Public Class CHttpRequest
         Dim sr As StreamReader
         Dim sReq As String
         Dim sResp As String
-        sReq = "http://" & TerminalIpAddress & "/CASPITCHECKPOSCONNECTION?TERMINALID=" & EncodeQueryValue(TerminalId) & "&RANDOM=123456"
+        sReq = "http://" & TerminalIpAddress & ":" & TerminalTcpPortNumber & "/CASPITCHECKPOSCONNECTION?TERMINALID=" & EncodeQueryValue(TerminalId) & "&RANDOM=123456"
         Debug.Print(sReq)
         Try
             myReq = WebRequest.Create(sReq)
+            myReq.Timeout = TimeoutInSeconds * 1000
             DirectCast(myReq, HttpWebRequest).KeepAlive = False
             myResp = myReq.GetResponse
             strm = myResp.GetResponseStream
