@@ -45,6 +45,7 @@ Public Class CAshraitWs
             ' Only records with result 0 are queued in TransArray. They stay there until
             ' DepositTransactionsEx succeeds.
             TransArray.Add(objResponse.Body.TransactionRecord)
+            Int_Ot = objResponse.Body.ResultRecord
             Return 0
         Else
             ' A nonzero service result is returned unchanged and nothing is queued.
@@ -61,8 +62,9 @@ Public Class CAshraitWs
         objBody.Password = Password
         ' Local date and time go out as fixed-width strings, eight digits for the date and 24-hour
         ' HHmm for the time, so 2:05 PM becomes "1405".
-        objBody.TransactionDate_yyyyMMdd = DateTime.Now.ToString("yyyyMMdd")
-        objBody.TransactionTime_HHmm = DateTime.Now.ToString("HHmm")
+        Dim dtNow As DateTime = DateTime.Now
+        objBody.TransactionDate_yyyyMMdd = dtNow.ToString("yyyyMMdd")
+        objBody.TransactionTime_HHmm = dtNow.ToString("HHmm")
         objBody.Track2 = Int_In.Track2
         objBody.Amount = Int_In.Amount
         ' Zero-padded to two digits: a type value of 1 is sent as "01", while 53 stays "53". The
