@@ -20,6 +20,23 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub OptionsOkTakesAClearedTcpPort()
+        Dim options = Classes.Globals.RegistryManager.GeneralOptions
+        Dim port = options.TCPPortNumber
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Using dialog As New FrmGeneralSettings
+            GetType(FrmGeneralSettings).GetField("_mPGeneralOptions", flags).SetValue(dialog, options)
+            GetType(FrmGeneralSettings).GetMethod("PopulateFormControls", flags).Invoke(dialog, Nothing)
+            dialog.txtTcpPort.Text = ""
+            GetType(FrmGeneralSettings).GetMethod("OK_Button_Click", flags).Invoke(dialog, {Nothing, EventArgs.Empty})
+        End Using
+        Dim saved = options.TCPPortNumber
+        options.TCPPortNumber = port
+        options.SaveAllOptionsInRegistry()
+        Assert.Equal(0, saved)
+    End Sub
+
+    <Fact>
     Public Sub SwipeListenerFromItsMenuItemShowsTextSentToItsPort()
         Dim form = MainWindow.Form
         Classes.Globals.RegistryManager.GeneralOptions.IdleSwipeListener = "127.0.0.1/32126"

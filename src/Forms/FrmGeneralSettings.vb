@@ -48,9 +48,9 @@ Public Class FrmGeneralSettings
         ' The checkbox is the inverse of SmartSignature, matching how the form loads it.
         GeneralOptions.SmartSignature = (CheckBoxAddToXmlComments.Checked = False)
 
-        ' Typed text here is digits only, but empty or pasted text makes CInt throw before
-        ' anything below is saved.
-        GeneralOptions.TCPPortNumber = CInt(txtTcpPort.Text)
+        ' Typed text here is digits only; as with the serial port below, Val gives 0 for empty
+        ' text and stops at the first non-digit of pasted text.
+        GeneralOptions.TCPPortNumber = Val(txtTcpPort.Text)
         GeneralOptions.IdleSwipeListener = CType(IIf(String.IsNullOrEmpty(txtIdleSwipeListener.Text), "127.0.0.1/1200", txtIdleSwipeListener.Text.Trim), String)
 
         ' An unchecked box leaves InterfaceType at its previous value.
