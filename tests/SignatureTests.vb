@@ -67,4 +67,18 @@ Public Class SignatureTests
             Assert.Equal("Error Code: -1", frm.labelError.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub CardoTakesAnEmptyDetailsFile()
+        Using frm = CardoWindow("")
+            frm.textBoxTransactionDetailsFile.Text = IO.Path.GetTempFileName()
+            Clipboard.SetText("old")
+            For Each handler In {"textBox_Leave", "buttonToClipboardFromTransactionDetailsFile_Click"}
+                frm.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
+                Assert.Equal("The delimiters ';' number in the Details string not equel 16.", frm.labelError.Text)
+            Next
+            Assert.Equal("", frm.textBoxFromClipboard.Text)
+            IO.File.Delete(frm.textBoxTransactionDetailsFile.Text)
+        End Using
+    End Sub
 End Class

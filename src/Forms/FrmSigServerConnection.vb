@@ -149,9 +149,9 @@ Public NotInheritable Class FrmSigServerConnection
 
     ''' <summary>
     ''' Reports a result and revalidates the inputs. Empty status checks the signature file and the
-    ''' transaction string. Text shorter than 10 characters is shown as a transaction ID, for
-    ''' example "12345". Any longer text goes to the error label, and every fixed message below is
-    ''' longer than 10.
+    ''' transaction string. Text of up to 10 characters, as long as the largest Int32, is shown as a
+    ''' transaction ID, for example "12345". Any longer text goes to the error label, and every fixed
+    ''' message below is longer than 10.
     ''' </summary>
     Private Sub CheckApply(ByVal status As String)
         Me.labelTransactionId.Visible = False
@@ -159,7 +159,7 @@ Public NotInheritable Class FrmSigServerConnection
         Me.labelError.Visible = False
 
         If Not status = "" Then
-            If status.Length < 10 Then
+            If status.Length <= 10 Then
                 Me.labelTransactionId.Visible = True
                 Me.textBoxTransactionId.Visible = True
                 Me.textBoxTransactionId.Text = status
@@ -179,9 +179,9 @@ Public NotInheritable Class FrmSigServerConnection
                 If Me.radioButtonFromTransactionDetailsFile.Checked Then
                     If IO.File.Exists(Me.textBoxTransactionDetailsFile.Text) Then
                         ' In file mode every validation rereads the file and overwrites both the
-                        ' box and the system clipboard.
+                        ' box and the system clipboard; an empty file empties the clipboard.
                         Me.textBoxFromClipboard.Text = System.IO.File.ReadAllText(Me.textBoxTransactionDetailsFile.Text)
-                        Windows.Forms.Clipboard.SetText(Me.textBoxFromClipboard.Text)
+                        If Me.textBoxFromClipboard.Text = "" Then Windows.Forms.Clipboard.Clear() Else Windows.Forms.Clipboard.SetText(Me.textBoxFromClipboard.Text)
                         ' The string must split into exactly 16 fields, which means 15 semicolons.
                         ' For example "a;b" gives 2 fields and is rejected.
                         Dim mySplit() As String = Me.textBoxFromClipboard.Text.Split(New Char() {";"c})
@@ -260,7 +260,7 @@ Public NotInheritable Class FrmSigServerConnection
         If mySaveFile = Windows.Forms.DialogResult.OK Then
             Me.textBoxTransactionDetailsFile.Text = Me.MyOpenFileDialog.FileName
             Me.textBoxFromClipboard.Text = System.IO.File.ReadAllText(Me.textBoxTransactionDetailsFile.Text)
-            Windows.Forms.Clipboard.SetText(Me.textBoxFromClipboard.Text)
+            If Me.textBoxFromClipboard.Text = "" Then Windows.Forms.Clipboard.Clear() Else Windows.Forms.Clipboard.SetText(Me.textBoxFromClipboard.Text)
             Me.CheckApply("")
         End If
     End Sub
@@ -332,7 +332,7 @@ Public NotInheritable Class FrmSigServerConnection
     Private Sub buttonToClipboardFromTransactionDetailsFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonToClipboardFromDetailsFile.Click, textBoxTransactionDetailsFile.DoubleClick
         If System.IO.File.Exists(Me.textBoxTransactionDetailsFile.Text) Then
             Me.textBoxFromClipboard.Text = System.IO.File.ReadAllText(Me.textBoxTransactionDetailsFile.Text)
-            Windows.Forms.Clipboard.SetText(Me.textBoxFromClipboard.Text)
+            If Me.textBoxFromClipboard.Text = "" Then Windows.Forms.Clipboard.Clear() Else Windows.Forms.Clipboard.SetText(Me.textBoxFromClipboard.Text)
             Me.radioButtonFromClipboard.Checked = True
             Me.CheckApply("")
         End If
