@@ -11,4 +11,16 @@ Public Class StartTests
         Assert.Equal(Classes.CEnums.Functions.Performing_Signature, form.cboFunctions.SelectedItem)
         Assert.NotEqual(0, form.lstCurrencyCodes.Items.Count)
     End Sub
+
+    <Fact>
+    Public Sub StartWithABadIniValueSaysWhy()
+        Dim form As FrmMain = MainWindow.Form
+        UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CaspitPaymentService, "x")
+        Try
+            GetType(FrmMain).GetMethod("frmMain_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+        Finally
+            UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CaspitPaymentService, "0")
+        End Try
+        Assert.StartsWith("Error loading the main window: ", form.lblErrorHandler.Text)
+    End Sub
 End Class

@@ -97,8 +97,9 @@ Namespace Forms
 #End Region
 
         Private Sub frmMain_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-            ' Any exception below skips every remaining step of the load without a message, but
-            ' the form still opens. Only the registry read has its own handler.
+            ' Any exception below skips every remaining step of the load and shows its message in
+            ' the error label, but the form still opens. Only the registry read has its own
+            ' handler.
             Try
                 Globals.RegistryManager.GeneralOptions.SmartSignature = False
 
@@ -288,6 +289,7 @@ Namespace Forms
                 cboFunctions.SelectedIndex = 1
 
             Catch ex As Exception
+                ShowErrorHandler("Error loading the main window: " & ex.Message)
             End Try
             ' This runs whether or not the load above finished.
             Globals.PublicMessageFormShow(False)
