@@ -28,6 +28,15 @@ Public Class CommandTests
     End Sub
 
     <Fact>
+    Public Sub OnlySignatureCapturesReadTheCaptureFields()
+        Dim input As New CFunctionInput
+        MainWindow.Form.cboFunctions.SelectedItem = CEnums.Functions.Get_Signature_Blocks
+        GetType(FrmMain).GetMethod("CollectFunctionInput", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindow.Form, {input})
+        MainWindow.Form.cboFunctions.SelectedItem = CEnums.Functions.Performing_Signature
+        Assert.Equal(0, input.FirstTouchTimeout)
+    End Sub
+
+    <Fact>
     Public Sub SimpleGoRunsPerformingSignature()
         PinPadStandIn.EnsureRunning()
         Dim f = MainWindow.Form

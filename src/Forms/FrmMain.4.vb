@@ -55,7 +55,7 @@ Partial Public Class FrmMain
             pFunctionInput.RequestId = TextBoxRequestId.Text
 
             If ((cboFunctions.SelectedItem = Classes.CEnums.Functions.Performing_Signature) _
-            Or Classes.CEnums.Functions.Performing_Signature_With_Files) Then
+            Or cboFunctions.SelectedItem = Classes.CEnums.Functions.Performing_Signature_With_Files) Then
                 pFunctionInput.FirstTouchTimeout = ConvertToInt32(txtFirstTouchTimeout.Text)
                 pFunctionInput.TotalTimeout = ConvertToInt32(TextBoxTotalTimeout.Text)
                 pFunctionInput.RaiseTimeout = ConvertToInt32(TextBoxRaiseTimeout.Text)
