@@ -111,6 +111,20 @@ Public Class HandlerTests
     End Sub
 
     <Fact>
+    Public Sub NumberBoxesTakeTextThatIsNoInteger()
+        Dim f = MainWindow.Form
+        f.TextBoxBlockSize.Text = "99999999999"
+        Raise("TextBoxBlockSize_Leave", f.TextBoxBlockSize, EventArgs.Empty)
+        Assert.Equal("7777", f.TextBoxBlockSize.Text)
+        f.TextBoxBlockSize.Text = "1024"
+        Using simple As New FrmSimpleTester
+            simple.txtSimpleAmount.Text = "abc"
+            GetType(FrmSimpleTester).GetMethod("txtSimpleAmount_Leave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(simple, {simple.txtSimpleAmount, EventArgs.Empty})
+            Assert.Equal(1, GetType(FrmSimpleTester).GetProperty("Amount", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(simple))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub InputBoxesKeepTheirRules()
         Dim f = MainWindow.Form
         For Each c In {({f.txtTermNo, "5", "1"}), ({f.txtFileNumber, "20", "14"}), ({f.txtCurrentRecord, "9", "6"}), ({f.txtNotFirstPayment, "5000", "4096"}),

@@ -317,12 +317,12 @@ Partial Public Class FrmMain
 
     Private Sub TextBoxBlockSize_Leave(sender As Object, e As EventArgs) Handles TextBoxBlockSize.Leave
         ' Empty or single-character input falls back to 1024, and values above 7777 are capped.
-        ' For example, "5" becomes "1024", "9000" becomes "7777", and "50" is kept. The text must
-        ' be numeric for Convert.ToInt32.
+        ' For example, "5" becomes "1024", "9000" becomes "7777", and "50" is kept. Val reads any
+        ' text, so a number too large for an Integer is capped as well.
         If TextBoxBlockSize.Text.Length < 2 Then
             TextBoxBlockSize.Text = "1024"
         End If
-        If Convert.ToInt32(TextBoxBlockSize.Text) > 7777 Then
+        If Val(TextBoxBlockSize.Text) > 7777 Then
             TextBoxBlockSize.Text = "7777"
         End If
     End Sub
@@ -425,11 +425,11 @@ Partial Public Class FrmMain
         ' An empty name returns 0 and leaves the current picture unchanged.
         If Not sFilename.Trim = [String].Empty Then
             Try
-                Dim fspatImage As New FileStream(sFilename, FileMode.Open, FileAccess.Read)
-                picSignature2.SizeMode = PictureBoxSizeMode.StretchImage
-                picSignature2.Image = Image.FromStream(fspatImage)
+                Using fspatImage As New FileStream(sFilename, FileMode.Open, FileAccess.Read)
+                    picSignature2.SizeMode = PictureBoxSizeMode.StretchImage
+                    picSignature2.Image = Image.FromStream(fspatImage)
 
-                fspatImage.Close()
+                End Using
                 ' The clear button is enabled only after an image has loaded. Any load error
                 ' returns -1.
                 btnClearSignatureDisplay2.Enabled = True

@@ -83,9 +83,9 @@ Public Class FrmSimpleTester
   End Sub
 
   Private Sub txtSimpleAmount_Leave(sender As Object, e As EventArgs) Handles txtSimpleAmount.Leave
-    If txtSimpleAmount.Text.Trim() <> String.Empty Then
-      ' The text is converted to Integer implicitly, so non-numeric input such as "abc" throws
-      ' here.
+    ' As with the terminal, blank input keeps the previous amount, and so does text that is not a
+    ' whole Integer, such as "abc".
+    If Integer.TryParse(txtSimpleAmount.Text.Trim(), Nothing) Then
       Me.Amount = txtSimpleAmount.Text.Trim()
     End If
   End Sub
