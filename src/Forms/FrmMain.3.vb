@@ -32,7 +32,7 @@ Partial Public Class FrmMain
 
         Dim index As Integer
         Dim i As Integer
-        Dim lastAddedIndex As Integer
+        Dim lastAddedIndex As Integer = -1
         Dim removeKey As Integer
 
         Dim selectThisIndex = -1
@@ -44,7 +44,7 @@ Partial Public Class FrmMain
             cboPorts.Items.Clear()
 
             ConnectedDevices = New Microsoft.VisualBasic.Collection
-            Using searcher = New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_PnPEntity WHERE DeviceID like '%(COM%'")
+            Using searcher = New ManagementObjectSearcher("root\CIMV2", "SELECT * FROM Win32_PnPEntity WHERE Caption like '%(COM%'")
                 For Each queryObject As ManagementObject In searcher.Get
                     ConnectedDevices.Add(CStr(queryObject("Caption")))
                 Next
@@ -92,7 +92,7 @@ Partial Public Class FrmMain
                     Continue For
                 End If
                 Dim unknownDeviceStr As String
-                If ConnectedDevices.Count > 0 Then
+                If ConnectedDevices.Count > i Then
 
                     ' Microsoft.VisualBasic.Collection is 1-based, so i + 1 pairs the first port
                     ' missing from Win32_SerialPort with the first caption collected above. i
@@ -112,20 +112,19 @@ Partial Public Class FrmMain
             Next
 
             'Remove com ports that were erased from end client.
-            For Each thisKeyValue As KeyValuePair(Of Integer, cSerialPort) In SerialPortsDictionary
+            For Each thisKeyValue As KeyValuePair(Of Integer, cSerialPort) In SerialPortsDictionary.ToList()
                 If Not comPortNames.Contains(thisKeyValue.Value.COMPortString) Then
                     removeKey = thisKeyValue.Key
-                    Exit For
+                    SerialPortsDictionary.Remove(removeKey)
                 End If
             Next
-            SerialPortsDictionary.Remove(removeKey)
             For Each port As cSerialPort In SerialPortsDictionary.Values
                 lastAddedIndex = cboPorts.Items.Add(port)
             Next
 
 
             ' selectThisIndex is never changed before this point, so the last port added to the
-            ' combo box always becomes the selection.
+            ' combo box always becomes the selection; with no port it stays -1.
             If selectThisIndex = -1 Then
                 selectThisIndex = lastAddedIndex
             End If
