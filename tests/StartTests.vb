@@ -18,4 +18,16 @@ Public Class StartTests
         GlobalFunction.EnumToListBox(GetType(CEnums.Functions), list)
         Assert.Equal([Enum].GetNames(GetType(CEnums.Functions)), list.Items.Cast(Of Object).Select(Function(i) i.ToString()))
     End Sub
+
+    <Fact>
+    Public Sub StartWithABadIniValueSaysWhy()
+        Dim form As FrmMain = MainWindow.Form
+        UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CaspitPaymentService, "x")
+        Try
+            GetType(FrmMain).GetMethod("frmMain_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+        Finally
+            UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.CaspitPaymentService, "0")
+        End Try
+        Assert.StartsWith("Error loading the main window: ", form.lblErrorHandler.Text)
+    End Sub
 End Class
