@@ -30,16 +30,16 @@ Module EnumDescription
     ''' <summary>
     ''' Same precondition: an out-of-range number such as 99 throws instead of returning text.
     ''' </summary>
-    Public Function ToDescription([PanEntryMode] As CEnums.EnuCurrencyCode) As String
+    Public Function ToDescription([CurrencyCode] As CEnums.EnuCurrencyCode) As String
         Dim des() As DescriptionAttribute = _
-        DirectCast([PanEntryMode].GetType().GetField( _
-        [PanEntryMode].ToString()).GetCustomAttributes( _
+        DirectCast([CurrencyCode].GetType().GetField( _
+        [CurrencyCode].ToString()).GetCustomAttributes( _
         GetType(DescriptionAttribute), False), DescriptionAttribute())
 
         If des.Length > 0 Then
             Return des(0).Description
         Else
-            Return [PanEntryMode].ToString()
+            Return [CurrencyCode].ToString()
         End If
     End Function
 
