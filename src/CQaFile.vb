@@ -14,13 +14,13 @@ Public Class cQaFile
 
 
     ''' <summary>
-    ''' Returns 20001 only when the file is missing; otherwise it returns 0. Load sits outside
+    ''' Returns ErrQaNotExist only when the file is missing; otherwise it returns 0. Load sits outside
     ''' the Try, so malformed XML throws to the caller. Any record error is swallowed, and the
     ''' records added before it stay in the grid.
     ''' </summary>
     Public Function ParseQaFile() As Integer
         If Not My.Computer.FileSystem.FileExists(FullFilePath) Then
-            Return 20001
+            Return Modules.ErrorCodes.ErrQaNotExist
         End If
 
         Dim xmlData As XDocument = XDocument.Load(FullFilePath)

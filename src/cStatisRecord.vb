@@ -21,7 +21,7 @@ Public Class cStatisFile
         'Check if file exists
         If (Not My.Computer.FileSystem.FileExists(FullFilePath)) Then
             'No STATIS file exists
-            Return 20010
+            Return Modules.ErrorCodes.ErrStatisFileNotFound
         End If
 
         'File exists
@@ -49,10 +49,10 @@ Public Class cStatisFile
             Loop
         Catch ex1 As IO.FileNotFoundException
             'this exception is thrown if streamReader is called and there is no file
-            Return 20010
+            Return Modules.ErrorCodes.ErrStatisFileNotFound
         Catch ex2 As IO.DirectoryNotFoundException
             'this exception is thrown if folder was not found
-            Return 20010
+            Return Modules.ErrorCodes.ErrStatisFileNotFound
         Catch ex3 As IO.IOException
             'this exception is thrown if path was invalid
             Return Modules.ErrorCodes.ErrException

@@ -4,7 +4,7 @@ Public Class cTranFile
   Private Property ListViewTRAN As ListView
 
   ''' <summary>
-  ''' Returns 20011 if the file is missing, ErrException if reading it fails, the first record's
+  ''' Returns ErrTranFileNotFound if the file is missing, ErrException if reading it fails, the first record's
   ''' error code, or 0. The list is cleared before reading.
   ''' </summary>
   Public Function ParseTRANFile() As Integer
@@ -14,7 +14,7 @@ Public Class cTranFile
     Dim iParseResult As Integer
 
     If Not My.Computer.FileSystem.FileExists(FullFilePath) Then
-      Return 20011
+      Return Modules.ErrorCodes.ErrTranFileNotFound
     End If
 
     ListViewTRAN.Items.Clear()
@@ -48,9 +48,9 @@ Public Class cTranFile
 
       Loop
     Catch ex As IO.FileNotFoundException
-      Return 20011
+      Return Modules.ErrorCodes.ErrTranFileNotFound
     Catch ex As IO.DirectoryNotFoundException
-      Return 20011
+      Return Modules.ErrorCodes.ErrTranFileNotFound
     Catch ex As IO.IOException
       Return Modules.ErrorCodes.ErrException
     Catch ex As Exception

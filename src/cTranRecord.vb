@@ -69,7 +69,7 @@ Public Class cTranRecord
   ''' <summary>
   ''' Fields are contiguous, each starting where the previous one ends: Amount at 11 for 8, then
   ''' StarAmount at 19. Values are trimmed but not validated. A record shorter than 148 makes
-  ''' Substring throw, so this returns 20006 and keeps the fields already read.
+  ''' Substring throw, so this returns ErrException and keeps the fields already read.
   ''' </summary>
   Public Function ParseTranRecord() As Integer
     Try
@@ -106,7 +106,7 @@ Public Class cTranRecord
       UserData = RawTranRecord.Substring(129, 19).Trim
     Catch ex As Exception
       'return error
-      Return 20006
+      Return ErrorCodes.ErrException
     End Try
     Return 0
   End Function
