@@ -29,10 +29,10 @@ Public Class cQaRecord
         _iIndex = iIndex
     End Sub
 
-    Public Sub New(ByVal sRawQaRecord As XElement, ByVal iIndex As String)
+    Public Sub New(ByVal xeltRawQaRecord As XElement, ByVal sIndex As String)
         'Initialize the memberts
-        Me.Index = iIndex
-        Me.RawQaRecord = sRawQaRecord
+        Me.Index = sIndex
+        Me.RawQaRecord = xeltRawQaRecord
     End Sub
 
     Public Function ParseQaRecordAndAddToListView(ByVal lvQa As DataGridView) As Integer
