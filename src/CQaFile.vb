@@ -26,8 +26,8 @@ Public Class cQaFile
         Dim xmlData As XDocument = XDocument.Load(FullFilePath)
 
         Try
-            For Each xeltTAT As XElement In xmlData.Descendants("Test")
-                Dim CurrentQaRecord As cQaRecord = New cQaRecord(xeltTAT, xeltTAT.Element("ID").Value)
+            For Each xeltTest As XElement In xmlData.Descendants("Test")
+                Dim CurrentQaRecord As cQaRecord = New cQaRecord(xeltTest, xeltTest.Element("ID").Value)
                 ' ListViewQa is set only by the two-argument constructor.
                 CurrentQaRecord.ParseQaRecordAndAddToListView(ListViewQa)
             Next
@@ -60,9 +60,9 @@ Public Class cQaFile
         Dim xmlData As XDocument = XDocument.Load(FullFilePath)
         Dim Answer As String = "Id not Found"
         Try
-            For Each xeltTAT As XElement In xmlData.Descendants("Test")
-                If (id = xeltTAT.Element("ID").Value) Then
-                    Answer = xeltTAT.Element("Request").ToString()
+            For Each xeltTest As XElement In xmlData.Descendants("Test")
+                If (id = xeltTest.Element("ID").Value) Then
+                    Answer = xeltTest.Element("Request").ToString()
                     Exit For
                 End If
             Next
@@ -88,11 +88,11 @@ Public Class cQaFile
         Dim xmlData As XDocument = XDocument.Load(FullFilePath)
         Dim iRes As Integer = 0
         Try
-            For Each xeltTAT As XElement In xmlData.Descendants("Test")
-                If (id = xeltTAT.Element("ID").Value) Then
+            For Each xeltTest As XElement In xmlData.Descendants("Test")
+                If (id = xeltTest.Element("ID").Value) Then
                     ' Exit For follows right after Remove, so only the first Test with this ID
                     ' is deleted and the loop does not go on over the changed tree.
-                    xeltTAT.Remove()
+                    xeltTest.Remove()
 
                     xmlData.Save(FullFilePath)
                     Exit For
@@ -122,9 +122,9 @@ Public Class cQaFile
         Dim xmlData As XDocument = XDocument.Load(FullFilePath)
         Dim iRes As Integer = 0
         Try
-            For Each xeltTAT As XElement In xmlData.Descendants("Test")
-                If (id = xeltTAT.Element("ID").Value) Then
-                    xeltTAT.Element("Description").SetValue(description)
+            For Each xeltTest As XElement In xmlData.Descendants("Test")
+                If (id = xeltTest.Element("ID").Value) Then
+                    xeltTest.Element("Description").SetValue(description)
                     xmlData.Save(FullFilePath)
                     Exit For
                 End If
