@@ -38,9 +38,9 @@ Public Class cStatisFile
             Do While (streamReader.Peek <> -1)
                 iIndex = iIndex + 1
                 Dim sReadRow As String = streamReader.ReadLine()
-                Dim cStatisRecord As cStatisRecord = New cStatisRecord(sReadRow, iIndex)
+                Dim StatisRecord As cStatisRecord = New cStatisRecord(sReadRow, iIndex)
 
-                Dim iRetCode As Integer = cStatisRecord.ParseStatisRecordAndAddToListView(ListViewSTATIS)
+                Dim iRetCode As Integer = StatisRecord.ParseStatisRecordAndAddToListView(ListViewSTATIS)
                 ' The first record that returns non-zero stops reading. Rows already added stay in
                 ' the list view, and Finally still closes the file.
                 If (iRetCode <> 0) Then
