@@ -5,12 +5,10 @@ Public Class GlobalFunction
     Public Shared Sub EnumToListBox(ByVal enumType As Type, ByRef theListBox As ListBox)
         Dim Values As Array = [Enum].GetValues(enumType)
         Dim Item As String
-        Dim LvwItm As ListViewItem
-        Dim Val_Renamed As Integer
+        Dim iValue As Integer
 
-        For Each Val_Renamed In Values
-            Item = [Enum].GetName(enumType, Val_Renamed)
-            LvwItm = New ListViewItem(Item, Val_Renamed.ToString)
+        For Each iValue In Values
+            Item = [Enum].GetName(enumType, iValue)
 
             theListBox.Items.Add(Item)
         Next
