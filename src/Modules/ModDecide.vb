@@ -12,17 +12,11 @@ Module ModDecide
     Public Sub Main()
         Dim Form As New FrmMain
 
-        Dim sFullClientName As String = String.Empty
-        sFullClientName = System.Reflection.Assembly.GetEntryAssembly.Location
-        sFullClientName = sFullClientName.Substring((sFullClientName.LastIndexOf("\", StringComparison.Ordinal) + 1))
-
         Try
 
             ' Errors while loading options are ignored, so the main window still opens with
             ' whatever options were already set.
             Globals.RegistryManager.GeneralOptions.LoadAllOptionsFromRegistry()
-
-            Dim sEvtetecServiceName As String = Globals.RegistryManager.GeneralOptions.CaspitPaymentServiceName
         Catch ex As Exception
 
         End Try
