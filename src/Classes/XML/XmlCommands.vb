@@ -134,19 +134,18 @@ Namespace Classes.XML
                     ' Finally blocks still run, but ResponseXML keeps the NUL-cleaned input rather
                     ' than the reformatted text. Properties already set from text read before the
                     ' error keep those values.
-                    ParseResponseXml = 20006
-                    Return ParseResponseXml
+                    Return 20006
                 Finally
                     ' Disposing the writer flushes its buffered output into oSbForXml. This must
                     ' happen before the builder is read below, or the tail of the response could
                     ' be missing.
                     If (Not (oXmlTrimmer) Is Nothing) Then
-                        DirectCast(oXmlTrimmer, IDisposable).Dispose()
+                        oXmlTrimmer.Dispose()
                     End If
                 End Try
             Finally
                 If (Not (oXmlReader) Is Nothing) Then
-                    DirectCast(oXmlReader, IDisposable).Dispose()
+                    oXmlReader.Dispose()
                 End If
             End Try
 
@@ -265,16 +264,15 @@ Namespace Classes.XML
 
 
                 Catch
-                    ParseResponseXml = 20006
-                    Return ParseResponseXml
+                    Return 20006
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
-                        DirectCast(oXmlTrimmer, IDisposable).Dispose()
+                        oXmlTrimmer.Dispose()
                     End If
                 End Try
             Finally
                 If (Not (oXmlReader) Is Nothing) Then
-                    DirectCast(oXmlReader, IDisposable).Dispose()
+                    oXmlReader.Dispose()
                 End If
             End Try
 
@@ -395,16 +393,15 @@ Namespace Classes.XML
 
 
                 Catch
-                    ParseResponseXml = 20006
-                    Return ParseResponseXml
+                    Return 20006
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
-                        DirectCast(oXmlTrimmer, IDisposable).Dispose()
+                        oXmlTrimmer.Dispose()
                     End If
                 End Try
             Finally
                 If (Not (oXmlReader) Is Nothing) Then
-                    DirectCast(oXmlReader, IDisposable).Dispose()
+                    oXmlReader.Dispose()
                 End If
             End Try
 
@@ -513,16 +510,15 @@ Namespace Classes.XML
 
 
                 Catch
-                    ParseResponseXml = 20006
-                    Return ParseResponseXml
+                    Return 20006
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
-                        DirectCast(oXmlTrimmer, IDisposable).Dispose()
+                        oXmlTrimmer.Dispose()
                     End If
                 End Try
             Finally
                 If (Not (oXmlReader) Is Nothing) Then
-                    DirectCast(oXmlReader, IDisposable).Dispose()
+                    oXmlReader.Dispose()
                 End If
             End Try
 
@@ -633,16 +629,15 @@ Namespace Classes.XML
 
 
                 Catch
-                    ParseResponseXml = 20006
-                    Return ParseResponseXml
+                    Return 20006
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
-                        DirectCast(oXmlTrimmer, IDisposable).Dispose()
+                        oXmlTrimmer.Dispose()
                     End If
                 End Try
             Finally
                 If (Not (oXmlReader) Is Nothing) Then
-                    DirectCast(oXmlReader, IDisposable).Dispose()
+                    oXmlReader.Dispose()
                 End If
             End Try
 
@@ -725,16 +720,15 @@ Namespace Classes.XML
 
 
                 Catch
-                    ParseResponseXml = 20006
-                    Return ParseResponseXml
+                    Return 20006
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
-                        DirectCast(oXmlTrimmer, IDisposable).Dispose()
+                        oXmlTrimmer.Dispose()
                     End If
                 End Try
             Finally
                 If (Not (oXmlReader) Is Nothing) Then
-                    DirectCast(oXmlReader, IDisposable).Dispose()
+                    oXmlReader.Dispose()
                 End If
             End Try
 
@@ -856,16 +850,15 @@ Namespace Classes.XML
 
 
                 Catch
-                    ParseResponseXml = 20006
-                    Return ParseResponseXml
+                    Return 20006
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
-                        DirectCast(oXmlTrimmer, IDisposable).Dispose()
+                        oXmlTrimmer.Dispose()
                     End If
                 End Try
             Finally
                 If (Not (oXmlReader) Is Nothing) Then
-                    DirectCast(oXmlReader, IDisposable).Dispose()
+                    oXmlReader.Dispose()
                 End If
             End Try
 
