@@ -88,7 +88,7 @@ Public Class CXmlCheckPosConnection
             Catch ex As Exception
                 ' The early return skips the reassignment below, so ResponseXML stays the
                 ' unformatted reply.
-                Return 20006
+                Return Modules.ErrorCodes.ErrException
             Finally
                 If Not writer Is Nothing Then
                     writer.Dispose()

@@ -85,7 +85,7 @@ Public Class CXmlCheckPrinterStatus
             Catch ex As Exception
                 ' ResponseXML keeps the raw text with NULs replaced. ResultCode may already hold a
                 ' value read before the failure.
-                Return 20006
+                Return Modules.ErrorCodes.ErrException
             Finally
                 If Not writer Is Nothing Then
                     writer.Dispose()

@@ -102,7 +102,7 @@ Namespace Classes.XML
             ' An empty reply gets the same code, 20022, as a failure to set up the reader or
             ' writer.
             If String.IsNullOrEmpty(ResponseXML) Then
-                Return 20022
+                Return Modules.ErrorCodes.ErrXmlOutputParse
             End If
 
             ' The raw reply is logged and shown before NUL characters are replaced, so the screen
@@ -149,7 +149,7 @@ Namespace Classes.XML
                                 End Select
                             End While
                         Catch
-                            Return 20006
+                            Return Modules.ErrorCodes.ErrException
                         End Try
                     End Using
                 End Using
@@ -158,7 +158,7 @@ Namespace Classes.XML
                 ' ResultCode.
                 ReturnCode = 0
             Catch ex As Exception
-                ReturnCode = 20022
+                ReturnCode = Modules.ErrorCodes.ErrXmlOutputParse
 
             End Try
 
@@ -205,7 +205,7 @@ Namespace Classes.XML
                 Return 0
             Catch ex As Exception
                 'there was an error reading the file
-                Return 20006
+                Return Modules.ErrorCodes.ErrException
             End Try
         End Function
 

@@ -133,7 +133,7 @@ Namespace Classes.XML
                         ' On any read or write error this returns early. ResponseXML and Receipt
                         ' keep their old values, and ResultCode keeps whatever was read before the
                         ' failure.
-                        Return 20006
+                        Return Modules.ErrorCodes.ErrException
                     End Try
 
                 End Using
@@ -146,9 +146,9 @@ Namespace Classes.XML
             Try
                 Receipt = JsonConvert.DeserializeObject(Of cReceipt)(Tag)
             Catch
-                Return 20006
+                Return Modules.ErrorCodes.ErrException
             End Try
-            If Receipt Is Nothing Then Return 20006
+            If Receipt Is Nothing Then Return Modules.ErrorCodes.ErrException
 
             If Globals.RegistryManager.GeneralOptions.AutoPrintReceipt Then
                 ' Only R values "00" or "0" count as success. Any other value prints a single
@@ -269,7 +269,7 @@ Namespace Classes.XML
 
             Catch ex As Exception
                 Globals.DllLog(ex.Message)
-                Return 20006
+                Return Modules.ErrorCodes.ErrException
             End Try
 
             Return 0

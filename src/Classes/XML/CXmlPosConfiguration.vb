@@ -127,7 +127,7 @@ Namespace Classes.XML
 
                     Catch
                         ' ResultCode may already hold a value read before the failure.
-                        Return 20006
+                        Return Modules.ErrorCodes.ErrException
                     End Try
 
                 End Using

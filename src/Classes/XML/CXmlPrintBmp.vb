@@ -83,7 +83,7 @@ Namespace Classes.XML
                     Catch
                         ' On any XML error this returns before ResponseXML is replaced. ResultCode
                         ' may still hold an earlier value.
-                        Return 20006
+                        Return Modules.ErrorCodes.ErrException
                     End Try
 
                 End Using
@@ -173,7 +173,7 @@ Namespace Classes.XML
 
                     Catch
                         ' ResponseXML stays raw when this returns.
-                        Return 20006
+                        Return Modules.ErrorCodes.ErrException
                     End Try
 
                 End Using

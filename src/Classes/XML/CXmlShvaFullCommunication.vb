@@ -89,7 +89,7 @@ Namespace Classes.XML
                     Catch
                         ' On any XML error this returns early. The totals and ResultCode may hold
                         ' values read before the failure, and ResponseXML stays raw.
-                        Return 20006
+                        Return Modules.ErrorCodes.ErrException
                     End Try
 
                 End Using

@@ -84,7 +84,7 @@ Namespace Classes.XML
 
                     Catch
                         ' On any XML error, ResponseXML is left as received.
-                        Return 20006
+                        Return Modules.ErrorCodes.ErrException
                     End Try
 
                 End Using

@@ -127,7 +127,7 @@ Public Class CXmlSoftwareUpdate
                     ' Any exception in the loop, such as malformed XML or a ResultCode beyond
                     ' Integer range, returns 20006. ResponseXML then stays the NUL-cleaned input,
                     ' not the reformatted copy.
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
 
                 End Try
 

@@ -127,7 +127,7 @@ Public Class CXmlSwipeRequest
                 Catch
                     ' Tracks and codes read before a parse failure stay set when 20006 is
                     ' returned.
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
 
                 End Try
 

@@ -135,7 +135,7 @@ Public Class CXmlTransactionQuery
                 Catch
                     ' On failure ResponseXML stays the NUL-cleaned input rather than the
                     ' reformatted copy.
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
 
                 End Try
 

@@ -134,7 +134,7 @@ Namespace Classes.XML
                     ' Finally blocks still run, but ResponseXML keeps the NUL-cleaned input rather
                     ' than the reformatted text. Properties already set from text read before the
                     ' error keep those values.
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
                 Finally
                     ' Disposing the writer flushes its buffered output into oSbForXml. This must
                     ' happen before the builder is read below, or the tail of the response could
@@ -264,7 +264,7 @@ Namespace Classes.XML
 
 
                 Catch
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
                         oXmlTrimmer.Dispose()
@@ -393,7 +393,7 @@ Namespace Classes.XML
 
 
                 Catch
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
                         oXmlTrimmer.Dispose()
@@ -510,7 +510,7 @@ Namespace Classes.XML
 
 
                 Catch
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
                         oXmlTrimmer.Dispose()
@@ -629,7 +629,7 @@ Namespace Classes.XML
 
 
                 Catch
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
                         oXmlTrimmer.Dispose()
@@ -720,7 +720,7 @@ Namespace Classes.XML
 
 
                 Catch
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
                         oXmlTrimmer.Dispose()
@@ -850,7 +850,7 @@ Namespace Classes.XML
 
 
                 Catch
-                    Return 20006
+                    Return Modules.ErrorCodes.ErrException
                 Finally
                     If (Not (oXmlTrimmer) Is Nothing) Then
                         oXmlTrimmer.Dispose()
