@@ -154,24 +154,24 @@ Namespace Classes.XML
                 ' Only R values "00" or "0" count as success. Any other value prints a single
                 ' error slip instead.
                 If Receipt.R = "00" OrElse Receipt.R = "0" Then
-                    Dim begintaskPrint As Task = New Task(Sub()
+                    Dim customerCopyTask As Task = New Task(Sub()
                                                               PrintReceipt("עותק ללקוח")
                                                           End Sub)
-                    Dim beginTaskPrint2 As Task = New Task(Sub()
+                    Dim registerCopyTask As Task = New Task(Sub()
                                                                PrintReceipt("עותק לקופה")
                                                            End Sub)
 
                     ' The customer copy finishes before the register copy starts, so the two never
                     ' write to the shared Printer at once. The second task is not awaited, so
                     ' parsing returns while it still prints.
-                    begintaskPrint.Start()
-                    begintaskPrint.Wait()
-                    beginTaskPrint2.Start()
+                    customerCopyTask.Start()
+                    customerCopyTask.Wait()
+                    registerCopyTask.Start()
                 Else
-                    Dim beginTaskPrint3 As Task = New Task(Sub()
+                    Dim errorSlipTask As Task = New Task(Sub()
                                                                PrintReceipt("שגיאה")
                                                            End Sub)
-                    beginTaskPrint3.Start()
+                    errorSlipTask.Start()
                 End If
 
             End If
@@ -292,10 +292,10 @@ Namespace Classes.XML
             linesPrinted += 1
 
             yPos = topMargin + (linesPrinted * PrintFont.GetHeight(ev.Graphics))
-            Dim s = Receipt.T + " " + Receipt.D
-            Dim posCenter = (marginWidth - ev.Graphics.MeasureString(s, PrintFont).Width) / 2
+            Dim timeAndDate = Receipt.T + " " + Receipt.D
+            Dim posCenter = (marginWidth - ev.Graphics.MeasureString(timeAndDate, PrintFont).Width) / 2
 
-            ev.Graphics.DrawString(s, PrintFont, Brushes.Black, posCenter, yPos, New StringFormat(StringFormatFlags.DirectionRightToLeft))
+            ev.Graphics.DrawString(timeAndDate, PrintFont, Brushes.Black, posCenter, yPos, New StringFormat(StringFormatFlags.DirectionRightToLeft))
 
             linesPrinted += 1
 
