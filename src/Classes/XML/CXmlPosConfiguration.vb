@@ -34,39 +34,39 @@ Namespace Classes.XML
                     ' members changes what the terminal receives.
                     writer.WriteElementString("TokenType", Convert.ToInt32(TokenType).ToString())
 
-                    Dim g As String
+                    Dim flagText As String
                     ' Every flag is sent as "1" or "0".
-                    If AskSignature = False Then g = "0" Else g = "1"
-                    writer.WriteElementString("AskSignature", g)
+                    If AskSignature = False Then flagText = "0" Else flagText = "1"
+                    writer.WriteElementString("AskSignature", flagText)
 
-                    If UseSignatureServer = False Then g = "0" Else g = "1"
-                    writer.WriteElementString("UseSigServer", g)
+                    If UseSignatureServer = False Then flagText = "0" Else flagText = "1"
+                    writer.WriteElementString("UseSigServer", flagText)
 
                     writer.WriteElementString("SigServerType", Convert.ToInt32(SignatureServerType).ToString())
 
                     writer.WriteElementString("SignatureTimeout", SignatureTimeout.ToString())
 
-                    If SendFullPANtoSignatureServer = False Then g = "0" Else g = "1"
-                    writer.WriteElementString("SigFullPAN", g)
+                    If SendFullPANtoSignatureServer = False Then flagText = "0" Else flagText = "1"
+                    writer.WriteElementString("SigFullPAN", flagText)
 
                     writer.WriteElementString("SigFileType", Convert.ToInt32(SignatureFileType).ToString())
 
-                    If SelfServiceFlag Then g = "1" Else g = "0"
-                    writer.WriteElementString("SelfService", g)
+                    If SelfServiceFlag Then flagText = "1" Else flagText = "0"
+                    writer.WriteElementString("SelfService", flagText)
 
-                    If SmartSignature Then g = "1" Else g = "0"
-                    writer.WriteElementString("SmartSignature", g)
+                    If SmartSignature Then flagText = "1" Else flagText = "0"
+                    writer.WriteElementString("SmartSignature", flagText)
 
-                    If BlockIdleSwipe Then g = "1" Else g = "0"
-                    writer.WriteElementString("BlockIdleSwipe", g)
+                    If BlockIdleSwipe Then flagText = "1" Else flagText = "0"
+                    writer.WriteElementString("BlockIdleSwipe", flagText)
 
                     ' IIf returns Object, which becomes the string "1" or "0" here. Both branches
                     ' are constants, so evaluating both has no side effect.
-                    g = IIf(SmartSwipe, "1", "0")
-                    writer.WriteElementString("SmartSwipe", g)
+                    flagText = IIf(SmartSwipe, "1", "0")
+                    writer.WriteElementString("SmartSwipe", flagText)
 
-                    g = IIf(BlockDoubleTrans, "1", "0")
-                    writer.WriteElementString("BlockDoubleTrans", g)
+                    flagText = IIf(BlockDoubleTrans, "1", "0")
+                    writer.WriteElementString("BlockDoubleTrans", flagText)
                 End If
 
                 writer.WriteEndElement()
