@@ -35,7 +35,7 @@ Public Class CXmlCheckPosConnection
 
     Public Overrides Function ParseResponseXml() As Integer
         Dim sStringBuilder As StringBuilder = New StringBuilder()
-        Dim LastParam = ""
+        Dim LastElementName = ""
 
         Dim readerSettings = New XmlReaderSettings()
         ' Replacing NUL with a space keeps the reader from throwing on an illegal XML character.
@@ -64,11 +64,11 @@ Public Class CXmlCheckPosConnection
 
                             ' Remembers only the last start tag. A text node after a nested end
                             ' tag is credited to that inner element.
-                            LastParam = reader.Name
+                            LastElementName = reader.Name
                         Case XmlNodeType.Text
                             writer.WriteString(reader.Value)
 
-                            If LastParam = "ResultCode" Then
+                            If LastElementName = "ResultCode" Then
                                 ' A non-numeric value yields 0. An out-of-range number overflows
                                 ' CInt and ends the parse with 20006.
                                 ResultCode = CInt(Val(reader.Value))

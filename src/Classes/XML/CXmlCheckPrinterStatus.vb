@@ -33,7 +33,7 @@ Public Class CXmlCheckPrinterStatus
 
     Public Overrides Function ParseResponseXml() As Integer
         Dim sStringBuilder As StringBuilder = New StringBuilder()
-        Dim LastParam = ""
+        Dim LastElementName = ""
 
         Dim readerSettings = New XmlReaderSettings()
         ' NUL is not a legal XML character, so Read would throw on it and the parse would return
@@ -63,11 +63,11 @@ Public Class CXmlCheckPrinterStatus
 
                             ' Text is matched to the most recently opened element. This is not
                             ' reset on end tags.
-                            LastParam = reader.Name
+                            LastElementName = reader.Name
                         Case XmlNodeType.Text
                             writer.WriteString(reader.Value)
 
-                            If LastParam = "ResultCode" Then
+                            If LastElementName = "ResultCode" Then
                                 ' Val takes the leading number, so "12abc" gives 12 and "" gives
                                 ' 0. A value too large for CInt throws and yields 20006.
                                 ResultCode = CInt(Val(reader.Value))
