@@ -97,7 +97,7 @@ Namespace Classes.XML
             Dim oSb As New StringBuilder()
             Dim ReturnCode As Integer
             Dim ElemName As String = ""
-            Dim sT As New XmlReaderSettings()
+            Dim readerSettings As New XmlReaderSettings()
 
             ' An empty reply gets the same code, 20022, as a failure to set up the reader or
             ' writer.
@@ -112,9 +112,9 @@ Namespace Classes.XML
             ' NUL is not a legal XML character and would make the reader throw, so each one
             ' becomes a space.
             ResponseXML = ResponseXML.Replace(vbNullChar, " ")
-            sT.IgnoreWhitespace = True
+            readerSettings.IgnoreWhitespace = True
             Try
-                Using oReader As XmlReader = XmlReader.Create(New StringReader(ResponseXML), sT)
+                Using oReader As XmlReader = XmlReader.Create(New StringReader(ResponseXML), readerSettings)
                     Using oWriter As XmlWriter = XmlWriter.Create(oSb,
                                         New XmlWriterSettings() With {.Indent = True,
                                                                       .IndentChars = "    ",

@@ -42,8 +42,8 @@ Public Class CXmlSoftwareUpdate
 
             ' Only top-level files are listed, one Filename element per file with its full path.
             ' An empty folder sends none.
-            For Each FL As FileInfo In ImageDIR.GetFiles()
-                writer.WriteElementString("Filename", FL.FullName)
+            For Each imageFile As FileInfo In ImageDIR.GetFiles()
+                writer.WriteElementString("Filename", imageFile.FullName)
             Next
             writer.WriteEndElement()
 
