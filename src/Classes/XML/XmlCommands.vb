@@ -19,7 +19,6 @@ Namespace Classes.XML
             Dim oSettings As New XmlWriterSettings()
 
             Dim sbForXml As New StringBuilder
-            Dim sTmpReq As String
 
             ' No declaration is written, so RequestXML begins directly with the root element.
             oSettings.OmitXmlDeclaration = True
@@ -37,10 +36,8 @@ Namespace Classes.XML
                 oWriter.WriteElementString("TerminalId", Me.TerminalId)
                 ' The lamp state is sent as an integer, not a name. If it is a Boolean,
                 ' Convert.ToInt32 gives 1 for True, not the -1 that CInt would give.
-                sTmpReq = Convert.ToInt32(Me.MSRLed).ToString
-                oWriter.WriteElementString("MSRLed", sTmpReq)
-                sTmpReq = Convert.ToInt32(Me.SmartCardReaderLed).ToString
-                oWriter.WriteElementString("SmartCardReaderLed", sTmpReq)
+                oWriter.WriteElementString("MSRLed", Convert.ToInt32(Me.MSRLed).ToString)
+                oWriter.WriteElementString("SmartCardReaderLed", Convert.ToInt32(Me.SmartCardReaderLed).ToString)
 
                 oWriter.WriteEndElement()
             End Using
