@@ -24,16 +24,16 @@ Public Class CXmlSoftwareUpdate
 
         Dim ImageDIR As DirectoryInfo = New DirectoryInfo(Globals.FunctionInput.ImageFullFilePath)
 
-        Dim XmlWriterSettings As XmlWriterSettings = New XmlWriterSettings()
+        Dim writerSettings As XmlWriterSettings = New XmlWriterSettings()
         Dim SBuilder As StringBuilder = New StringBuilder()
 
-        XmlWriterSettings.OmitXmlDeclaration = True
-        XmlWriterSettings.Indent = True
-        XmlWriterSettings.IndentChars = "    "
+        writerSettings.OmitXmlDeclaration = True
+        writerSettings.Indent = True
+        writerSettings.IndentChars = "    "
 
         ' The writer flushes into SBuilder when it is disposed, so RequestXML is read only after
         ' the Using block.
-        Using writer As XmlWriter = XmlWriter.Create(SBuilder, XmlWriterSettings)
+        Using writer As XmlWriter = XmlWriter.Create(SBuilder, writerSettings)
 
             writer.WriteStartElement("SoftwareUpdate")
 
@@ -60,21 +60,21 @@ Public Class CXmlSoftwareUpdate
 
         Dim LastElementName As String = ""
 
-        Dim XmlReaderSettings = New XmlReaderSettings()
+        Dim readerSettings = New XmlReaderSettings()
         ' NUL is not a legal XML character and the reader would reject it, so each one becomes a
         ' space before parsing.
         ResponseXML = ResponseXML.Replace(ControlChars.NullChar, " "c)
-        XmlReaderSettings.IgnoreWhitespace = True
+        readerSettings.IgnoreWhitespace = True
 
-        Using reader As XmlReader = XmlReader.Create(New StringReader(ResponseXML), XmlReaderSettings)
+        Using reader As XmlReader = XmlReader.Create(New StringReader(ResponseXML), readerSettings)
 
-            Dim XmlWriterSettings = New XmlWriterSettings()
+            Dim writerSettings = New XmlWriterSettings()
 
-            XmlWriterSettings.Indent = True
-            XmlWriterSettings.IndentChars = "    "
-            XmlWriterSettings.OmitXmlDeclaration = True
+            writerSettings.Indent = True
+            writerSettings.IndentChars = "    "
+            writerSettings.OmitXmlDeclaration = True
 
-            Using writer As XmlWriter = XmlWriter.Create(SBuilder, XmlWriterSettings)
+            Using writer As XmlWriter = XmlWriter.Create(SBuilder, writerSettings)
 
                 Try
 

@@ -14,14 +14,14 @@ Public Class CXmlTransactionQuery
 
     Public Overrides Function BuildRequestXml() As Integer
 
-        Dim XmlWriterSettings As XmlWriterSettings = New XmlWriterSettings()
+        Dim writerSettings As XmlWriterSettings = New XmlWriterSettings()
         Dim SBuilder As StringBuilder = New StringBuilder()
 
-        XmlWriterSettings.OmitXmlDeclaration = True
-        XmlWriterSettings.Indent = True
-        XmlWriterSettings.IndentChars = "    "
+        writerSettings.OmitXmlDeclaration = True
+        writerSettings.Indent = True
+        writerSettings.IndentChars = "    "
 
-        Using writer As XmlWriter = XmlWriter.Create(SBuilder, XmlWriterSettings)
+        Using writer As XmlWriter = XmlWriter.Create(SBuilder, writerSettings)
 
             writer.WriteStartElement("TransactionQuery")
 
@@ -51,20 +51,20 @@ Public Class CXmlTransactionQuery
 
         Dim LastElementName As String = ""
 
-        Dim XmlReaderSettings = New XmlReaderSettings()
+        Dim readerSettings = New XmlReaderSettings()
         ' NUL is not a legal XML character, so it becomes a space before the reader sees it.
         ResponseXML = ResponseXML.Replace(ControlChars.NullChar, " "c)
-        XmlReaderSettings.IgnoreWhitespace = True
+        readerSettings.IgnoreWhitespace = True
 
-        Using reader As XmlReader = XmlReader.Create(New StringReader(ResponseXML), XmlReaderSettings)
+        Using reader As XmlReader = XmlReader.Create(New StringReader(ResponseXML), readerSettings)
 
-            Dim XmlWriterSettings = New XmlWriterSettings()
+            Dim writerSettings = New XmlWriterSettings()
 
-            XmlWriterSettings.Indent = True
-            XmlWriterSettings.IndentChars = "    "
-            XmlWriterSettings.OmitXmlDeclaration = True
+            writerSettings.Indent = True
+            writerSettings.IndentChars = "    "
+            writerSettings.OmitXmlDeclaration = True
 
-            Using writer As XmlWriter = XmlWriter.Create(SBuilder, XmlWriterSettings)
+            Using writer As XmlWriter = XmlWriter.Create(SBuilder, writerSettings)
 
                 Try
 
