@@ -157,17 +157,17 @@ Public Class FrmGeneralSettings
 
     Private Sub PopulateInstalledPrintersCombo()
         ' Add list of installed printers found to the combo box.
-        ' The pkInstalledPrinters string will be used to provide the display string.
+        ' The printerName string will be used to provide the display string.
         Dim index As Integer
         Dim defaultPrinterIndex As Integer = -1
         For index = 0 To Printing.PrinterSettings.InstalledPrinters.Count - 1
-            Dim pkInstalledPrinters As String = Printing.PrinterSettings.InstalledPrinters.Item(index)
+            Dim printerName As String = Printing.PrinterSettings.InstalledPrinters.Item(index)
             ' Skipping names already in the list keeps a repeat call from adding duplicates. The
             ' saved-printer index below is an InstalledPrinters index, so it matches the combo
             ' only when the combo was empty before this loop.
-            If Not cmbPrinters.Items.Contains(pkInstalledPrinters) Then cmbPrinters.Items.Add(pkInstalledPrinters)
+            If Not cmbPrinters.Items.Contains(printerName) Then cmbPrinters.Items.Add(printerName)
 
-            If pkInstalledPrinters.Equals(GeneralOptions.PrinterName) Then
+            If printerName.Equals(GeneralOptions.PrinterName) Then
                 defaultPrinterIndex = index
             End If
 
