@@ -51,7 +51,7 @@ Public Class FrmGeneralSettings
         ' Typed text here is digits only; as with the serial port below, Val gives 0 for empty
         ' text and stops at the first non-digit of pasted text.
         GeneralOptions.TCPPortNumber = Val(txtTcpPort.Text)
-        GeneralOptions.IdleSwipeListener = CType(IIf(String.IsNullOrEmpty(txtIdleSwipeListener.Text), "127.0.0.1/1200", txtIdleSwipeListener.Text.Trim), String)
+        GeneralOptions.IdleSwipeListener = IIf(String.IsNullOrEmpty(txtIdleSwipeListener.Text), "127.0.0.1/1200", txtIdleSwipeListener.Text.Trim)
 
         ' An unchecked box leaves InterfaceType at its previous value.
         If chbTcpServerEnabled.Checked = True Then
