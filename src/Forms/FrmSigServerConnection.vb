@@ -235,8 +235,7 @@ Public NotInheritable Class FrmSigServerConnection
         Me.MyOpenFileDialog.Multiselect = False
         Me.MyOpenFileDialog.ValidateNames = True
 
-        Dim mySaveFile As DialogResult = Me.MyOpenFileDialog.ShowDialog
-        If mySaveFile = Windows.Forms.DialogResult.OK Then
+        If Me.MyOpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.textBoxSignatureFile.Text = Me.MyOpenFileDialog.FileName
             ' After a signature file is picked, the details file is reloaded. If that file exists,
             ' the form switches to clipboard mode.
@@ -256,8 +255,7 @@ Public NotInheritable Class FrmSigServerConnection
         Me.MyOpenFileDialog.Multiselect = False
         Me.MyOpenFileDialog.ValidateNames = True
 
-        Dim mySaveFile As DialogResult = Me.MyOpenFileDialog.ShowDialog
-        If mySaveFile = Windows.Forms.DialogResult.OK Then
+        If Me.MyOpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.textBoxTransactionDetailsFile.Text = Me.MyOpenFileDialog.FileName
             Me.textBoxFromClipboard.Text = System.IO.File.ReadAllText(Me.textBoxTransactionDetailsFile.Text)
             If Me.textBoxFromClipboard.Text = "" Then Windows.Forms.Clipboard.Clear() Else Windows.Forms.Clipboard.SetText(Me.textBoxFromClipboard.Text)
@@ -318,8 +316,7 @@ Public NotInheritable Class FrmSigServerConnection
         Me.MyOpenFileDialog.Multiselect = False
         Me.MyOpenFileDialog.ValidateNames = True
 
-        Dim mySaveFile As DialogResult = Me.MyOpenFileDialog.ShowDialog
-        If mySaveFile = Windows.Forms.DialogResult.OK Then
+        If Me.MyOpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Opens the chosen file through Explorer rather than reading it here.
             Process.Start("explorer", Me.MyOpenFileDialog.FileName)
         End If
