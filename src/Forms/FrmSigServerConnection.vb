@@ -35,12 +35,12 @@ Public NotInheritable Class FrmSigServerConnection
     End Sub
     Private Sub buttonApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonApply.Click
         If System.IO.File.Exists(Me.textBoxSignatureFile.Text) Then
-            Dim c As New CaspitPayment.RequestTreatment
+            Dim deal As New CaspitPayment.RequestTreatment
             Dim sigVector As String = System.IO.File.ReadAllText(Me.textBoxSignatureFile.Text)
             ' The transaction string always comes from textBoxFromClipboard, whatever the selected
             ' mode. File mode and the build button fill that box first, so it must be filled
             ' before Apply.
-            Dim Status As Int32 = c.GetSigServerTransactionId(Me.textBoxFromClipboard.Text, sigVector)
+            Dim Status As Int32 = deal.GetSigServerTransactionId(Me.textBoxFromClipboard.Text, sigVector)
 
             ' A positive status is the transaction ID. Zero through -7 have fixed messages, and
             ' anything below -7 is shown as the raw code.
