@@ -18,10 +18,10 @@ Public Class SwipeListener
 
     End Sub
     Private Sub SwipeListener_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Disposes(True)
+        DisposeServer(True)
     End Sub
 
-    Protected Overloads Sub Disposes(ByVal Disposing As Boolean)
+    Protected Overloads Sub DisposeServer(ByVal Disposing As Boolean)
         ' do disposal of this instance
         If Disposing Then
             ' This stays Nothing until Start has been pressed.
