@@ -208,7 +208,7 @@ Public NotInheritable Class FrmSigServerConnection
         End If
     End Sub
 
-    Private Sub buttonBuild_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonToClipboard.Click
+    Private Sub buttonToClipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonToClipboard.Click
         ' Field order here must match the indexes in ButtonBuildTransactionDetails_Click. A field
         ' value that contains ';' shifts all later fields.
         Me.textBoxFromClipboard.Text = Me.TextBox01.Text & ";" & Me.TextBox02.Text & ";" & Me.TextBox03.Text & ";" & Me.TextBox04.Text & ";" & Me.TextBox05.Text & ";" & Me.TextBox06.Text & ";" & Me.TextBox07.Text & ";" & Me.TextBox08.Text & ";" & Me.TextBox09.Text & ";" & Me.TextBox10.Text & ";" & Me.TextBox11.Text & ";" & Me.TextBox12.Text & ";" & Me.TextBox13.Text & ";" & Me.TextBox14.Text & ";" & Me.TextBox15.Text & ";" & Me.TextBox16.Text
