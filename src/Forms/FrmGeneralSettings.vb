@@ -210,7 +210,7 @@ Public Class FrmGeneralSettings
     End Sub
 
 
-    Private Sub txtAddressForPing_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWindowsServiceIP.KeyPress, txtIdleSwipeListener.KeyPress
+    Private Sub txtAddress_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWindowsServiceIP.KeyPress, txtIdleSwipeListener.KeyPress
         Util.AddressKeyPress(sender, e)
     End Sub
 
