@@ -52,7 +52,7 @@ Public Class CheckPinPadCommunicationForm
         Me.chkCheckReportServer.Checked = Input.CheckReportServer
     End Sub
 
-    Private Sub btnCancel_Click_1(sender As Object, e As EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
@@ -60,7 +60,7 @@ Public Class CheckPinPadCommunicationForm
     ''' <summary>
     ''' Input is written only here, so closing through Cancel leaves the settings as they were.
     ''' </summary>
-    Private Sub btnOk_Click_1(sender As Object, e As EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
         'check its checked value and save 
         Input.CheckShva = Me.chkCheckShva.Checked
         Input.CheckSwitch = Me.chkCheckSwitch.Checked
