@@ -41,7 +41,7 @@ Public Class SwipeListener
         End If
     End Sub
 
-    Private Delegate Sub UpdateListDelegate(itemName As String)
+    Private Delegate Sub UpdateListDelegate(record As String)
 
     
     Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles btnStart.Click
