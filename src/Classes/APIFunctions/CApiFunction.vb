@@ -20,7 +20,7 @@ Public Class CApiFunction
             Return pFunctionInput.Command.ExecuteXml(qaXml)
         Catch ex As Exception
             DllLog(ex.Message)
-            Return 20006     'Technical error, please try again
+            Return Modules.ErrorCodes.ErrException     'Technical error, please try again
         Finally
             PublicMessageFormShow(False)
             _deal.StopServer()

@@ -26,7 +26,7 @@ Namespace Classes.Commands
         ''' command comes from GetXml through Request.
         ''' </summary>
         Public Overrides Function BuildRequestXml() As Integer
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Function
 
         Public Function IsSupported() As Boolean Implements ICommand.IsSupported
@@ -61,7 +61,7 @@ Namespace Classes.Commands
                 i = deal.PerformingTransactionObj(_input, _output)
             Catch ex As Exception
                 Opener.AddToLog(ex.Message, True)
-                i = 20023
+                i = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
             End Try
 
             ResponseXML = _output.Xml
@@ -88,7 +88,7 @@ Namespace Classes.Commands
                 i = _deal.PerformingTransactionXml(xml, strRes)
             Catch ex As Exception
                 Opener.AddToLog(ex.Message, True)
-                i = 20023
+                i = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
             End Try
 
             ResponseXML = strRes
@@ -128,7 +128,7 @@ Namespace Classes.Commands
         End Sub
 
         Public Overrides Function BuildRequestXml() As Integer
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Function
 
         Public Function IsSupported() As Boolean Implements ICommand.IsSupported
@@ -163,7 +163,7 @@ Namespace Classes.Commands
                 i = deal.PerformingTransactionObj(_input, _output)
             Catch ex As Exception
                 Opener.AddToLog(ex.Message, True)
-                i = 20023
+                i = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
             End Try
 
             ResponseXML = _output.Xml
@@ -185,7 +185,7 @@ Namespace Classes.Commands
                 i = _deal.PerformingTransactionXml(xml, strRes)
             Catch ex As Exception
                 Opener.AddToLog(ex.Message, True)
-                i = 20023
+                i = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
             End Try
 
             ResponseXML = strRes
@@ -225,7 +225,7 @@ Namespace Classes.Commands
         End Sub
 
         Public Overrides Function BuildRequestXml() As Integer
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Function
 
         Public Function IsSupported() As Boolean Implements ICommand.IsSupported
@@ -260,7 +260,7 @@ Namespace Classes.Commands
                 i = deal.PerformingTransactionObj(_input, _output)
             Catch ex As Exception
                 Opener.AddToLog(ex.Message, True)
-                i = 20023
+                i = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
             End Try
 
             ResponseXML = _output.Xml
@@ -283,7 +283,7 @@ Namespace Classes.Commands
                 i = _deal.PerformingTransactionXml(xml, strRes)
             Catch ex As Exception
                 Opener.AddToLog(ex.Message, True)
-                i = 20023
+                i = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
             End Try
 
             ResponseXML = strRes
@@ -323,7 +323,7 @@ Namespace Classes.Commands
         End Sub
 
         Public Overrides Function BuildRequestXml() As Integer
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Function
 
         Public Function IsSupported() As Boolean Implements ICommand.IsSupported
@@ -357,7 +357,7 @@ Namespace Classes.Commands
                 i = deal.PerformingTransactionObj(_input, _output)
             Catch ex As Exception
                 Opener.AddToLog(ex.Message, True)
-                i = 20023
+                i = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
             End Try
 
             ResponseXML = _output.Xml
@@ -380,7 +380,7 @@ Namespace Classes.Commands
                 i = _deal.PerformingTransactionXml(xml, strRes)
             Catch ex As Exception
                 Opener.AddToLog(ex.Message, True)
-                i = 20023
+                i = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
             End Try
 
             ResponseXML = strRes

@@ -18,7 +18,7 @@ Public Class DeleteSignatureFile
 
     Private ReadOnly _output As CaspitPayment.GlobalObject = New CaspitPayment.GlobalObject()
     Public Overrides Function BuildRequestXml() As Integer
-        Return 20006
+        Return Modules.ErrorCodes.ErrException
     End Function
 
     Public Sub New()
@@ -59,7 +59,7 @@ Public Class DeleteSignatureFile
             res = deal.PerformingTransactionObj(_input, _output)
         Catch ex As Exception
             Globals.Opener.AddToLog(ex.Message, True)
-            res = 20023
+            res = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
         End Try
 
 
@@ -96,7 +96,7 @@ Public Class DeleteSignatureFile
             iRet = _deal.PerformingTransactionXml(xml, Response)
         Catch ex As Exception
             Globals.Opener.AddToLog(ex.Message, True)
-            iRet = 20023
+            iRet = Modules.ErrorCodes.ErrCaspitPaymentDllCalling
         End Try
 
         ResponseXML = Response
