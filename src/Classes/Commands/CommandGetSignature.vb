@@ -137,10 +137,10 @@ Namespace Classes.Commands
 
         Public Function Execute(ByRef deal As CaspitPayment.RequestTreatment) As Integer Implements ICommand.Execute
             Dim i As Integer = 0
-            ' i keeps the transaction result and iCancel the parse result. A nonzero code from
+            ' i keeps the transaction result and iParse the parse result. A nonzero code from
             ' PerformingTransactionObj, or 20023 if the call throws, is returned ahead of the parse
             ' result.
-            Dim iCancel As Integer = 0
+            Dim iParse As Integer = 0
             CommandInit(deal, _input)
             _pFunctionInput = FunctionInput
 
@@ -169,11 +169,11 @@ Namespace Classes.Commands
             ResponseXML = _output.Xml
 
             '*************** Parse Response *************
-            iCancel = ParseResponseXml()
-            If iCancel = 0 Then iCancel = XmlParse()
+            iParse = ParseResponseXml()
+            If iParse = 0 Then iParse = XmlParse()
             '*************** Parse Response *************
             If Not i = 0 Then Return i
-            Return (iCancel)
+            Return (iParse)
         End Function
 
         Public Function ExecuteXml(ByVal xml As String) As Integer Implements ICommand.ExecuteXml
