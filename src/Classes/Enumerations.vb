@@ -13,33 +13,29 @@ Module Enumerations
     Public Function GetBrandEnumDescription(ByVal value As MessageSpecs.Brand) As String
         ' GetField looks up a named member, so the value is expected to be a defined member of the
         ' enum.
-        Dim g As DescriptionAttribute = TryCast(TryCast(value, [Enum]).GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
-        Return If(g Is Nothing, value.ToString(), g.Description)
+        Dim descriptionAttr As DescriptionAttribute = TryCast(value.GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
+        Return If(descriptionAttr Is Nothing, value.ToString(), descriptionAttr.Description)
     End Function
 
     Public Function GetSolekEnumDescription(ByVal value As MessageSpecs.Solek) As String
-        Dim g As DescriptionAttribute = TryCast(TryCast(value, [Enum]).GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
-        Return If(g Is Nothing, value.ToString(), g.Description)
+        Dim descriptionAttr As DescriptionAttribute = TryCast(value.GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
+        Return If(descriptionAttr Is Nothing, value.ToString(), descriptionAttr.Description)
     End Function
 
     Public Function GetManpikEnumDescription(ByVal value As MessageSpecs.Manpik) As String
-        Dim g As DescriptionAttribute = TryCast(TryCast(value, [Enum]).GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
-        Return If(g Is Nothing, value.ToString(), g.Description)
+        Dim descriptionAttr As DescriptionAttribute = TryCast(value.GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
+        Return If(descriptionAttr Is Nothing, value.ToString(), descriptionAttr.Description)
     End Function
 #End Region
-#Region "A1"
+#Region "PosData"
     Public Function GetCatLevelEnumDescription(ByVal value As PosData.Cat) As String
-        Dim g As DescriptionAttribute = TryCast(TryCast(value, [Enum]).GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
-        Return If(g Is Nothing, value.ToString(), g.Description)
+        Dim descriptionAttr As DescriptionAttribute = TryCast(value.GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
+        Return If(descriptionAttr Is Nothing, value.ToString(), descriptionAttr.Description)
     End Function
 
-    ''' <summary>
-    ''' This overload is chosen by the argument type, so AshTermType values resolve here despite the
-    ''' Cat-level name.
-    ''' </summary>
-    Public Function GetCatLevelEnumDescription(ByVal value As PosData.AshTermType) As String
-        Dim g As DescriptionAttribute = TryCast(TryCast(value, [Enum]).GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
-        Return If(g Is Nothing, value.ToString(), g.Description)
+    Public Function GetAshTermTypeEnumDescription(ByVal value As PosData.AshTermType) As String
+        Dim descriptionAttr As DescriptionAttribute = TryCast(value.GetType().GetField(value.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).SingleOrDefault(), DescriptionAttribute)
+        Return If(descriptionAttr Is Nothing, value.ToString(), descriptionAttr.Description)
     End Function
 
 #End Region

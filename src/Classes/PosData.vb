@@ -96,8 +96,8 @@ Public Class PosData
                 Case "3"
                     res.AppendLine("A3 - " & line.Substring(1))
                     res.AppendLine("ash-term-type (ציון למסוף עם דרישות מיוחדות באשראית)")
-                    ' Resolves to the AshTermType overload of the same-named helper.
-                    res.AppendLine(Convert.ToString(data) & " - " & GetCatLevelEnumDescription(CType(data, AshTermType)))
+                    ' A Description lookup by member name, so the value is expected to be 0 to 2.
+                    res.AppendLine(Convert.ToString(data) & " - " & GetAshTermTypeEnumDescription(CType(data, AshTermType)))
                     res.AppendLine("")
                     Exit Select
                 Case "4"
