@@ -100,7 +100,7 @@ Public Class Globals
             deal.IpAddress = UtilsL.ConfigIniValue(UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_IP, "")
             deal.Port = UtilsL.NumberString(UtilsL.ConfigIniValue(UtilsL.ConfigIniType.CONFIG_INI_TYPE_TERMINAL_PORT, ""))
             deal.Target = &H38
-            deal.Senderform = CType(steps, ContainerControl)
+            deal.Senderform = steps
             input.Command = UtilsL.NumberString(CStr(FunctionInput.ApiFunctionCode)).ToString("D3")
         Catch ex As Exception
 
@@ -134,8 +134,7 @@ Public Class Globals
     Private Shared Function LoadTransFromFile() As List(Of String)
         Dim lst As ArrayOfString = New ArrayOfString()
         Try
-            Dim ar As String() = File.ReadAllLines(TransFile)
-            For Each line As String In ar
+            For Each line As String In File.ReadAllLines(TransFile)
                 If line <> String.Empty Then
                     lst.Add(line)
                 End If
@@ -156,8 +155,7 @@ Public Class Globals
 
         Try
 
-            Dim ret = Deserialize()
-            Return ret
+            Return Deserialize()
 
         Catch exception As Exception
 
@@ -279,10 +277,10 @@ Public Class Globals
             ' The tag read is PanEntryModeEntryMode, so the XML must use that name.
             trans.PanEntryMode = doc.GetElementsByTagName("PanEntryModeEntryMode")(0).InnerXml
             trans.CardName = doc.GetElementsByTagName("CardName")(0).InnerXml
-            Dim date1 = doc.GetElementsByTagName("ExpirationDate")
+            Dim expirationDateNodes = doc.GetElementsByTagName("ExpirationDate")
             ' ExpirationDate is optional, and only the Count check decides whether it is read.
-            If (Not date1 Is Nothing) AndAlso date1.Count > 0 Then
-                trans.ExpirationDate = date1(0).InnerXml
+            If (Not expirationDateNodes Is Nothing) AndAlso expirationDateNodes.Count > 0 Then
+                trans.ExpirationDate = expirationDateNodes(0).InnerXml
             End If
             trans.Manpik = doc.GetElementsByTagName("Manpik")(0).InnerXml
             trans.Brand = doc.GetElementsByTagName("Brand")(0).InnerXml
