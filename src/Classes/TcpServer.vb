@@ -4,7 +4,7 @@ Imports System.Threading
 
 Namespace Classes
 Public Class TcpServer
-    Public Shared DEFAULT_IP_END_POINT As New IPEndPoint(IPAddress.Any, 1200)
+    Public Shared DEFAULT_IP_END_POINT As New IPEndPoint(IPAddress.Any, Modules.DEFAULT_PORT)
     Private _mServer As TcpListener = Nothing
     Private _mStopServer As Boolean = False
     Private _mServerThread As Thread = Nothing
@@ -23,8 +23,7 @@ Public Class TcpServer
     Private Shared ReadOnly Property IP() As String
         Get
             Dim strHostName As String = Dns.GetHostName()
-            Dim strIPAddress As String = Dns.GetHostByName(strHostName).AddressList(0).ToString()
-            Return strIPAddress
+            Return Dns.GetHostByName(strHostName).AddressList(0).ToString()
         End Get
     End Property
 
@@ -33,7 +32,7 @@ Public Class TcpServer
     End Sub
 
     Public Sub New(ByVal serverIp As IPAddress)
-        Init(New IPEndPoint(serverIp, 1200))
+        Init(New IPEndPoint(serverIp, Modules.DEFAULT_PORT))
     End Sub
 
     Public Sub New(ByVal port As Integer)
@@ -93,11 +92,11 @@ Public Class TcpServer
             _mServer = Nothing
             ' Runs after the accept thread has stopped, so no listener is added while the list is
             ' cleared.
-            StopAllSocketListers()
+            StopAllSocketListeners()
         End If
     End Sub
 
-    Private Sub StopAllSocketListers()
+    Private Sub StopAllSocketListeners()
         Dim objSocketListener As Object
         For Each objSocketListener In _mSocketListenersList
             ' Late-bound call; the accept loop adds only TcpSocketListener items.
