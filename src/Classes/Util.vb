@@ -25,14 +25,14 @@ Public Class Util
     ''' Address boxes take digits, at most three dots, "/" and control keys.
     ''' </summary>
     Public Shared Sub AddressKeyPress(sender As Object, e As KeyPressEventArgs)
-        Dim strValue As TextBox = TryCast(sender, TextBox)
+        Dim addressBox As TextBox = TryCast(sender, TextBox)
 
-        If e.KeyChar = CChar(".") AndAlso (strValue.Text.Split(".".ToCharArray()).Length - 1) > 2 Then
+        If e.KeyChar = "."c AndAlso (addressBox.Text.Split(".".ToCharArray()).Length - 1) > 2 Then
 
             e.Handled = True
         End If
 
-        If Not (Char.IsControl(e.KeyChar) OrElse Char.IsDigit(e.KeyChar) OrElse (e.KeyChar = CChar(".")) OrElse (e.KeyChar = "/")) Then
+        If Not (Char.IsControl(e.KeyChar) OrElse Char.IsDigit(e.KeyChar) OrElse (e.KeyChar = "."c) OrElse (e.KeyChar = "/")) Then
             e.Handled = True
         End If
     End Sub
