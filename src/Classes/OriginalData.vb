@@ -25,7 +25,7 @@ Class OriginalData
         Do While pos + 1 < DataPublic.Length
             Dim line As String = DataPublic.Substring(pos + 1)
             If Not String.IsNullOrEmpty(line) Then
-                Dim idx As String = line.Substring(0, 1)
+                Dim tag As String = line.Substring(0, 1)
                 Dim lenStr As String = line.Substring(1, 2)
                 ' The length is hex here, unlike PosData: "0A" means 10 bytes, so 20 characters.
                 Dim len As Int32 = Convert.ToInt16(lenStr, 16)
@@ -35,7 +35,7 @@ Class OriginalData
                 ' A segment shorter than its length throws.
                 Dim data As String = line.Substring(3, len)
                 pos += 4 + len
-                Select Case idx
+                Select Case tag
                     Case "1"
                         res.AppendLine("A1 - originUID - " & data)
                         Exit Select

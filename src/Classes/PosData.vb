@@ -52,7 +52,7 @@ Public Class PosData
         Dim lines As String() = DataPublic.Split("A"c)
         For Each line As String In lines
             If String.IsNullOrEmpty(line) Then Continue For
-            Dim idx As String = line.Substring(0, 1)
+            Dim tag As String = line.Substring(0, 1)
             Dim lenStr As String = line.Substring(1, 2)
             ' Decimal length: "10" means 20 characters.
             Dim len As Int32 = Convert.ToInt16(lenStr)
@@ -61,7 +61,7 @@ Public Class PosData
             ' Runs for every tag, including A1 and A4. Non-digits throw FormatException, and
             ' values beyond Int32 throw OverflowException.
             Dim data As Int32 = Convert.ToInt32(line.Substring(3, len))
-            Select Case idx
+            Select Case tag
                 Case "0"
                     ' Shows length and value without the tag digit.
                     res.AppendLine("A0 - " & line.Substring(1))
