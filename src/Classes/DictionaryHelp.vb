@@ -713,7 +713,7 @@ Namespace Classes
                 .Add("CardInside0", "No card inside")
                 .Add("CardInside1", "Card inside contact reader")
                 ' AddCommentsToXml returns early for any XML containing <BlockData>, so this entry
-                ' is reached only by calling Get1 directly.
+                ' is reached only by calling GetHelpText directly.
                 .Add("BlockData", "The vector data of the signature")
 
                 ' StepCode keys exist only in four-digit form. A value of "10" would not match
@@ -782,7 +782,7 @@ Namespace Classes
         ''' matches. The dictionary is filled on the first call. Both arguments are trimmed, so
         ''' Nothing for either one throws a NullReferenceException.
         ''' </summary>
-        Shared Function Get1(ByVal name As String, ByVal value As String) As String
+        Shared Function GetHelpText(ByVal name As String, ByVal value As String) As String
             ' The dictionary is filled only while it is empty. If an Add in SetDictionaryHelp
             ' throws, the entries added before it stay, Count is no longer 0, and later calls use
             ' that partial set without refilling.
@@ -821,7 +821,7 @@ Namespace Classes
             ' "<Record>", so it does not trigger this.
             If Not xmlString.Contains("<Record>") AndAlso Not xmlString.Contains("<BlockData>") Then
                 ' These steps shrink runs of spaces and strip spaces beside tags. This also drops
-                ' leading and trailing spaces from element text, so values reach Get1 without
+                ' leading and trailing spaces from element text, so values reach GetHelpText without
                 ' surrounding blanks.
                 xmlString = UtilsL.ReplaceAll(xmlString, "  ", " ")
                 xmlString = UtilsL.ReplaceAll(xmlString, "> ", ">")
@@ -854,9 +854,9 @@ Namespace Classes
                         ' empty value. An opening container like "<Response" gives two fields, and
                         ' a self-closing tag gives one, so neither gets a comment.
                         If fields.Length = 3 Then
-                            comment = Get1(fields(0), fields(1))
+                            comment = GetHelpText(fields(0), fields(1))
                         End If
-                        ' An empty result from Get1 means no match, so the bare tag is restored
+                        ' An empty result from GetHelpText means no match, so the bare tag is restored
                         ' without a comment.
                         If Not comment = "" Then
                             ' Restores the ">" and the CRLF plus "<" removed by the join, with the

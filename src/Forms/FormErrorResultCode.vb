@@ -44,7 +44,7 @@ Public Class FormErrorResultCode
 
         Me.LabelResultCode.Text = _resultCode
         ' Text must be set before SetLabel, which sizes the font from its length.
-        Me.LabelResultCodeMsg.Text = DictionaryHelp.Get1("ResultCode", _resultCode)
+        Me.LabelResultCodeMsg.Text = DictionaryHelp.GetHelpText("ResultCode", _resultCode)
         SetLabel(Me.LabelResultCodeMsg)
         ' An empty or "0" code hides its whole row: code panel, box and description.
         Me.PanelResultCode.Visible = (_resultCode <> "" AndAlso _resultCode <> "0")
@@ -52,14 +52,14 @@ Public Class FormErrorResultCode
         Me.LabelResultCodeMsg.Visible = Me.PanelResultCode.Visible
 
         Me.LabelStatus.Text = _statusErrorCode
-        Me.LabelStatusMsg.Text = DictionaryHelp.Get1("Status", _statusErrorCode)
+        Me.LabelStatusMsg.Text = DictionaryHelp.GetHelpText("Status", _statusErrorCode)
         SetLabel(Me.LabelStatusMsg)
         Me.PanelStatus.Visible = (_statusErrorCode <> "" AndAlso _statusErrorCode <> "0")
         Me.TextBoxStatus.Visible = Me.PanelStatus.Visible
         Me.LabelStatusMsg.Visible = Me.PanelStatus.Visible
 
         Me.LabelAshStatus.Text = _ashStatusErrorCode
-        Me.LabelAshStatusMsg.Text = DictionaryHelp.Get1("AshStatus", _ashStatusErrorCode)
+        Me.LabelAshStatusMsg.Text = DictionaryHelp.GetHelpText("AshStatus", _ashStatusErrorCode)
         SetLabel(Me.LabelAshStatusMsg)
         Me.PanelAshStatus.Visible = (_ashStatusErrorCode <> "" AndAlso _ashStatusErrorCode <> "0")
         Me.TextBoxAshStatus.Visible = Me.PanelAshStatus.Visible
