@@ -52,16 +52,16 @@ Public Class Util
         Return New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
     End Function
 
-    Private Shared Function UsingFontStandard(Optional forButtonEnter As Boolean = False) As System.Drawing.Font
-        If forButtonEnter Then
+    Private Shared Function UsingFontStandard(Optional forMouseEnter As Boolean = False) As System.Drawing.Font
+        If forMouseEnter Then
             Return New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold)
         End If
         Return New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
     End Function
 
-    Private Shared Function UsingFontStandard2(Optional forButtonEnter As Boolean = False) As System.Drawing.Font
+    Private Shared Function UsingFontStandardUnderlined(Optional forMouseEnter As Boolean = False) As System.Drawing.Font
 
-        If forButtonEnter Then
+        If forMouseEnter Then
             Return New System.Drawing.Font("Arial", 8.75!, System.Drawing.FontStyle.Underline)
         End If
         Return New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
@@ -73,14 +73,14 @@ Public Class Util
         If ch.Enabled Then
             ' Check boxes are underlined and slightly larger on hover, then return to regular 8.25
             ' Arial.
-            ch.Font = UsingFontStandard2(True)
+            ch.Font = UsingFontStandardUnderlined(True)
         End If
     End Sub
 
     Public Shared Sub CheckBoxMouseLeave(sender As Object)
         Dim ch As System.Windows.Forms.CheckBox = CType(sender, Global.System.Windows.Forms.CheckBox)
         If ch.Enabled Then
-            ch.Font = UsingFontStandard2(False)
+            ch.Font = UsingFontStandardUnderlined(False)
         End If
     End Sub
 
