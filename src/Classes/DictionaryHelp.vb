@@ -789,7 +789,6 @@ Namespace Classes
             If DictionaryHelps.Count = 0 Then
                 SetDictionaryHelp()
             End If
-            Dim strResult As String = ""
             Dim strName As String = name.Trim()
             value = value.Trim()
             ' Values of 9 or more characters after trimming are not appended, so the lookup uses
@@ -802,7 +801,7 @@ Namespace Classes
             ' A missing key gives an empty string, which AddCommentsToXml reads as "add no
             ' comment".
             If Not DictionaryHelps.ContainsKey(strName) Then
-                Return strResult
+                Return ""
             Else
                 Return DictionaryHelps(strName)
             End If
