@@ -33,7 +33,6 @@ Partial Public Class FrmMain
         Dim index As Integer
         Dim i As Integer
         Dim lastAddedIndex As Integer = -1
-        Dim removeKey As Integer
 
         Dim selectThisIndex = -1
 
@@ -114,8 +113,7 @@ Partial Public Class FrmMain
             'Remove com ports that were erased from end client.
             For Each thisKeyValue As KeyValuePair(Of Integer, cSerialPort) In SerialPortsDictionary.ToList()
                 If Not comPortNames.Contains(thisKeyValue.Value.COMPortString) Then
-                    removeKey = thisKeyValue.Key
-                    SerialPortsDictionary.Remove(removeKey)
+                    SerialPortsDictionary.Remove(thisKeyValue.Key)
                 End If
             Next
             For Each port As cSerialPort In SerialPortsDictionary.Values
@@ -152,7 +150,7 @@ Partial Public Class FrmMain
         PopulatePortsCombobox()
     End Sub
 
-    Private Sub ComboBoxEnableSerialPorts_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPorts.SelectedIndexChanged
+    Private Sub cboPorts_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPorts.SelectedIndexChanged
         CboPortsSelectedIndexChanged()
     End Sub
 
@@ -371,7 +369,7 @@ Partial Public Class FrmMain
 
     Protected Sub ShowProgress(ByVal totalMessages As Integer, ByVal messagesSoFar As Integer, ByVal done As Boolean)
 
-        textBoxSaveRequestToTests.Text = String.Format(messagesSoFar.ToString())
+        textBoxSaveRequestToTests.Text = messagesSoFar.ToString()
 
     End Sub
 
@@ -398,7 +396,7 @@ Partial Public Class FrmMain
 
             myDelegatesNew.Port = Globals.RegistryManager.GeneralOptions.TCPPortNumber
 
-            myDelegatesNew.stepProperty = New CaspitPayment.StepReceivedDelegate(AddressOf x)
+            myDelegatesNew.stepProperty = New CaspitPayment.StepReceivedDelegate(AddressOf AddStep)
 
             Globals.myDelegates = myDelegatesNew
             Globals.steps = stepNew
@@ -459,7 +457,7 @@ Partial Public Class FrmMain
         Catch ex As Exception
 
             Globals.DllLog(ex.Message)
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
 
         End Try
         _functionInput.ApiFunctionCode = eApiFunctionCode
@@ -510,7 +508,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Adds a transaction step to the steps window.
     ''' </summary>
-    Private Sub x(stepText As String)
+    Private Sub AddStep(stepText As String)
         Globals.steps.AddStep(stepText)
     End Sub
 
@@ -540,14 +538,14 @@ Partial Public Class FrmMain
     End Function
 
     Private Function Command13Response() As Object
-        Dim responseHeader As Integer
+        Dim commandNumber As Integer
         ' Reading up to the next "</" takes the text of the <Command> element.
-        responseHeader = UtilsL.NumberString(UtilsL.GetStringBetweenTwoStrings(txtResponse.Text, "<Command>", "</"))
+        commandNumber = UtilsL.NumberString(UtilsL.GetStringBetweenTwoStrings(txtResponse.Text, "<Command>", "</"))
         Dim writer As StreamWriter
         ' Only a response whose <Command> value is 13 overwrites the pinpad configuration file.
         ' For any other command, the last saved command-13 response is read back, so the check
         ' boxes keep the last known configuration.
-        If responseHeader = 13 Then
+        If commandNumber = 13 Then
             System.IO.File.WriteAllText(_pinpadConfiguration, txtResponse.Text)
             writer = File.CreateText(_pinpadConfiguration)
 
@@ -556,7 +554,7 @@ Partial Public Class FrmMain
 
             Finally
 
-                If Not writer Is Nothing Then DirectCast(writer, IDisposable).Dispose()
+                If Not writer Is Nothing Then writer.Dispose()
             End Try
         End If
         If IO.File.Exists(_pinpadConfiguration) Then
