@@ -29,7 +29,7 @@ Partial Public Class FrmMain
             pFunctionInput.StarsAmount = ConvertToInt32(txtStarsAmount.Text)
             pFunctionInput.AuthorizationNumber = txtAuthorizationNumber.Text.Trim()
 
-            If CBool(comboBoxAuthCodeManpik.SelectedIndex > -1) Then
+            If comboBoxAuthCodeManpik.SelectedIndex > -1 Then
                 ' The selected index itself, as text, is sent as the code, so the order of the
                 ' combo items is the code table. No selection sends an empty string.
                 pFunctionInput.AuthorizationCodeManpik = CStr(comboBoxAuthCodeManpik.SelectedIndex)
@@ -161,7 +161,7 @@ Partial Public Class FrmMain
             Classes.Globals.DllLog(ex.Message)
             ' Any exception while reading the form is logged and mapped to 20006. Fields assigned
             ' before the failing line keep their new values on the caller's object.
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Try
     End Function
 
@@ -175,7 +175,7 @@ Partial Public Class FrmMain
         Dim oSerialPortSpeed As Classes.CSerialPortSpeed = cboSerialPortSpeed.SelectedItem
         ' With no port selected, the library keeps its previous serial port number.
         If oSerialPort IsNot Nothing Then
-            Classes.Globals.AshraitPCIDll.SerialPortNumber = CInt(oSerialPort.COMPortNumber)
+            Classes.Globals.AshraitPCIDll.SerialPortNumber = oSerialPort.COMPortNumber
         End If
         Classes.Globals.AshraitPCIDll.SerialPortSpeedCode = oSerialPortSpeed.NumericCode()
 
@@ -186,10 +186,10 @@ Partial Public Class FrmMain
         ' only the serial settings and terminal id have been copied, and the HTTP endpoint and TCP
         ' port are left as they were.
         If NumberString(ConfigIniValue(ConfigIniType.TimeoutInSeconds, "")) <= 0 Then
-            Return 20004
+            Return Modules.ErrorCodes.ErrNoTimeoutDefined
         Else
-            Classes.Globals.AshraitPCIDll.TimeoutInSeconds = CInt(NumberString(ConfigIniValue(ConfigIniType.TimeoutInSeconds, "")))
-            Classes.Globals.HTTPRequest.TimeoutInSeconds = CInt(NumberString(ConfigIniValue(ConfigIniType.TimeoutInSeconds, "")))
+            Classes.Globals.AshraitPCIDll.TimeoutInSeconds = NumberString(ConfigIniValue(ConfigIniType.TimeoutInSeconds, ""))
+            Classes.Globals.HTTPRequest.TimeoutInSeconds = NumberString(ConfigIniValue(ConfigIniType.TimeoutInSeconds, ""))
 
             Classes.Globals.HTTPRequest.TerminalIpAddress = Classes.Globals.RegistryManager.GeneralOptions.POSIPAddress
             Classes.Globals.HTTPRequest.TerminalTcpPortNumber = Classes.Globals.RegistryManager.GeneralOptions.TCPPortNumber
@@ -664,11 +664,9 @@ Partial Public Class FrmMain
         End If
 
         If bAddDateTimeStamp = True Then
-            Dim stime As String
             ' The stamp is 19 characters (day/month/year, then a 24-hour time), followed by a
             ' space before the text.
-            stime = Format(Now(), "dd/MM/yyyy HH:mm:ss")
-            sLogLineToWrite = stime & " " & sLogLine
+            sLogLineToWrite = Format(Now(), "dd/MM/yyyy HH:mm:ss") & " " & sLogLine
             ' Only stamped entries are split into one list item per line. Unstamped text goes in
             ' as a single item.
             results = sLogLineToWrite.Split(vbCrLf)
@@ -684,7 +682,7 @@ Partial Public Class FrmMain
 
     End Function
 
-    Private Delegate Sub UpdateListDelegate(ByVal record As String)
+    Private Delegate Sub AddToListTranBoxDelegate(ByVal record As String)
     Public Sub AddToListTranBox(ByVal record As String)
         '---------------------------------------------------------------
         ' Display Base64 on screen
@@ -693,14 +691,14 @@ Partial Public Class FrmMain
         If InvokeRequired Then
             ' Runs the add on the UI thread and waits for it, since list box items may only be
             ' changed from the thread that owns the control.
-            Invoke(New UpdateListDelegate(AddressOf AddToListTranBox), record)
+            Invoke(New AddToListTranBoxDelegate(AddressOf AddToListTranBox), record)
         Else
             listBoxBase64.Items.Add(record)
 
         End If
     End Sub
 
-    Private Delegate Sub Action(ByVal record As String)
+    Private Delegate Sub UpdateListDelegate(ByVal record As String)
     Public Sub UpdateList(ByVal record As String)
         '---------------------------------------------------------------
         ' Display tran on screen
@@ -708,7 +706,7 @@ Partial Public Class FrmMain
 
         If InvokeRequired Then
             ' Invoke blocks the calling thread until the UI thread has run the update.
-            Invoke(New Action(AddressOf UpdateList), record)
+            Invoke(New UpdateListDelegate(AddressOf UpdateList), record)
         Else
             ' Text is accumulated in _strBuilder and shown only once the closing EvtetecResponse
             ' tag has arrived, so partial responses never reach txtResponse. The builder is
@@ -787,8 +785,8 @@ Partial Public Class FrmMain
         Else
             ' Otherwise the payment layer is told the ECR is closing and the transactions are
             ' saved before the form is disposed, and disposing it ends the process.
-            Dim oAc As New CaspitPayment.RequestTreatment()
-            oAc.OnEcrClosing()
+            Dim requestTreatment As New CaspitPayment.RequestTreatment()
+            requestTreatment.OnEcrClosing()
             Classes.Globals.SaveTransactions()
             MyBase.Dispose(True)
         End If
@@ -797,9 +795,9 @@ Partial Public Class FrmMain
 
         For Each oTabPage In MyTabControl.TabPages
             ' Only pages whose Tag is "Enable" are kept. Any other tag, or none, removes the page.
-            Dim bRemove As Object = (oTabPage.Tag = String.Empty OrElse oTabPage.Tag = Nothing)
+            Dim bRemove As Boolean = (oTabPage.Tag = String.Empty OrElse oTabPage.Tag = Nothing)
             If oTabPage.Tag <> "Enable" Then bRemove = True
-            If CBool(bRemove) = True Then MyTabControl.TabPages.Remove(oTabPage)
+            If bRemove Then MyTabControl.TabPages.Remove(oTabPage)
         Next
     End Sub
 
