@@ -81,7 +81,7 @@ Partial Public Class FrmMain
 
     Private Sub ButtonRunXml_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonRunXml.Click
         ' The request is sent as it stands in the box, the way a QA test is, and the reply shown.
-        _functionInput.ApiFunctionCode = CType(CInt(Me.cboFunctions.SelectedItem), CEnums.Functions)
+        _functionInput.ApiFunctionCode = CType(Me.cboFunctions.SelectedItem, CEnums.Functions)
         Globals.FunctionInput = _functionInput
         InitCommand(_functionInput)
         PrepareApiFunctionsExecuteApiFunction(Me.txtRequestXML.Text)
@@ -112,7 +112,7 @@ Partial Public Class FrmMain
 
     Private Sub btnSimpleGo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonGo8.Click
         ' TryParse rejects blanks, decimals and values above 2147483647.
-        If Integer.TryParse(Me.txtSimpleAmount.Text.Trim(), _result) Then
+        If Integer.TryParse(Me.txtSimpleAmount.Text.Trim(), _simpleAmount) Then
 
             Me.cboFunctions.SelectedIndex = 1
 
@@ -153,7 +153,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Function BuildRequestXmlOnly() As Boolean
         ' The selected item must convert to an integer function code.
-        _functionInput.ApiFunctionCode = CType(CInt(Me.cboFunctions.SelectedItem), CEnums.Functions)
+        _functionInput.ApiFunctionCode = CType(Me.cboFunctions.SelectedItem, CEnums.Functions)
 
         Dim errorCode = CollectFunctionInput(_functionInput)
         If errorCode <> 0 Then
@@ -179,7 +179,7 @@ Partial Public Class FrmMain
             ' This is set after Load, so whitespace in the existing file was already dropped.
             ' Because it is True at Save, the file is written without added indentation.
             doc.PreserveWhitespace = True
-            Dim textNode = doc.CreateDocumentFragment()
+            Dim testNode = doc.CreateDocumentFragment()
             ' The root must be SmartRetailTesterQA with LastID and NumberOfTests children, as
             ' LoadTest creates it.
             Dim lastIDXmlNode As XmlNode = doc.SelectSingleNode("/SmartRetailTesterQA/LastID")
@@ -196,8 +196,8 @@ Partial Public Class FrmMain
             ' The ID text is written padded with spaces. The description is escaped, but the
             ' request text goes in as raw markup, so it must be a well-formed XML fragment or the
             ' InnerXml assignment throws before anything is saved.
-            textNode.InnerXml = "<Test><ID> " & newLastId & " </ID> <Description>" & System.Security.SecurityElement.Escape(Me.textBoxSaveRequestToTests.Text) & "</Description>" & Me.txtRequestXML.Text & "</Test>"
-            doc.DocumentElement.AppendChild(textNode)
+            testNode.InnerXml = "<Test><ID> " & newLastId & " </ID> <Description>" & System.Security.SecurityElement.Escape(Me.textBoxSaveRequestToTests.Text) & "</Description>" & Me.txtRequestXML.Text & "</Test>"
+            doc.DocumentElement.AppendChild(testNode)
             Dim settings As XmlWriterSettings = New XmlWriterSettings With {.Indent = True, .IndentChars = "  ", .NewLineChars = Environment.NewLine, .NewLineHandling = System.Xml.NewLineHandling.Replace}
             ' ChildNodes(0) is the existing text node, so LastID and NumberOfTests must already
             ' hold text. A new file starts both at 0.
@@ -379,11 +379,11 @@ Partial Public Class FrmMain
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' A right-click selects the row under the cursor only when its ID cell has a value,
             ' which skips the blank new row, and then opens the menu there.
-            Dim rowIndexTest As DataGridView.HitTestInfo = Me.lsvTest.HitTest(e.X, e.Y)
+            Dim hitInfo As DataGridView.HitTestInfo = Me.lsvTest.HitTest(e.X, e.Y)
             Me.lsvTest.ClearSelection()
-            If rowIndexTest.RowIndex > -1 Then
-                If Not Me.lsvTest.Rows(rowIndexTest.RowIndex).Cells(0).Value Is Nothing Then
-                    Me.lsvTest.Rows(rowIndexTest.RowIndex).Selected = True
+            If hitInfo.RowIndex > -1 Then
+                If Not Me.lsvTest.Rows(hitInfo.RowIndex).Cells(0).Value Is Nothing Then
+                    Me.lsvTest.Rows(hitInfo.RowIndex).Selected = True
                     Dim startpoint = Me.lsvTest.PointToScreen(e.Location)
                     Me.ContextMenuStrip1.Show(startpoint)
                 End If
@@ -406,15 +406,15 @@ Partial Public Class FrmMain
     Private Sub lsvTest_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lsvTest.SelectionChanged
         If (Me.lsvTest.SelectedRows.Count > 0) Then
 
-            Dim row As String
+            Dim requestXml As String
             Me.txtResponse.Text = String.Empty
             Me.txtQAResponse.Text = String.Empty
 
             For i = 0 To Me.lsvTest.SelectedRows.Count - 1
                 If Me.lsvTest.SelectedRows(0).Index < Me.lsvTest.Rows.Count Then
-                    row = _pQaFile.GetTestRequestXML(Me.lsvTest.SelectedRows(i).Cells(0).Value.ToString)
-                    If (Not row = System.String.Empty) Then
-                        Me.txtQARequest.Text = row
+                    requestXml = _pQaFile.GetTestRequestXML(Me.lsvTest.SelectedRows(i).Cells(0).Value.ToString)
+                    If (Not requestXml = System.String.Empty) Then
+                        Me.txtQARequest.Text = requestXml
                         Me.WebBrowser3.Url = PrepareWebBrowserFile(_filenameRequestQaXml, Me.txtQARequest.Text)
                         ' Assigning "x" and then empty always raises two TextChanged events, even
                         ' when the box was already empty, so the dependent browser views refresh.
@@ -423,7 +423,7 @@ Partial Public Class FrmMain
                         ' The main request box is overwritten only when a tab other than the first
                         ' is showing.
                         If Me.MyTabControl.SelectedIndex > 0 Then
-                            Me.txtRequestXML.Text = row
+                            Me.txtRequestXML.Text = requestXml
 
                             Me.WebBrowser1.Url = PrepareWebBrowserFile(_filenameRequestXml, Me.txtRequestXML.Text)
                             Me.PaneltWebBrowser1.Visible = Not Me.CheckBoxRequestAsciiMode.Checked
@@ -482,10 +482,10 @@ Partial Public Class FrmMain
         ' Tab in the description column keeps focus on that cell and reopens the edit instead of
         ' moving on.
         If e.KeyCode = Keys.Tab And Me.lsvTest.CurrentCell.ColumnIndex = 1 Then
-            Dim cell0 As DataGridViewCell
+            Dim curCell As DataGridViewCell
             e.Handled = True
-            cell0 = Me.lsvTest.Rows(Me.lsvTest.CurrentRow.Index).Cells(Me.lsvTest.CurrentCell.ColumnIndex)
-            Me.lsvTest.CurrentCell = cell0
+            curCell = Me.lsvTest.Rows(Me.lsvTest.CurrentRow.Index).Cells(Me.lsvTest.CurrentCell.ColumnIndex)
+            Me.lsvTest.CurrentCell = curCell
             Me.lsvTest.BeginEdit(True)
         End If
         ' Enter commits the description and renames the test, the same as a second click.
@@ -584,8 +584,7 @@ Partial Public Class FrmMain
         ' This acts only once "</Request>" appears after the first character, then clears the
         ' simple response with the same "x" trick.
         If Me.txtSimpleRequest.Text.IndexOf("</Request>", StringComparison.Ordinal) > 0 Then
-            Dim url2 As Uri = PrepareWebBrowserFile(_filenameRequestSimpleXml, Me.txtSimpleRequest.Text)
-            Me.WebBrowser5.Url = url2
+            Me.WebBrowser5.Url = PrepareWebBrowserFile(_filenameRequestSimpleXml, Me.txtSimpleRequest.Text)
             Me.ButtonGo1.Visible = True
             Me.txtSimpleResponse.Text = "x"
             Me.txtSimpleResponse.Text = ""
@@ -608,7 +607,7 @@ Partial Public Class FrmMain
     End Function
 
 
-    Private Sub txtRecordsPerReques_Leave(sender As Object, e As EventArgs) Handles txtRecordsPerRequest.Leave
+    Private Sub txtRecordsPerRequest_Leave(sender As Object, e As EventArgs) Handles txtRecordsPerRequest.Leave
         Dim strNumberOfRecords = Me.txtRecordsPerRequest.Text.Trim()
 
         ' Values above 5 become 5 and values below 1 become 1; anything in range stays as typed.
@@ -642,7 +641,7 @@ Partial Public Class FrmMain
 
     Private Sub txtEditDigit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCardNumber.KeyPress, txtAsmachta.KeyPress, txtBatchNumber.KeyPress, txtTermNo.KeyPress, txtNotFirstPayment.KeyPress, txtFirstPayment.KeyPress, txtNoPayments.KeyPress, txtStarsAmount.KeyPress, txtAmount.KeyPress, txtTCPPortNumber.KeyPress, textBoxOrdinalRecord.KeyPress, cmbIndexPayment.KeyPress, txtCurrentRecord.KeyPress, txtFileNumber.KeyPress, textBox_CashbackAmount_Surcharge.KeyPress, txtRecordsPerRequest.KeyPress, txtSimpleAmount.KeyPress, txtAuthorizationNumber.KeyPress, TextBoxMaximumLoopCounter.KeyPress, txtFirstTouchTimeout.KeyPress, TextBoxRaiseTimeout.KeyPress, TextBoxTotalTimeout.KeyPress, TextBoxBlockSize.KeyPress, TextBoxIpayNumber.KeyPress, TextBoxIpayAmount.KeyPress
         ' Backspace is always allowed; otherwise only digits and control characters get through.
-        If CStr(e.KeyChar) <> ControlChars.Back Then e.Handled = Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar))
+        If e.KeyChar <> ControlChars.Back Then e.Handled = Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar))
     End Sub
 
     Private Sub txtAddressForPing_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAddressForPing.KeyPress, txtAddressForPing_2.KeyPress, txtTranStepsAddress.KeyPress, txtTranStepsAddress_2.KeyPress

@@ -173,7 +173,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Dim _cmbPanEntryModeEntryModeSelectedValue As Classes.CEnums.Enu_PanEntryMode_EntryMode
 
-    Dim _result As Integer
+    Dim _simpleAmount As Integer
 
     Dim _onLoad As Object
 
