@@ -11,7 +11,7 @@ Partial Public Class FrmMain
 
 
 
-#Region "Myt Anl mdsynh hawahalt hpecit - ISo8583"
+#Region "ISO8583 record parser"
 
 
     ''' <summary>
@@ -38,8 +38,8 @@ Partial Public Class FrmMain
             Next
 
             Dim isoParser = New CaspitISO.Iso8583()
-            Dim errors = isoParser.BeforeParse(sb.ToString())
-            DataGridView1.DataSource = errors
+            Dim fields = isoParser.BeforeParse(sb.ToString())
+            DataGridView1.DataSource = fields
             ' Styling is applied by column position: 0 is the field number, 1 the name and 2 the
             ' value. Any extra columns keep their default style.
             For x As Integer = 0 To DataGridView1.Columns.Count - 1
@@ -175,8 +175,7 @@ Partial Public Class FrmMain
             If Not _parsing = "" Then
                 ' CRLF is folded into LF before splitting, so both line-ending styles give one
                 ' list entry per line.
-                Dim s As String = _parsing.Replace(vbCrLf, vbLf)
-                Dim lines As String() = s.Split(New Char() {ControlChars.Lf})
+                Dim lines As String() = _parsing.Replace(vbCrLf, vbLf).Split(New Char() {ControlChars.Lf})
 
                 For Each line As String In lines
                     listBoxInterpretation.Items.Add(line)
@@ -307,11 +306,11 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ButtonAddTranFromClipboard_Click(sender As Object, e As EventArgs) Handles ButtonAddTranFromClipboard.Click
-        Dim str As String = Clipboard.GetText
+        Dim clipboardText As String = Clipboard.GetText
         ' Only clipboard text longer than 16 characters is added. It is not checked as Base64
         ' until the entry is selected.
-        If Not String.IsNullOrEmpty(str) And str.Length > 16 Then
-            listBoxBase64.Items.Add(str)
+        If Not String.IsNullOrEmpty(clipboardText) And clipboardText.Length > 16 Then
+            listBoxBase64.Items.Add(clipboardText)
         End If
     End Sub
 
@@ -368,8 +367,7 @@ Partial Public Class FrmMain
 
         ' The file is displayed even when the dialog is cancelled, using whatever name is already
         ' in the text box.
-        Dim sign = MyOpenFileDialog.ShowDialog
-        If sign = DialogResult.OK Then
+        If MyOpenFileDialog.ShowDialog = DialogResult.OK Then
 
             txtSignatureFilename2.Text = MyOpenFileDialog.FileName
         End If
@@ -425,9 +423,9 @@ Partial Public Class FrmMain
         ' An empty name returns 0 and leaves the current picture unchanged.
         If Not sFilename.Trim = [String].Empty Then
             Try
-                Using fspatImage As New FileStream(sFilename, FileMode.Open, FileAccess.Read)
+                Using imageStream As New FileStream(sFilename, FileMode.Open, FileAccess.Read)
                     picSignature2.SizeMode = PictureBoxSizeMode.StretchImage
-                    picSignature2.Image = Image.FromStream(fspatImage)
+                    picSignature2.Image = Image.FromStream(imageStream)
 
                 End Using
                 ' The clear button is enabled only after an image has loaded. Any load error
@@ -476,11 +474,11 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub ComboBoxAlign1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxAlign1.SelectedIndexChanged, ComboBoxAlign4.SelectedIndexChanged, ComboBoxAlign3.SelectedIndexChanged, ComboBoxAlign2.SelectedIndexChanged
         Dim comboBoxAlign As ComboBox = DirectCast(sender, ComboBox)
-        Dim numeric = CInt(comboBoxAlign.Tag)
+        Dim lineNumber = CInt(comboBoxAlign.Tag)
         Dim textBoxLine As TextBox = Nothing
 
 
-        Select Case numeric
+        Select Case lineNumber
             Case 1
                 textBoxLine = TextBoxLine1
             Case 2
@@ -527,7 +525,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub CheckBoxGetPinPadConfigurationWithoutTerminalId_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxGetPinPadConfigurationWithoutTerminalId2.CheckedChanged
+    Private Sub CheckBoxGetPinPadConfigurationWithoutTerminalId2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxGetPinPadConfigurationWithoutTerminalId2.CheckedChanged
         ' Getting without a terminal id and setting the configuration exclude each other.
         ' Unchecking Set here also runs its own handler, which disables the related
         ' transaction-step controls.
@@ -537,7 +535,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub CheckBoxGetPinPadConfigurationWithoutTerminalId0_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxGetPinPadConfigurationWithoutTerminalId1.CheckedChanged
+    Private Sub CheckBoxGetPinPadConfigurationWithoutTerminalId1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxGetPinPadConfigurationWithoutTerminalId1.CheckedChanged
         CheckBoxSetPinPadConfiguration1.Enabled = Not CheckBoxGetPinPadConfigurationWithoutTerminalId1.Checked
         If CheckBoxGetPinPadConfigurationWithoutTerminalId1.Checked Then
             CheckBoxSetPinPadConfiguration1.Checked = False
