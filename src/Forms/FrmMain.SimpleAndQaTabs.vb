@@ -403,7 +403,7 @@ Partial Public Class FrmMain
     ''' Each selected row overwrites the request boxes, so with several rows selected the last one
     ''' wins.
     ''' </summary>
-    Private Sub lsvTest_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lsvTest.SelectionChanged
+    Private Sub lsvTest_SelectionChanged(sender As Object, e As EventArgs) Handles lsvTest.SelectionChanged
         If (Me.lsvTest.SelectedRows.Count > 0) Then
 
             Dim requestXml As String
