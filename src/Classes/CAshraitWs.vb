@@ -106,7 +106,7 @@ Public Class CAshraitWs
         Catch ex As Exception
             DllLog("ERR Exception while calling WS function AuthCreditCardFull")
             DllLog(ex.Message)
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Try
     End Function
 
@@ -163,7 +163,7 @@ Public Class CAshraitWs
         Catch ex As Exception
             DllLog("ERR Exception while calling WS function DepositTransactionsEx")
             DllLog(ex.Message)
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Try
     End Function
 
@@ -216,7 +216,7 @@ Public Class CAshraitWs
         Catch ex As Exception
             DllLog("ERR Exception while calling WS function DepositTransactionsEx")
             DllLog(ex.Message)
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Try
     End Function
 

@@ -41,7 +41,7 @@ Public Class CHttpRequest
         Catch ex As Exception
             ' Connection errors, timeouts and error HTTP statuses (WebException) all collapse into
             ' this one code.
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Try
         Return 0
     End Function
@@ -70,7 +70,7 @@ Public Class CHttpRequest
             myResp.Close()
             Globals.Opener.DisplayXmlOnXmlViewer(sResp)
         Catch ex As Exception
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Try
         Return 0
     End Function
@@ -97,7 +97,7 @@ Public Class CHttpRequest
             sr.Close()
             myResp.Close()
         Catch ex As Exception
-            Return 20006
+            Return Modules.ErrorCodes.ErrException
         End Try
         Return 0
     End Function

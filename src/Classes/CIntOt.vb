@@ -129,7 +129,7 @@ Public Class CIntOt
             CustomerIDNumber = String.Empty
            
         Catch ex As Exception
-            Return 20021
+            Return Modules.ErrorCodes.ErrIntOtParse
         End Try
 
         ' An error in the extra section (nothing after the marker, a non-numeric length, too few
