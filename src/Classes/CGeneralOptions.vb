@@ -408,12 +408,11 @@ Public Class CGeneralOptions
     End If
 
     str = RegistryManager.ReadFromRegistry(CRegistryManager.EnuRegistryKey.SignatureServerType)
-    Dim st As String = str
 
     ' Text other than "0" or "1" gives SigServerTypeUnknown rather than raising an error.
-    If st = "0" Then
+    If str = "0" Then
       SignatureServerType = EnuSignatureServerType.SigServerTypeBitmap
-    ElseIf st = "1" Then
+    ElseIf str = "1" Then
       SignatureServerType = EnuSignatureServerType.SigServerTypeVector
     Else
       SignatureServerType = EnuSignatureServerType.SigServerTypeUnknown
