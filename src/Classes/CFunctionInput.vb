@@ -105,7 +105,7 @@ Namespace Classes
         Public Property IndexPayment As CEnums.IndexPayment
         Public Property AccessControl As Boolean
 
-        Public Property ShvaTimerTyper As CEnums.ShvaTimerType
+        Public Property ShvaTimerType As CEnums.ShvaTimerType
 
         Public Property CheckShva As Boolean
         Public Property CheckSwitch As Boolean
