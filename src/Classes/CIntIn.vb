@@ -172,8 +172,8 @@ Public Class CIntIn
     End Function
 
     Private Function BuildYTag() As String
-        Dim iTtcId As Integer
-        If Integer.TryParse(ID, iTtcId) Then
+        Dim iParsedId As Integer
+        If Integer.TryParse(ID, iParsedId) Then
             ' ID 42 gives "Y000000042". Zero or negative omits the tag.
             Return IIf(ID > 0, "Y" & ID.ToString.PadLeft(9, "0"c), String.Empty)
         Else
