@@ -19,10 +19,10 @@ Public Class BitMap1
         sb.AppendLine(DataPublic)
 
         Dim iso = New Iso8583()
-        Dim s As String = iso.HexStringToBinary(DataPublic)
+        Dim bits As String = iso.HexStringToBinary(DataPublic)
 
-        For i As Integer = 0 To s.Length - 1
-            If s.Substring(i, 1) = "1" Then
+        For i As Integer = 0 To bits.Length - 1
+            If bits.Substring(i, 1) = "1" Then
                 sb.AppendLine((i + 1).ToString())
             End If
         Next
