@@ -18,7 +18,7 @@ Public Class Base
         Dim sb As StringBuilder = New StringBuilder()
 
         For i As Integer = 0 To hexString.Length - 2 Step 2
-            sb.Append(Convert.ToString(Convert.ToChar(Int32.Parse(hexString.Substring(i, 2), Globalization.NumberStyles.HexNumber))))
+            sb.Append(Convert.ToChar(Int32.Parse(hexString.Substring(i, 2), Globalization.NumberStyles.HexNumber)))
         Next
 
         Return sb.ToString()
