@@ -219,8 +219,8 @@ Public Class CAshraitPciDll
         Dim iSerialPortSpeedCode As Int16 = SerialPortSpeedCode
         ' Both output lengths start at 0 and go to the library with the caller's statistics
         ' strings.
-        Dim sStatisNisLen As Int16 = 0
-        Dim sStatisDollarLen As Int16 = 0
+        Dim iStatisNisLen As Int16 = 0
+        Dim iStatisDollarLen As Int16 = 0
 
         If DllExists = False Then
             Return CEnums.enuSmartRetailReturnValues.RETVAL_DLL_NOT_FOUND
@@ -234,7 +234,7 @@ Public Class CAshraitPciDll
 
             Try
                 Globals.DllLog("Calling function CaspitShvaFullCommunication")
-                iReturnValue = CAshraitPciDllWrapper.CaspitShvaFullCommunication(iSerialPortNumber, iSerialPortSpeedCode, sTerminalId, sTerminalId.Length, sStatisNis, sStatisNisLen, sStatisDollar, sStatisDollarLen)
+                iReturnValue = CAshraitPciDllWrapper.CaspitShvaFullCommunication(iSerialPortNumber, iSerialPortSpeedCode, sTerminalId, sTerminalId.Length, sStatisNis, iStatisNisLen, sStatisDollar, iStatisDollarLen)
             Catch ex As Exception
                 Globals.DllLog("ERR Exception while calling DLL function CaspitShvaFullCommunication")
                 Globals.DllLog(ex.Message)
