@@ -4,7 +4,7 @@ Imports System.IO
 Namespace Classes
 Public Class CAshraitPciDll
 
-#Region "Enums"
+#Region "Return Codes"
 
     ''' <summary>
     ''' Zero is the only success value. Codes from 10000 up come from the library, and codes from

@@ -13,7 +13,7 @@ Public Class CSerialPortSpeed
     '   Holds serial port speed and description
     '   Reads the corresponding speed numeric code
     '   ToString overriding that provides:
-    '       - populate CComboBox control
+    '       - populate ComboBox control
 
     Public Property SerialPortSpeed As EnuSerialPortSpeed
     Public Property Description As String
