@@ -162,10 +162,10 @@ Public Class CRegistryManager
             Dim sValueName As String = RegistryValuesDictionary(iValueNameCode)
 
             ' Create the key ("EvtetecEMVtester") as a subkey of CurrentUser
-            My.Computer.Registry.CurrentUser.CreateSubKey("EvtetecEMVtester").Close()
+            My.Computer.Registry.CurrentUser.CreateSubKey(Modules.REGISTRY_SUB_KEY).Close()
 
             ' Set the value of the key
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\EvtetecEMVtester", sValueName, sValue)
+            My.Computer.Registry.SetValue(Modules.REGISTRY_FULL_KEY, sValueName, sValue)
 
         Catch ex As Exception
             'We do not need to handle any exception
@@ -181,7 +181,7 @@ Public Class CRegistryManager
             Dim sValueName As String = RegistryValuesDictionary(iValueNameCode)
 
             'Read from registry
-            sValue = CStr(If(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\EvtetecEMVtester", sValueName, sDefaultValue), sDefaultValue))
+            sValue = CStr(If(My.Computer.Registry.GetValue(Modules.REGISTRY_FULL_KEY, sValueName, sDefaultValue), sDefaultValue))
             ReadFromRegistry = sValue
 
         Catch ex As Exception
