@@ -66,7 +66,7 @@ Public Class CIntIn
         If CardNumber.Trim = String.Empty Then
             Return String.Empty
         End If
-        sRet = "B" & CardNumber
+        sRet = Modules.TAG_INT_IN_CARD_NUMBER & CardNumber
         Return sRet
     End Function
 
@@ -82,7 +82,7 @@ Public Class CIntIn
     Private Function BuildCTag() As String
         Dim sRet As String
         ' Amount 1050 with StarsAmount 200 gives "C1050*200".
-        sRet = "C" & Amount.ToString
+        sRet = Modules.TAG_INT_IN_AMOUNT & Amount.ToString
         If StarsAmount > 0 Then
             sRet &= "*" & StarsAmount.ToString
         End If
